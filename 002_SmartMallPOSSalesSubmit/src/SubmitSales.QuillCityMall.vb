@@ -1,0 +1,145 @@
+Imports System.Text
+
+Public Class SubmitSalesQuillCityMall : Inherits SubmitSalesBased
+    ''' <summary>
+    ''' Export sales to csv point text file 
+    ''' </summary>
+    ''' <param name="dtDocumentDate">Select document date for resubmit sales</param>
+    ''' <param name="eRsc">Display user friendly error report to user</param>
+    ''' <remarks>Implement for specific Shopping Mall</remarks>
+    Public Overrides Sub StartProcess(dtDocumentDate As Date, ByRef eRsc As SmartAccErrMsgList)
+        'Just standard export as csv file procedure with standard csv header column name
+        Dim eMs As New SmartAccErrMsgList
+        Dim msqlcMD As New SmartSQLClientCommand("Exec dbo.pfMallPOSSalesIntegration @EID#s, @DocumentDate#d")
+        msqlcMD.SetParameter("EID", SmartClientEmbeddedDB.Instance.MyMallQuillCityMall.TenantID)
+        msqlcMD.SetParameter("DocumentDate", dtDocumentDate)
+        Dim dtResult As DataTable = msqlcMD.ExecuteDataTable()
+        '3. Save to Output directory
+        Dim postFileName As String = SmartClientEmbeddedDB.Instance.MyMallQuillCityMall.FileExportDirectory
+        Dim postZipFullFileName As String = SmartClientEmbeddedDB.Instance.MyMallQuillCityMall.FileExportDirectory
+        Dim msc As SmartSQLClientCommand
+        Dim msqlBulkUpdate As StringBuilder
+        With SmartClientEmbeddedDB.Instance.MyMallQuillCityMall
+            If postFileName.EndsWith("\") Then
+                postFileName &= String.Format("{0}-{1}.csv", .TenantID, dtDocumentDate.ToString("ddMMyyyy"))
+                postZipFullFileName &= String.Format("{0}-{1}.zip", .TenantID, dtDocumentDate.ToString("ddMMyyyy"))
+            Else
+                postFileName &= "\" & String.Format("{0}-{1}.csv", .TenantID, dtDocumentDate.ToString("ddMMyyyy"))
+                postZipFullFileName &= "\" & String.Format("{0}-{1}.zip", .TenantID, dtDocumentDate.ToString("ddMMyyyy"))
+            End If
+        End With
+
+        Try
+            'Export CSV
+            My.Computer.FileSystem.WriteAllText(postFileName, dtResult.ToCSV(False, False), False)
+
+            'zip file to ftp 
+            Using zip As New ComponentSoft.Compression.Zip
+                zip.Create(postZipFullFileName)
+                zip.AddFile(postFileName)
+                zip.Close()
+            End Using
+
+            'To get mall ftp information
+            'Check is the system setup auto ftp transfer sales file
+            With SmartClientEmbeddedDB.Instance.MyMallQuillCityMall
+                If .IsUploadToFtp.Equals("Y") Then
+                    If IO.File.Exists(postFileName) Then
+                        Using ftp As New Atp.Net.Ftp
+                            Try
+                                ftp.Encoding = System.Text.Encoding.Default
+                                ftp.Connect(.MallFtpAddress, Convert.ToInt32(.MallFtpPortNo), Atp.Net.SecurityMode.None)
+                                ftp.Authenticate(.MallFtpUserName, .MallFtpPassword, .MallFtpUserName)
+                                ftp.UploadFile(postZipFullFileName, IO.Path.GetFileName(postZipFullFileName))
+
+                                Dim _workingdir As String
+                                _workingdir = SmartClientEmbeddedDB.Instance.MyMallQuillCityMall.FileExportDirectory
+                                'Get POS CSV file place and Set Collection POS file output directory
+                                If _workingdir.EndsWith("\") Then
+                                Else
+                                    _workingdir &= "\"
+                                End If
+                                My.Computer.FileSystem.MoveFile(postFileName, _workingdir & "sent\" & IO.Path.GetFileName(postFileName), True)
+                                My.Computer.FileSystem.MoveFile(postZipFullFileName, _workingdir & "sent\" & IO.Path.GetFileName(postZipFullFileName), True)
+                            Catch ex As Exception
+                                eRsc.Add(String.Format("File {0} unable to upload to Mall Ftp. {1}{2}", postFileName, ex.Message, vbCrLf))
+                            Finally
+                                ftp.Disconnect()
+                            End Try
+                        End Using
+                    End If
+                End If
+            End With
+
+            '4. Update MallProcessLog
+            msqlBulkUpdate = New StringBuilder
+            With msqlBulkUpdate
+                .AppendLine("IF NOT EXISTS (Select 1 From dbo.AcMallProcessLog WHERE DocumentDate = @DocumentDate#d) BEGIN")
+                .AppendLine("INSERT INTO dbo.AcMallProcessLog(DocumentDate, LastProcessDate, LastProcessTime)")
+                .AppendLine(" VALUES(@DocumentDate#d, @LastProcessDate#d, @LastProcessTime#t)")
+                .AppendLine("END")
+                .AppendLine("ELSE BEGIN")
+                .AppendLine("UPDATE AcMallProcessLog SET LastProcessDate = @LastProcessDate#d, LastProcessTime = @LastProcessTime#t WHERE DocumentDate = @DocumentDate#d ")
+                .AppendLine("END")
+            End With
+            msc = New SmartSQLClientCommand(msqlBulkUpdate.ToString())
+            For Each dr As DataRow In dtResult.Rows
+                With msc
+                    .SetParameter("DocumentDate", dtDocumentDate)
+                    .SetParameter("LastProcessDate", Now().Date)
+                    .SetParameter("LastProcessTime", Now())
+                    .ExecuteNonQueryCommand(eMs)
+                End With
+            Next
+        Catch ex As Exception
+            eMs.Add("Unable to export sales." & vbCrLf & ex.Message)
+        End Try
+
+        If eMs.Count > 0 Then
+            eRsc.Add(eMs.Text)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Implement to each shopping mall different integration script
+    ''' This should be done in SmartAccFramework.db and included in the setup instead of running
+    ''' by submit sales.
+    ''' Open 'Script\QuillCityMall' folder on Installation Directory.
+    ''' </summary>
+    ''' <remarks>We need to include custom function and features that only available for each Shopping Mall</remarks>
+    Public Overrides Sub CreateProcedure()
+        Dim eMs As New SmartAccErrMsgList
+        Try
+            Dim mIsError As Boolean
+            Dim sql As New SmartSQLClientCommand(String.Empty)
+            Dim DBScriptDir As String = String.Empty
+            Dim sqlFile As String
+            If SmartClientEmbeddedDB.Instance.POSProduct = "Smart POS" Then
+                DBScriptDir = System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\Mall API\Script\QuillCityMall\SmartPOS\pfMallPOSSalesIntegration.sql"
+            ElseIf SmartClientEmbeddedDB.Instance.POSProduct = "Touch N POS" Or SmartClientEmbeddedDB.Instance.POSProduct = "OneEz" Or SmartClientEmbeddedDB.Instance.POSProduct = "OneF&B" Then
+                DBScriptDir = System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\Mall API\Script\QuillCityMall\TouchPOS\pfMallPOSSalesIntegration_TouchNPOS.sql"
+            Else
+                DBScriptDir = System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\Mall API\Script\QuillCityMall\TouchPOS\pfMallPOSSalesIntegration.sql"
+            End If
+            If IO.File.Exists(DBScriptDir) Then
+                'Execute Procedure if any
+                Dim splitRegex As New System.Text.RegularExpressions.Regex("^GO", Text.RegularExpressions.RegexOptions.IgnoreCase Or Text.RegularExpressions.RegexOptions.Multiline)
+                Dim sqlFiles As String() = splitRegex.Split(IO.File.ReadAllText(DBScriptDir))
+                Dim eMsSub As New SmartAccErrMsgList
+                For Each sqlFile In sqlFiles
+                    sql.SQL = sqlFile
+                    Try
+                        sql.ExecuteNonQueryCommand(eMsSub)
+                    Catch ex As Exception
+                        mIsError = True
+                        'for future debug use
+                        Exit For
+                    End Try
+                Next
+            End If
+        Catch ex As Exception
+            eMs.Add(ex.ToString)
+            MessageBox.Show(eMs.Text, "Failed to execute CreateProcedure", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+    End Sub
+End Class

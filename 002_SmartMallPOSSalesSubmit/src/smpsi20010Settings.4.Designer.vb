@@ -1,0 +1,4 @@
+Partial Class smpsi20010Settings
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

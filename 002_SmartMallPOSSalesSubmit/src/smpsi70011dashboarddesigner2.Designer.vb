@@ -1,0 +1,4 @@
+Partial Class smpsi70011DashboardDesigner
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

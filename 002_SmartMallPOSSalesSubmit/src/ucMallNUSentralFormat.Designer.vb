@@ -1,0 +1,579 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class ucMallNUSentralFormat
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+    'UserControl overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim GridLevelNode1 As DevExpress.XtraGrid.GridLevelNode = New DevExpress.XtraGrid.GridLevelNode()
+        Dim StyleFormatCondition1 As DevExpress.XtraGrid.StyleFormatCondition = New DevExpress.XtraGrid.StyleFormatCondition()
+        Dim StyleFormatCondition2 As DevExpress.XtraGrid.StyleFormatCondition = New DevExpress.XtraGrid.StyleFormatCondition()
+        Me.colStatus = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.LabelControl2 = New DevExpress.XtraEditors.LabelControl()
+        Me.LabelControl4 = New DevExpress.XtraEditors.LabelControl()
+        Me.txtFtpPortNo = New DevExpress.XtraEditors.TextEdit()
+        Me.LabelControl11 = New DevExpress.XtraEditors.LabelControl()
+        Me.LabelControl10 = New DevExpress.XtraEditors.LabelControl()
+        Me.txtFileExportDirectory = New DevExpress.XtraEditors.ButtonEdit()
+        Me.LabelControl8 = New DevExpress.XtraEditors.LabelControl()
+        Me.LabelControl9 = New DevExpress.XtraEditors.LabelControl()
+        Me.txtFtpAddress = New DevExpress.XtraEditors.TextEdit()
+        Me.chkIsUploadToFtp = New DevExpress.XtraEditors.CheckEdit()
+        Me.btnSave = New DevExpress.XtraEditors.SimpleButton()
+        Me.btnTestPOSConnection = New DevExpress.XtraEditors.SimpleButton()
+        Me.LabelControl7 = New DevExpress.XtraEditors.LabelControl()
+        Me.LabelControl6 = New DevExpress.XtraEditors.LabelControl()
+        Me.LabelControl5 = New DevExpress.XtraEditors.LabelControl()
+        Me.LabelControl18 = New DevExpress.XtraEditors.LabelControl()
+        Me.LabelControl16 = New DevExpress.XtraEditors.LabelControl()
+        Me.LabelControl15 = New DevExpress.XtraEditors.LabelControl()
+        Me.txtFtpPassword = New DevExpress.XtraEditors.TextEdit()
+        Me.txtFtpUserName = New DevExpress.XtraEditors.TextEdit()
+        Me.LabelControl3 = New DevExpress.XtraEditors.LabelControl()
+        Me.txtTenantID = New DevExpress.XtraEditors.TextEdit()
+        Me.LabelControl1 = New DevExpress.XtraEditors.LabelControl()
+        Me.grdMaster = New DevExpress.XtraGrid.GridControl()
+        Me.bsMaster = New System.Windows.Forms.BindingSource(Me.components)
+        Me.dsMaster = New System.Data.DataSet()
+        Me.AcMallNUSentralPosReg = New System.Data.DataTable()
+        Me.DataColumn1 = New System.Data.DataColumn()
+        Me.DataColumn2 = New System.Data.DataColumn()
+        Me.DataColumn3 = New System.Data.DataColumn()
+        Me.DataColumn4 = New System.Data.DataColumn()
+        Me.DataColumn5 = New System.Data.DataColumn()
+        Me.DataColumn6 = New System.Data.DataColumn()
+        Me.DataColumn7 = New System.Data.DataColumn()
+        Me.DataColumn8 = New System.Data.DataColumn()
+        Me.DataColumn9 = New System.Data.DataColumn()
+        Me.gvMaster = New DevExpress.XtraGrid.Views.Grid.GridView()
+        Me.colAcApplicationID = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.colPOSDatabaseInstance = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.colPOSDatabaseName = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.colPOSDescription = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.RepositoryItemTextEdit1 = New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit()
+        Me.RepositoryItemCheckEdit1 = New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit()
+        Me.btnPOSReg = New DevExpress.XtraEditors.SimpleButton()
+        Me.LabelControl12 = New DevExpress.XtraEditors.LabelControl()
+        Me.btnRefreshStatus = New DevExpress.XtraEditors.SimpleButton()
+        CType(Me.txtFtpPortNo.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtFileExportDirectory.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtFtpAddress.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.chkIsUploadToFtp.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtFtpPassword.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtFtpUserName.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtTenantID.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.grdMaster, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.bsMaster, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.dsMaster, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.AcMallNUSentralPosReg, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.gvMaster, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.RepositoryItemTextEdit1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.RepositoryItemCheckEdit1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'colStatus
+        '
+        Me.colStatus.FieldName = "Status"
+        Me.colStatus.Name = "colStatus"
+        Me.colStatus.Visible = True
+        Me.colStatus.VisibleIndex = 4
+        Me.colStatus.Width = 100
+        '
+        'LabelControl2
+        '
+        Me.LabelControl2.Location = New System.Drawing.Point(350, 503)
+        Me.LabelControl2.Name = "LabelControl2"
+        Me.LabelControl2.Size = New System.Drawing.Size(164, 26)
+        Me.LabelControl2.TabIndex = 108
+        Me.LabelControl2.Text = "Ftp Port Number provided by mall. " & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "Eg:  21"
+        '
+        'LabelControl4
+        '
+        Me.LabelControl4.Location = New System.Drawing.Point(56, 504)
+        Me.LabelControl4.Name = "LabelControl4"
+        Me.LabelControl4.Size = New System.Drawing.Size(79, 13)
+        Me.LabelControl4.TabIndex = 107
+        Me.LabelControl4.Text = "Ftp Port Number"
+        '
+        'txtFtpPortNo
+        '
+        Me.txtFtpPortNo.Location = New System.Drawing.Point(145, 504)
+        Me.txtFtpPortNo.Name = "txtFtpPortNo"
+        Me.txtFtpPortNo.Size = New System.Drawing.Size(188, 20)
+        Me.txtFtpPortNo.TabIndex = 90
+        '
+        'LabelControl11
+        '
+        Me.LabelControl11.Location = New System.Drawing.Point(100, 92)
+        Me.LabelControl11.Name = "LabelControl11"
+        Me.LabelControl11.Size = New System.Drawing.Size(296, 13)
+        Me.LabelControl11.TabIndex = 106
+        Me.LabelControl11.Text = "* Generated file will be able to located in the directory above."
+        '
+        'LabelControl10
+        '
+        Me.LabelControl10.Location = New System.Drawing.Point(30, 69)
+        Me.LabelControl10.Name = "LabelControl10"
+        Me.LabelControl10.Size = New System.Drawing.Size(66, 13)
+        Me.LabelControl10.TabIndex = 105
+        Me.LabelControl10.Text = "File Export To"
+        '
+        'txtFileExportDirectory
+        '
+        Me.txtFileExportDirectory.Location = New System.Drawing.Point(100, 66)
+        Me.txtFileExportDirectory.Name = "txtFileExportDirectory"
+        Me.txtFileExportDirectory.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.txtFileExportDirectory.Size = New System.Drawing.Size(421, 20)
+        Me.txtFileExportDirectory.TabIndex = 87
+        '
+        'LabelControl8
+        '
+        Me.LabelControl8.Location = New System.Drawing.Point(350, 471)
+        Me.LabelControl8.Name = "LabelControl8"
+        Me.LabelControl8.Size = New System.Drawing.Size(130, 26)
+        Me.LabelControl8.TabIndex = 104
+        Me.LabelControl8.Text = "Ftp Url provided by mall. " & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "Eg:  ftp://203.0.113.10/ "
+        '
+        'LabelControl9
+        '
+        Me.LabelControl9.Location = New System.Drawing.Point(56, 472)
+        Me.LabelControl9.Name = "LabelControl9"
+        Me.LabelControl9.Size = New System.Drawing.Size(58, 13)
+        Me.LabelControl9.TabIndex = 103
+        Me.LabelControl9.Text = "Ftp Address"
+        '
+        'txtFtpAddress
+        '
+        Me.txtFtpAddress.Location = New System.Drawing.Point(145, 472)
+        Me.txtFtpAddress.Name = "txtFtpAddress"
+        Me.txtFtpAddress.Size = New System.Drawing.Size(188, 20)
+        Me.txtFtpAddress.TabIndex = 89
+        '
+        'chkIsUploadToFtp
+        '
+        Me.chkIsUploadToFtp.EditValue = "N"
+        Me.chkIsUploadToFtp.Location = New System.Drawing.Point(54, 442)
+        Me.chkIsUploadToFtp.Name = "chkIsUploadToFtp"
+        Me.chkIsUploadToFtp.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 10.0!, System.Drawing.FontStyle.Bold)
+        Me.chkIsUploadToFtp.Properties.Appearance.Options.UseFont = True
+        Me.chkIsUploadToFtp.Properties.Caption = "Upload File to Ftp directly when Submit Sales"
+        Me.chkIsUploadToFtp.Properties.ValueChecked = "Y"
+        Me.chkIsUploadToFtp.Properties.ValueUnchecked = "N"
+        Me.chkIsUploadToFtp.Size = New System.Drawing.Size(330, 20)
+        Me.chkIsUploadToFtp.TabIndex = 88
+        '
+        'btnSave
+        '
+        Me.btnSave.Image = My.Resources.Resources.disk_blue_ok
+        Me.btnSave.ImageLocation = DevExpress.XtraEditors.ImageLocation.MiddleCenter
+        Me.btnSave.Location = New System.Drawing.Point(408, 614)
+        Me.btnSave.Name = "btnSave"
+        Me.btnSave.Size = New System.Drawing.Size(109, 84)
+        Me.btnSave.TabIndex = 94
+        Me.btnSave.Text = "&Save"
+        '
+        'btnTestPOSConnection
+        '
+        Me.btnTestPOSConnection.Image = My.Resources.Resources.server_information
+        Me.btnTestPOSConnection.ImageLocation = DevExpress.XtraEditors.ImageLocation.MiddleCenter
+        Me.btnTestPOSConnection.Location = New System.Drawing.Point(145, 614)
+        Me.btnTestPOSConnection.Name = "btnTestPOSConnection"
+        Me.btnTestPOSConnection.Size = New System.Drawing.Size(188, 82)
+        Me.btnTestPOSConnection.TabIndex = 93
+        Me.btnTestPOSConnection.Text = "&Test Ftp Connection"
+        '
+        'LabelControl7
+        '
+        Me.LabelControl7.Location = New System.Drawing.Point(350, 571)
+        Me.LabelControl7.Name = "LabelControl7"
+        Me.LabelControl7.Size = New System.Drawing.Size(150, 13)
+        Me.LabelControl7.TabIndex = 102
+        Me.LabelControl7.Text = "Ftp Password provided by mall." & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10)
+        '
+        'LabelControl6
+        '
+        Me.LabelControl6.Location = New System.Drawing.Point(56, 424)
+        Me.LabelControl6.Name = "LabelControl6"
+        Me.LabelControl6.Size = New System.Drawing.Size(388, 13)
+        Me.LabelControl6.TabIndex = 101
+        Me.LabelControl6.Text = "The below information should provided by mall side. Please gather from mall side."
+        '
+        'LabelControl5
+        '
+        Me.LabelControl5.Appearance.Font = New System.Drawing.Font("Tahoma", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl5.Location = New System.Drawing.Point(26, 399)
+        Me.LabelControl5.Name = "LabelControl5"
+        Me.LabelControl5.Size = New System.Drawing.Size(340, 19)
+        Me.LabelControl5.TabIndex = 100
+        Me.LabelControl5.Text = "Mall FTP Server Connection Configuration"
+        '
+        'LabelControl18
+        '
+        Me.LabelControl18.Location = New System.Drawing.Point(350, 540)
+        Me.LabelControl18.Name = "LabelControl18"
+        Me.LabelControl18.Size = New System.Drawing.Size(156, 13)
+        Me.LabelControl18.TabIndex = 99
+        Me.LabelControl18.Text = "Ftp User Name provided by mall." & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10)
+        '
+        'LabelControl16
+        '
+        Me.LabelControl16.Location = New System.Drawing.Point(57, 568)
+        Me.LabelControl16.Name = "LabelControl16"
+        Me.LabelControl16.Size = New System.Drawing.Size(46, 13)
+        Me.LabelControl16.TabIndex = 98
+        Me.LabelControl16.Text = "Password"
+        '
+        'LabelControl15
+        '
+        Me.LabelControl15.Location = New System.Drawing.Point(56, 537)
+        Me.LabelControl15.Name = "LabelControl15"
+        Me.LabelControl15.Size = New System.Drawing.Size(52, 13)
+        Me.LabelControl15.TabIndex = 97
+        Me.LabelControl15.Text = "User Name"
+        '
+        'txtFtpPassword
+        '
+        Me.txtFtpPassword.Location = New System.Drawing.Point(145, 568)
+        Me.txtFtpPassword.Name = "txtFtpPassword"
+        Me.txtFtpPassword.Properties.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
+        Me.txtFtpPassword.Size = New System.Drawing.Size(188, 20)
+        Me.txtFtpPassword.TabIndex = 92
+        '
+        'txtFtpUserName
+        '
+        Me.txtFtpUserName.Location = New System.Drawing.Point(145, 537)
+        Me.txtFtpUserName.Name = "txtFtpUserName"
+        Me.txtFtpUserName.Size = New System.Drawing.Size(188, 20)
+        Me.txtFtpUserName.TabIndex = 91
+        '
+        'LabelControl3
+        '
+        Me.LabelControl3.Location = New System.Drawing.Point(100, 38)
+        Me.LabelControl3.Name = "LabelControl3"
+        Me.LabelControl3.Size = New System.Drawing.Size(147, 13)
+        Me.LabelControl3.TabIndex = 96
+        Me.LabelControl3.Text = "* Please gather from mall side."
+        '
+        'txtTenantID
+        '
+        Me.txtTenantID.Location = New System.Drawing.Point(100, 12)
+        Me.txtTenantID.Name = "txtTenantID"
+        Me.txtTenantID.Size = New System.Drawing.Size(165, 20)
+        Me.txtTenantID.TabIndex = 86
+        '
+        'LabelControl1
+        '
+        Me.LabelControl1.Location = New System.Drawing.Point(30, 15)
+        Me.LabelControl1.Name = "LabelControl1"
+        Me.LabelControl1.Size = New System.Drawing.Size(48, 13)
+        Me.LabelControl1.TabIndex = 95
+        Me.LabelControl1.Text = "Tenant ID"
+        '
+        'grdMaster
+        '
+        Me.grdMaster.DataSource = Me.bsMaster
+        Me.grdMaster.EmbeddedNavigator.Buttons.Append.Visible = False
+        Me.grdMaster.EmbeddedNavigator.Buttons.CancelEdit.Visible = False
+        Me.grdMaster.EmbeddedNavigator.Buttons.Edit.Visible = False
+        Me.grdMaster.EmbeddedNavigator.Buttons.EndEdit.Visible = False
+        Me.grdMaster.EmbeddedNavigator.Buttons.First.Visible = False
+        Me.grdMaster.EmbeddedNavigator.Buttons.Last.Visible = False
+        Me.grdMaster.EmbeddedNavigator.Buttons.NextPage.Visible = False
+        Me.grdMaster.EmbeddedNavigator.Buttons.PrevPage.Visible = False
+        GridLevelNode1.RelationName = "Level1"
+        Me.grdMaster.LevelTree.Nodes.AddRange(New DevExpress.XtraGrid.GridLevelNode() {GridLevelNode1})
+        Me.grdMaster.Location = New System.Drawing.Point(30, 144)
+        Me.grdMaster.MainView = Me.gvMaster
+        Me.grdMaster.Name = "grdMaster"
+        Me.grdMaster.RepositoryItems.AddRange(New DevExpress.XtraEditors.Repository.RepositoryItem() {Me.RepositoryItemTextEdit1, Me.RepositoryItemCheckEdit1})
+        Me.grdMaster.Size = New System.Drawing.Size(585, 200)
+        Me.grdMaster.TabIndex = 109
+        Me.grdMaster.UseEmbeddedNavigator = True
+        Me.grdMaster.ViewCollection.AddRange(New DevExpress.XtraGrid.Views.Base.BaseView() {Me.gvMaster})
+        '
+        'bsMaster
+        '
+        Me.bsMaster.DataMember = "AcMallNUSentralPosReg"
+        Me.bsMaster.DataSource = Me.dsMaster
+        '
+        'dsMaster
+        '
+        Me.dsMaster.DataSetName = "NewDataSet"
+        Me.dsMaster.Tables.AddRange(New System.Data.DataTable() {Me.AcMallNUSentralPosReg})
+        '
+        'AcMallNUSentralPosReg
+        '
+        Me.AcMallNUSentralPosReg.Columns.AddRange(New System.Data.DataColumn() {Me.DataColumn1, Me.DataColumn2, Me.DataColumn3, Me.DataColumn4, Me.DataColumn5, Me.DataColumn6, Me.DataColumn7, Me.DataColumn8, Me.DataColumn9})
+        Me.AcMallNUSentralPosReg.TableName = "AcMallNUSentralPosReg"
+        '
+        'DataColumn1
+        '
+        Me.DataColumn1.ColumnName = "AcApplicationID"
+        Me.DataColumn1.DefaultValue = "1"
+        '
+        'DataColumn2
+        '
+        Me.DataColumn2.ColumnName = "POSDatabaseInstance"
+        Me.DataColumn2.DefaultValue = ""
+        '
+        'DataColumn3
+        '
+        Me.DataColumn3.ColumnName = "POSDatabaseName"
+        Me.DataColumn3.DefaultValue = ""
+        '
+        'DataColumn4
+        '
+        Me.DataColumn4.ColumnName = "POSDatabaseUserName"
+        Me.DataColumn4.DefaultValue = ""
+        '
+        'DataColumn5
+        '
+        Me.DataColumn5.ColumnName = "POSDatabasePassword"
+        Me.DataColumn5.DefaultValue = ""
+        '
+        'DataColumn6
+        '
+        Me.DataColumn6.ColumnName = "POSDatabaseIsIntegratedSecurity"
+        Me.DataColumn6.DefaultValue = "Y"
+        '
+        'DataColumn7
+        '
+        Me.DataColumn7.ColumnName = "POSDatabaseConnectionString"
+        Me.DataColumn7.DefaultValue = ""
+        '
+        'DataColumn8
+        '
+        Me.DataColumn8.ColumnName = "POSDescription"
+        '
+        'DataColumn9
+        '
+        Me.DataColumn9.Caption = "Status"
+        Me.DataColumn9.ColumnName = "Status"
+        '
+        'gvMaster
+        '
+        Me.gvMaster.Columns.AddRange(New DevExpress.XtraGrid.Columns.GridColumn() {Me.colAcApplicationID, Me.colPOSDatabaseInstance, Me.colPOSDatabaseName, Me.colPOSDescription, Me.colStatus})
+        StyleFormatCondition1.Appearance.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
+        StyleFormatCondition1.Appearance.ForeColor = System.Drawing.Color.Lime
+        StyleFormatCondition1.Appearance.Options.UseFont = True
+        StyleFormatCondition1.Appearance.Options.UseForeColor = True
+        StyleFormatCondition1.Column = Me.colStatus
+        StyleFormatCondition1.Condition = DevExpress.XtraGrid.FormatConditionEnum.Equal
+        StyleFormatCondition1.Value1 = "Connected"
+        StyleFormatCondition2.Appearance.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
+        StyleFormatCondition2.Appearance.ForeColor = System.Drawing.Color.Red
+        StyleFormatCondition2.Appearance.Options.UseFont = True
+        StyleFormatCondition2.Appearance.Options.UseForeColor = True
+        StyleFormatCondition2.Column = Me.colStatus
+        StyleFormatCondition2.Condition = DevExpress.XtraGrid.FormatConditionEnum.NotEqual
+        StyleFormatCondition2.Value1 = "Connected"
+        Me.gvMaster.FormatConditions.AddRange(New DevExpress.XtraGrid.StyleFormatCondition() {StyleFormatCondition1, StyleFormatCondition2})
+        Me.gvMaster.GridControl = Me.grdMaster
+        Me.gvMaster.Name = "gvMaster"
+        Me.gvMaster.OptionsBehavior.AllowDeleteRows = DevExpress.Utils.DefaultBoolean.[True]
+        Me.gvMaster.OptionsBehavior.Editable = False
+        Me.gvMaster.OptionsBehavior.ReadOnly = True
+        Me.gvMaster.OptionsCustomization.AllowColumnMoving = False
+        Me.gvMaster.OptionsCustomization.AllowFilter = False
+        Me.gvMaster.OptionsCustomization.AllowGroup = False
+        Me.gvMaster.OptionsCustomization.AllowQuickHideColumns = False
+        Me.gvMaster.OptionsCustomization.AllowSort = False
+        Me.gvMaster.OptionsFilter.AllowFilterEditor = False
+        Me.gvMaster.OptionsFind.AllowFindPanel = False
+        Me.gvMaster.OptionsLayout.Columns.AddNewColumns = False
+        Me.gvMaster.OptionsLayout.Columns.RemoveOldColumns = False
+        Me.gvMaster.OptionsMenu.EnableColumnMenu = False
+        Me.gvMaster.OptionsMenu.ShowGroupSortSummaryItems = False
+        Me.gvMaster.OptionsView.ColumnAutoWidth = False
+        Me.gvMaster.OptionsView.ShowGroupPanel = False
+        '
+        'colAcApplicationID
+        '
+        Me.colAcApplicationID.Caption = "POS No"
+        Me.colAcApplicationID.FieldName = "AcApplicationID"
+        Me.colAcApplicationID.Name = "colAcApplicationID"
+        Me.colAcApplicationID.Visible = True
+        Me.colAcApplicationID.VisibleIndex = 0
+        Me.colAcApplicationID.Width = 50
+        '
+        'colPOSDatabaseInstance
+        '
+        Me.colPOSDatabaseInstance.Caption = "Database Instance"
+        Me.colPOSDatabaseInstance.FieldName = "POSDatabaseInstance"
+        Me.colPOSDatabaseInstance.Name = "colPOSDatabaseInstance"
+        Me.colPOSDatabaseInstance.Visible = True
+        Me.colPOSDatabaseInstance.VisibleIndex = 2
+        Me.colPOSDatabaseInstance.Width = 150
+        '
+        'colPOSDatabaseName
+        '
+        Me.colPOSDatabaseName.Caption = "Database Name"
+        Me.colPOSDatabaseName.FieldName = "POSDatabaseName"
+        Me.colPOSDatabaseName.Name = "colPOSDatabaseName"
+        Me.colPOSDatabaseName.Visible = True
+        Me.colPOSDatabaseName.VisibleIndex = 3
+        Me.colPOSDatabaseName.Width = 115
+        '
+        'colPOSDescription
+        '
+        Me.colPOSDescription.Caption = "Description"
+        Me.colPOSDescription.FieldName = "POSDescription"
+        Me.colPOSDescription.Name = "colPOSDescription"
+        Me.colPOSDescription.Visible = True
+        Me.colPOSDescription.VisibleIndex = 1
+        Me.colPOSDescription.Width = 150
+        '
+        'RepositoryItemTextEdit1
+        '
+        Me.RepositoryItemTextEdit1.AutoHeight = False
+        Me.RepositoryItemTextEdit1.Name = "RepositoryItemTextEdit1"
+        Me.RepositoryItemTextEdit1.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
+        '
+        'RepositoryItemCheckEdit1
+        '
+        Me.RepositoryItemCheckEdit1.AutoHeight = False
+        Me.RepositoryItemCheckEdit1.Caption = "Check"
+        Me.RepositoryItemCheckEdit1.Name = "RepositoryItemCheckEdit1"
+        Me.RepositoryItemCheckEdit1.ValueChecked = "Y"
+        Me.RepositoryItemCheckEdit1.ValueUnchecked = "N"
+        '
+        'btnPOSReg
+        '
+        Me.btnPOSReg.Location = New System.Drawing.Point(30, 350)
+        Me.btnPOSReg.Name = "btnPOSReg"
+        Me.btnPOSReg.Size = New System.Drawing.Size(585, 39)
+        Me.btnPOSReg.TabIndex = 110
+        Me.btnPOSReg.Text = "POS Terminal Registration"
+        '
+        'LabelControl12
+        '
+        Me.LabelControl12.Appearance.Font = New System.Drawing.Font("Tahoma", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl12.Location = New System.Drawing.Point(26, 119)
+        Me.LabelControl12.Name = "LabelControl12"
+        Me.LabelControl12.Size = New System.Drawing.Size(205, 19)
+        Me.LabelControl12.TabIndex = 112
+        Me.LabelControl12.Text = "Registered POS Terminal"
+        '
+        'btnRefreshStatus
+        '
+        Me.btnRefreshStatus.Location = New System.Drawing.Point(496, 115)
+        Me.btnRefreshStatus.Name = "btnRefreshStatus"
+        Me.btnRefreshStatus.Size = New System.Drawing.Size(119, 23)
+        Me.btnRefreshStatus.TabIndex = 113
+        Me.btnRefreshStatus.Text = "Refresh Status"
+        '
+        'ucMallNUSentralFormat
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.Controls.Add(Me.btnRefreshStatus)
+        Me.Controls.Add(Me.LabelControl12)
+        Me.Controls.Add(Me.btnPOSReg)
+        Me.Controls.Add(Me.grdMaster)
+        Me.Controls.Add(Me.LabelControl2)
+        Me.Controls.Add(Me.LabelControl4)
+        Me.Controls.Add(Me.txtFtpPortNo)
+        Me.Controls.Add(Me.LabelControl11)
+        Me.Controls.Add(Me.LabelControl10)
+        Me.Controls.Add(Me.txtFileExportDirectory)
+        Me.Controls.Add(Me.LabelControl8)
+        Me.Controls.Add(Me.LabelControl9)
+        Me.Controls.Add(Me.txtFtpAddress)
+        Me.Controls.Add(Me.chkIsUploadToFtp)
+        Me.Controls.Add(Me.btnSave)
+        Me.Controls.Add(Me.btnTestPOSConnection)
+        Me.Controls.Add(Me.LabelControl7)
+        Me.Controls.Add(Me.LabelControl6)
+        Me.Controls.Add(Me.LabelControl5)
+        Me.Controls.Add(Me.LabelControl18)
+        Me.Controls.Add(Me.LabelControl16)
+        Me.Controls.Add(Me.LabelControl15)
+        Me.Controls.Add(Me.txtFtpPassword)
+        Me.Controls.Add(Me.txtFtpUserName)
+        Me.Controls.Add(Me.LabelControl3)
+        Me.Controls.Add(Me.txtTenantID)
+        Me.Controls.Add(Me.LabelControl1)
+        Me.Name = "ucMallNUSentralFormat"
+        Me.Size = New System.Drawing.Size(900, 720)
+        CType(Me.txtFtpPortNo.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtFileExportDirectory.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtFtpAddress.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.chkIsUploadToFtp.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtFtpPassword.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtFtpUserName.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtTenantID.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.grdMaster, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.bsMaster, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.dsMaster, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.AcMallNUSentralPosReg, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.gvMaster, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.RepositoryItemTextEdit1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.RepositoryItemCheckEdit1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl4 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtFtpPortNo As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl11 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl10 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtFileExportDirectory As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents LabelControl8 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl9 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtFtpAddress As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents chkIsUploadToFtp As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents btnSave As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnTestPOSConnection As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents LabelControl7 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl6 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl5 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl18 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl16 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl15 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtFtpPassword As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtFtpUserName As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl3 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtTenantID As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents grdMaster As DevExpress.XtraGrid.GridControl
+    Friend WithEvents bsMaster As System.Windows.Forms.BindingSource
+    Friend WithEvents dsMaster As System.Data.DataSet
+    Friend WithEvents AcMallNUSentralPosReg As System.Data.DataTable
+    Friend WithEvents DataColumn1 As System.Data.DataColumn
+    Friend WithEvents DataColumn2 As System.Data.DataColumn
+    Friend WithEvents DataColumn3 As System.Data.DataColumn
+    Friend WithEvents DataColumn4 As System.Data.DataColumn
+    Friend WithEvents DataColumn5 As System.Data.DataColumn
+    Friend WithEvents DataColumn6 As System.Data.DataColumn
+    Friend WithEvents DataColumn7 As System.Data.DataColumn
+    Friend WithEvents gvMaster As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents btnPOSReg As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents RepositoryItemTextEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents RepositoryItemCheckEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents LabelControl12 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents DataColumn8 As System.Data.DataColumn
+    Friend WithEvents DataColumn9 As System.Data.DataColumn
+    Friend WithEvents colAcApplicationID As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colPOSDatabaseInstance As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colPOSDatabaseName As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colPOSDescription As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colStatus As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents btnRefreshStatus As DevExpress.XtraEditors.SimpleButton
+
+End Class

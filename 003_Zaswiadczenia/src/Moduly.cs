@@ -1,0 +1,8 @@
+namespace Zaswiadczenia
+{
+    public class Moduly
+    {
+        public static bool TrybDemo { get; set; }
+        public static string Wersja { get; set; }
+    }
+}
