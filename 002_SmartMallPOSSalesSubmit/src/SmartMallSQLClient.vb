@@ -98,8 +98,8 @@ Public Class SmartMallSQLClient
 
     End Function
 
-    Public Function ExecuteNonQuery(ByVal SQL As String) As EldeNixErrMsgList
-        Dim ErrorInfo As New EldeNixErrMsgList
+    Public Function ExecuteNonQuery(ByVal SQL As String) As SmartAccErrMsgList
+        Dim ErrorInfo As New SmartAccErrMsgList
 
         Try
             ' CommandTimeout is in seconds, so 6000 s is 100 minutes. The shared connection
@@ -124,8 +124,8 @@ Public Class SmartMallSQLClient
     ''' full ToString text, so the caller must check it. It also overwrites the connection and
     ''' timeout on cmd.
     ''' </summary>
-    Public Function ExecuteNonQuery(ByVal cmd As SqlCommand) As EldeNixErrMsgList
-        Dim ErrorInfo As New EldeNixErrMsgList
+    Public Function ExecuteNonQuery(ByVal cmd As SqlCommand) As SmartAccErrMsgList
+        Dim ErrorInfo As New SmartAccErrMsgList
         Try
             cmd.Connection = SmartMallSQLClientConnection
             cmd.CommandTimeout = 6000

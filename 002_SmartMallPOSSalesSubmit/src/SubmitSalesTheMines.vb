@@ -17,7 +17,7 @@ Public Class SubmitSalesTheMines : Inherits SubmitSalesBased
             End If
         End With
         Try
-            My.Computer.FileSystem.WriteAllText(sFilePath, dt.ToCSV(False), False)
+            My.Computer.FileSystem.WriteAllText(sFilePath, dt.ToCSV(False, False), False)
         Catch ex As Exception
             eRsc.Add("Unable to export sales." & vbCrLf & ex.Message)
         End Try

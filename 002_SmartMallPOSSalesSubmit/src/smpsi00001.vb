@@ -64,7 +64,7 @@ Public Class smpsi00001
             licenseInfo.ServiceProviderWebSite = licenseReader.ServiceProviderWebSite
             licenseInfo.ICenter_Allow_Business_Intelligence = licenseReader.ICenter_Allow_Business_Intelligence
             licenseInfo.ICenter_Allow_Promotion = licenseReader.ICenter_Allow_Promotion
-            licenseInfo.SmartAccWebSite = licenseReader.SmartAccWebSite
+            licenseInfo.EldeNixWebSite = licenseReader.SmartAccWebSite
             licenseInfo.CoverIsSubscribe = licenseReader.CoverIsSubscribe
             licenseInfo.CoverSerialKey = licenseReader.CoverSerialKey
             licenseInfo.CoverProductSerialKey = licenseReader.CoverProductSerialKey
@@ -120,7 +120,7 @@ Public Class smpsi00001
             licenseInfo.ServiceProviderWebSite = licenseReader.ServiceProviderWebSite
             licenseInfo.ICenter_Allow_Business_Intelligence = True
             licenseInfo.ICenter_Allow_Promotion = True
-            licenseInfo.SmartAccWebSite = licenseReader.SmartAccWebSite
+            licenseInfo.EldeNixWebSite = licenseReader.SmartAccWebSite
             licenseInfo.CoverIsSubscribe = licenseReader.CoverIsSubscribe
             licenseInfo.CoverSerialKey = licenseReader.CoverSerialKey
             licenseInfo.CoverProductSerialKey = licenseReader.CoverProductSerialKey

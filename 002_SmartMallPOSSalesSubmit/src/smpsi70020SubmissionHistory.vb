@@ -72,7 +72,7 @@ Public Class smpsi70020SubmissionHistory
                 Dim pattern As New Text.RegularExpressions.Regex("^GO", System.Text.RegularExpressions.RegexOptions.IgnoreCase Or System.Text.RegularExpressions.RegexOptions.Multiline)
                 Dim splittedStatements = pattern.Split(IO.File.ReadAllText(fileName))
                 Dim errCounter As New SmartAccErrMsgList
-                For Each str In splittedStatements
+                For Each str As String In splittedStatements
                     c.SQL = str
                     Try
                         ' The first failing batch stops the rest, and its exception is caught

@@ -16,7 +16,7 @@ Public Class ucMallNUSentralFormat
                     txtFtpPortNo.EditValue = .MallFtpPortNo
                     txtFtpUserName.EditValue = .MallFtpUserName
                     txtFtpPassword.EditValue = .MallFtpPassword
-                    DBCopyDataTableToDataTableWithColumnExists(.MallPosReg, dsMaster.Tables(0))
+                    SmartLib.DBCopyDataTableToDataTableWithColumnExists(.MallPosReg, dsMaster.Tables(0))
                 End With
             Else
                 MessageBox.Show(String.Format("Format not support for {0}", MallName))
@@ -78,7 +78,7 @@ Public Class ucMallNUSentralFormat
                         ' neither counted nor copied into the saved table.
                         dsMaster.AcceptChanges()
                         If dsMaster.Tables("AcMallNUSentralPOSReg").Rows.Count > 0 Then
-                            DBCopyDataTableToDataTableWithColumnExists(dsMaster.Tables(0), .MallPosReg)
+                            SmartLib.DBCopyDataTableToDataTableWithColumnExists(dsMaster.Tables(0), .MallPosReg)
                         End If
 
                         Dim filedirectory As String = txtFileExportDirectory.Text

@@ -93,7 +93,7 @@ namespace Zaswiadczenia
 
                 if (Moduly.TrybDemo)
                 {
-                    wydrukodbiorcy.Watermark.Text = "WERSJA DEMONSRACYJNA";
+                    wydrukodbiorcy.Watermark.Text = "WERSJA DEMONSTRACYJNA";
                 }
 
                 if (podglad)

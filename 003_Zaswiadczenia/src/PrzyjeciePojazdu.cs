@@ -355,7 +355,7 @@ namespace Zaswiadczenia
                     ustawieniaFirmy.Nazwa, ustawieniaFirmy.PelnyAdres,ustawieniaFirmy.NIP,ustawieniaFirmy.REGON,ustawieniaFirmy.Telefon);
 
                 wydruk.NumerDokumentu.Text = this.Numer;
-                wydruk.PunktZbierania.Text = wydruk.PunktZbierania.Text.Replace("%PUNKT_ZBIERANIA%", ustawieniaFirmy.MiejsceProwadzeniaDzialanosci.Length>0?ustawieniaFirmy.MiejsceProwadzeniaDzialanosci:ustawieniaFirmy.PelnyAdresWiersz);
+                wydruk.PunktZbierania.Text = wydruk.PunktZbierania.Text.Replace("%PUNKT_ZBIERANIA%", !String.IsNullOrEmpty(ustawieniaFirmy.MiejsceProwadzeniaDzialanosci)?ustawieniaFirmy.MiejsceProwadzeniaDzialanosci:ustawieniaFirmy.PelnyAdresWiersz);
 
                 if (String.IsNullOrEmpty(ustawieniaFirmy.MiastoOddzialu))
                 {

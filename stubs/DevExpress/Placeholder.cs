@@ -1,0 +1,2 @@
+// Stand-in for DevExpress (assembly marker).
+namespace DevExpress { }

@@ -1,0 +1,52 @@
+-- Stand-in for the POS product's own database: the plainest schema of the tables that part 002's
+-- statements and the Mall API scripts read (sales documents AcCSM, their lines AcCSMD, the company
+-- profile). Run batch by batch (split on GO) against a stand-in database; later issues extend it.
+IF NOT EXISTS (SELECT * FROM sysobjects WHERE id = OBJECT_ID(N'[dbo].[AcCSM]') AND type in (N'U'))
+BEGIN
+CREATE TABLE [dbo].[AcCSM](
+	[DocumentNo] [nvarchar](30) NOT NULL PRIMARY KEY,
+	[DocumentDate] [datetime] NOT NULL,
+	[DocumentTime] [datetime] NULL,
+	[DocumentType] [nvarchar](10) NULL,
+	[Terminal] [nvarchar](20) NULL,
+	[Cashier] [nvarchar](30) NULL,
+	[SalesPerson] [nvarchar](30) NULL,
+	[CustCount] [int] NULL,
+	[Amount] [numeric](18, 4) NULL,
+	[Discount] [numeric](18, 4) NULL,
+	[Tax] [numeric](18, 4) NULL,
+	[RoundAmt] [numeric](18, 4) NULL,
+	[Cash] [numeric](18, 4) NULL,
+	[Card] [numeric](18, 4) NULL,
+	[Other] [numeric](18, 4) NULL,
+	[Change] [numeric](18, 4) NULL,
+	[IsVoid] [nvarchar](1) NULL
+) ON [PRIMARY]
+END
+GO
+IF NOT EXISTS (SELECT * FROM sysobjects WHERE id = OBJECT_ID(N'[dbo].[AcCSMD]') AND type in (N'U'))
+BEGIN
+CREATE TABLE [dbo].[AcCSMD](
+	[DocumentNo] [nvarchar](30) NOT NULL,
+	[ItemNo] [int] NOT NULL,
+	[StockID] [nvarchar](30) NULL,
+	[Barcode] [nvarchar](30) NULL,
+	[UomQty] [numeric](18, 4) NULL,
+	[Price] [numeric](18, 4) NULL,
+	[DiscountD] [numeric](18, 4) NULL,
+	[ItemTotal] [numeric](18, 4) NULL,
+	PRIMARY KEY ([DocumentNo], [ItemNo])
+) ON [PRIMARY]
+END
+GO
+IF NOT EXISTS (SELECT * FROM sysobjects WHERE id = OBJECT_ID(N'[dbo].[SysCompanyProfile]') AND type in (N'U'))
+BEGIN
+CREATE TABLE [dbo].[SysCompanyProfile](
+	[CompanyName] [nvarchar](100) NULL,
+	[RegistrationNo] [nvarchar](30) NULL,
+	[GSTRegistrationNo] [nvarchar](30) NULL,
+	[Address] [nvarchar](255) NULL,
+	[Phone] [nvarchar](30) NULL
+) ON [PRIMARY]
+END
+GO

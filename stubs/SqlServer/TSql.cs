@@ -1,0 +1,695 @@
+// Stand-in for Microsoft SQL Server's query engine: runs the T-SQL that part 002 and its Mall API
+// scripts send (batches, IF/ELSE, BEGIN/END, DECLARE/SET, stored procedures kept in the database,
+// EXEC) by translating each statement to SQLite; each database is one SQLite file in the data folder.
+using System;
+using System.Collections.Generic;
+using System.Data.SQLite;
+using System.Globalization;
+using System.IO;
+using System.Linq;
+using System.Text;
+using System.Text.RegularExpressions;
+
+namespace SqlServer
+{
+    /// <summary>An error reported to the client as SQL Server would (number, message).</summary>
+    public class SqlError : Exception
+    {
+        public int Number;
+        public SqlError(string message, int number = 50000) : base(message) { Number = number; }
+    }
+
+    /// <summary>One statement's outcome: a result set (Names not null) or a row count.</summary>
+    public class Result
+    {
+        public string[] Names, Types;
+        public List<object[]> Rows = new List<object[]>();
+        public long Count;
+    }
+
+    class Tok
+    {
+        public char K; // w word, v @variable, s string, n number, p punctuation, b [bracketed] identifier
+        public string T;
+        public int Pos;
+        public bool W(string w) => K == 'w' && string.Equals(T, w, StringComparison.OrdinalIgnoreCase);
+    }
+
+    class Stmt
+    {
+        public string Kind; // simple, block, IF, WHILE
+        public List<Tok> T;
+        public List<Stmt> Body;
+        public Stmt A, B;
+        public string Src;
+    }
+
+    class ReturnSignal : Exception { }
+
+    static class Lexer
+    {
+        static char At(string s, int i) => i < s.Length ? s[i] : '\0';
+
+        public static List<Tok> Lex(string s)
+        {
+            var r = new List<Tok>();
+            int i = 0;
+            while (i < s.Length)
+            {
+                char c = s[i];
+                int st = i;
+                if (char.IsWhiteSpace(c)) { i++; continue; }
+                if (c == '-' && At(s, i + 1) == '-') { while (i < s.Length && s[i] != '\n') i++; continue; }
+                if (c == '/' && At(s, i + 1) == '*') { int e = s.IndexOf("*/", i + 2); i = e < 0 ? s.Length : e + 2; continue; }
+                if (c == '\'' || ((c == 'N' || c == 'n') && At(s, i + 1) == '\'') || c == '[' || c == '"')
+                {
+                    char close = c == '[' ? ']' : c == '"' ? '"' : '\'';
+                    if (c == 'N' || c == 'n') i++;
+                    i++;
+                    var sb = new StringBuilder();
+                    while (i < s.Length)
+                    {
+                        if (s[i] == close) { if (At(s, i + 1) == close) { sb.Append(close); i += 2; continue; } i++; break; }
+                        sb.Append(s[i++]);
+                    }
+                    r.Add(new Tok { K = close == '\'' ? 's' : 'b', T = sb.ToString(), Pos = st });
+                    continue;
+                }
+                if (char.IsLetter(c) || c == '_' || c == '#' || c == '@')
+                {
+                    i++;
+                    while (i < s.Length && (char.IsLetterOrDigit(s[i]) || s[i] == '_' || s[i] == '#' || s[i] == '@' || s[i] == '$')) i++;
+                    r.Add(new Tok { K = c == '@' ? 'v' : 'w', T = s.Substring(st, i - st), Pos = st });
+                    continue;
+                }
+                if (char.IsDigit(c) || (c == '.' && char.IsDigit(At(s, i + 1))))
+                {
+                    var m = Regex.Match(s.Substring(i), @"^\d*\.?\d+([eE][+-]?\d+)?|^\d+\.");
+                    i += m.Length;
+                    r.Add(new Tok { K = 'n', T = m.Value, Pos = st });
+                    continue;
+                }
+                string two = i + 1 < s.Length ? s.Substring(i, 2) : "";
+                bool isTwo = two == "<=" || two == ">=" || two == "<>" || two == "!=" || two == "||" || two == "!<" || two == "!>";
+                i += isTwo ? 2 : 1;
+                r.Add(new Tok { K = 'p', T = isTwo ? two : c.ToString(), Pos = st });
+            }
+            return r;
+        }
+    }
+
+    /// <summary>Cuts a batch into statements: T-SQL needs no semicolons, so a statement ends where the next one's keyword begins.</summary>
+    class Parser
+    {
+        static readonly HashSet<string> Starts = new HashSet<string>(StringComparer.OrdinalIgnoreCase)
+        {
+            "SELECT", "INSERT", "UPDATE", "DELETE", "IF", "BEGIN", "END", "ELSE", "WHILE", "CREATE", "DROP", "ALTER", "DECLARE",
+            "SET", "EXEC", "EXECUTE", "USE", "PRINT", "RETURN", "WITH", "TRUNCATE", "COMMIT", "ROLLBACK"
+        };
+        readonly List<Tok> t;
+        readonly string src;
+        int p;
+
+        public Parser(string sql) { src = sql; t = Lexer.Lex(sql); }
+
+        bool Is(int i, string w) => i < t.Count && t[i].W(w);
+
+        public List<Stmt> All()
+        {
+            var l = new List<Stmt>();
+            while (p < t.Count) { var s = One(); if (s != null) l.Add(s); }
+            return l;
+        }
+
+        Stmt One()
+        {
+            if (t[p].K == 'p' && t[p].T == ";") { p++; return null; }
+            if (Is(p, "BEGIN") && !Is(p + 1, "TRAN") && !Is(p + 1, "TRANSACTION"))
+            {
+                p++;
+                var b = new Stmt { Kind = "block", Body = new List<Stmt>() };
+                while (p < t.Count && !Is(p, "END")) { var s = One(); if (s != null) b.Body.Add(s); }
+                p++;
+                return b;
+            }
+            if (Is(p, "IF") || Is(p, "WHILE"))
+            {
+                var s = new Stmt { Kind = t[p].T.ToUpperInvariant() };
+                p++;
+                s.T = Take(true);
+                s.A = Next();
+                if (s.Kind == "IF" && Is(p, "ELSE")) { p++; s.B = Next(); }
+                return s;
+            }
+            if ((Is(p, "CREATE") || Is(p, "ALTER")) && (Is(p + 1, "PROC") || Is(p + 1, "PROCEDURE")))
+            {
+                var s = new Stmt { Kind = "simple", T = t.GetRange(p, t.Count - p), Src = src };
+                p = t.Count;
+                return s;
+            }
+            return new Stmt { Kind = "simple", T = Take(false), Src = src };
+        }
+
+        Stmt Next()
+        {
+            Stmt s = null;
+            while (s == null && p < t.Count) s = One();
+            return s;
+        }
+
+        List<Tok> Take(bool cond)
+        {
+            int st = p, depth = 0, cases = 0;
+            string first = cond ? "" : t[p].T.ToUpperInvariant();
+            bool sawSelect = first == "SELECT", sawSet = false;
+            if (!cond) p++;
+            for (; p < t.Count; p++)
+            {
+                var k = t[p];
+                if (k.K == 'p')
+                {
+                    if (k.T == "(") depth++;
+                    else if (k.T == ")") depth--;
+                    else if (k.T == ";" && depth == 0) break;
+                    continue;
+                }
+                if (k.K != 'w' || depth > 0) continue;
+                var w = k.T.ToUpperInvariant();
+                if (w == "CASE") { cases++; continue; }
+                if (w == "END") { if (cases > 0) { cases--; continue; } break; }
+                if (w == "ELSE" && cases > 0) continue;
+                if (w == "VALUES") sawSelect = true;
+                if (!Starts.Contains(w)) continue;
+                if (cond) break;
+                var prev = t[p - 1].T.ToUpperInvariant();
+                if (w == "SELECT")
+                {
+                    if (prev == "UNION" || prev == "ALL" || prev == "EXCEPT" || prev == "INTERSECT") continue;
+                    if ((first == "INSERT" || first == "WITH" || (first == "CREATE" && Is(st + 1, "VIEW"))) && !sawSelect) { sawSelect = true; continue; }
+                }
+                else if (w == "SET" && first == "UPDATE" && !sawSet) { sawSet = true; continue; }
+                else if (w == "WITH" && p + 1 < t.Count && t[p + 1].T == "(") continue;
+                else if ((w == "DROP" || w == "SET") && first == "ALTER") continue;
+                break;
+            }
+            return t.GetRange(st, p - st);
+        }
+    }
+
+    /// <summary>One client session's database: a SQLite file, its stored procedures, and the T-SQL runner.</summary>
+    public class Engine : IDisposable
+    {
+        readonly string dir;
+        SQLiteConnection c;
+        public string Database { get; private set; }
+
+        public Engine(string dataDir, string database) { dir = dataDir; Use(database); }
+
+        public void Dispose() { c?.Dispose(); }
+
+        public void Use(string name)
+        {
+            if (string.IsNullOrEmpty(name)) name = "master";
+            name = Path.GetFileName(name);
+            var file = Directory.GetFiles(dir, "*.db").FirstOrDefault(f => string.Equals(Path.GetFileNameWithoutExtension(f), name, StringComparison.OrdinalIgnoreCase));
+            var conn = new SQLiteConnection("Data Source=" + (file ?? Path.Combine(dir, name + ".db")) + ";Default Timeout=30");
+            conn.Open();
+            foreach (var sql in new[] {
+                "CREATE TABLE IF NOT EXISTS __procs (name TEXT PRIMARY KEY COLLATE NOCASE, params TEXT, body TEXT)",
+                "CREATE TEMP TABLE __databases (name TEXT COLLATE NOCASE, database_id INTEGER)",
+                "CREATE TEMP VIEW __sysobjects AS SELECT name, name AS id, name AS object_id, t AS type, t AS xtype FROM " +
+                "(SELECT name, CASE type WHEN 'table' THEN 'U' WHEN 'view' THEN 'V' ELSE 'TR' END AS t FROM main.sqlite_master " +
+                "WHERE type IN ('table', 'view', 'trigger') AND name NOT LIKE '\\_\\_%' ESCAPE '\\' AND name NOT LIKE 'sqlite%' " +
+                "UNION ALL SELECT name, 'P' FROM main.__procs)" })
+                using (var cmd = new SQLiteCommand(sql, conn)) cmd.ExecuteNonQuery();
+            c?.Dispose();
+            c = conn;
+            Database = file != null ? Path.GetFileNameWithoutExtension(file) : name;
+        }
+
+        static Dictionary<string, object> NewVars() => new Dictionary<string, object>(StringComparer.OrdinalIgnoreCase);
+
+        /// <summary>Runs a SQL batch; parameters (e.g. of sp_executesql) come in as variables.</summary>
+        public void Run(string sql, IEnumerable<KeyValuePair<string, object>> parameters, List<Result> res)
+        {
+            var vars = NewVars();
+            if (parameters != null) foreach (var kv in parameters) vars[kv.Key.StartsWith("@") ? kv.Key : "@" + kv.Key] = kv.Value;
+            try { Exec(new Parser(sql).All(), vars, res); }
+            catch (ReturnSignal) { }
+        }
+
+        /// <summary>Runs an RPC request: sp_executesql or a stored procedure with named parameters.</summary>
+        public void Call(string proc, List<KeyValuePair<string, object>> args, List<Result> res)
+        {
+            if (string.Equals(proc, "sp_executesql", StringComparison.OrdinalIgnoreCase))
+                Run(Convert.ToString(args[0].Value), args.Skip(2), res);
+            else
+                CallProc(LastPart(proc), args.Select(a => new KeyValuePair<string, object>(string.IsNullOrEmpty(a.Key) ? null : a.Key, a.Value)).ToList(), res);
+        }
+
+        static string LastPart(string name) => name.Split('.').Last().Trim('[', ']');
+
+        void Exec(List<Stmt> list, Dictionary<string, object> vars, List<Result> res)
+        {
+            foreach (var s in list) Exec(s, vars, res);
+        }
+
+        void Exec(Stmt s, Dictionary<string, object> vars, List<Result> res)
+        {
+            if (s == null) return;
+            switch (s.Kind)
+            {
+                case "block": Exec(s.Body, vars, res); break;
+                case "IF": if (Truth(s.T, vars)) Exec(s.A, vars, res); else Exec(s.B, vars, res); break;
+                case "WHILE": while (Truth(s.T, vars)) Exec(s.A, vars, res); break;
+                default: Simple(s, vars, res); break;
+            }
+        }
+
+        static List<Tok> Words(params string[] w) => w.Select(x => new Tok { K = 'w', T = x }).ToList();
+
+        bool Truth(List<Tok> cond, Dictionary<string, object> vars)
+        {
+            var t = Words("SELECT", "CASE", "WHEN");
+            t.AddRange(cond);
+            t.AddRange(Words("THEN", "1", "ELSE", "0", "END"));
+            return Convert.ToInt64(Scalar(t, vars)) == 1;
+        }
+
+        object Scalar(List<Tok> selectTokens, Dictionary<string, object> vars)
+        {
+            var res = new List<Result>();
+            RunSql(selectTokens, vars, res);
+            return res[0].Rows.Count > 0 ? res[0].Rows[0][0] : null;
+        }
+
+        object Expr(List<Tok> expr, Dictionary<string, object> vars)
+        {
+            if (expr.Count == 1 && expr[0].K == 'v') return Var(vars, expr[0].T);
+            var t = Words("SELECT");
+            t.AddRange(expr);
+            var v = Scalar(t, vars);
+            return v is DBNull ? null : v;
+        }
+
+        static object Var(Dictionary<string, object> vars, string name)
+        {
+            if (!vars.TryGetValue(name, out var v)) throw new SqlError("Must declare the scalar variable \"" + name + "\".", 137);
+            return v;
+        }
+
+        static string ObjName(List<Tok> t, ref int i)
+        {
+            string n = t[i].T;
+            while (i + 2 < t.Count && t[i + 1].T == "." && t[i + 1].K == 'p') { i += 2; n = t[i].T; }
+            i++;
+            return n;
+        }
+
+        void Simple(Stmt s, Dictionary<string, object> vars, List<Result> res)
+        {
+            var t = s.T;
+            if (t.Count == 0) return;
+            var w0 = t[0].T.ToUpperInvariant();
+            var w1 = t.Count > 1 ? t[1].T.ToUpperInvariant() : "";
+            switch (w0)
+            {
+                case "USE": Use(t[1].T); return;
+                case "PRINT": case "COMMIT": case "ROLLBACK": return;
+                case "BEGIN": return; // BEGIN TRAN
+                case "RETURN": throw new ReturnSignal();
+                case "SET":
+                    if (t[1].K == 'v') vars[t[1].T] = Expr(t.GetRange(3, t.Count - 3), vars);
+                    return; // SET NOCOUNT ON and other options
+                case "DECLARE":
+                    foreach (var d in Translator.Split(t, 1, t.Count))
+                    {
+                        int eq = d.FindIndex(k => k.K == 'p' && k.T == "=");
+                        var type = d.Skip(1).Take((eq < 0 ? d.Count : eq) - 1).Where(k => !k.W("AS")).ToList();
+                        vars[d[0].T] = Coerce(eq < 0 ? null : Expr(d.GetRange(eq + 1, d.Count - eq - 1), vars), type);
+                    }
+                    return;
+                case "EXEC": case "EXECUTE":
+                    {
+                        int i = 1;
+                        if (t[i].K == 'v' && t.Count > i + 1 && t[i + 1].T == "=") i += 2;
+                        var name = ObjName(t, ref i);
+                        var args = new List<KeyValuePair<string, object>>();
+                        foreach (var a in Translator.Split(t, i, t.Count))
+                        {
+                            bool named = a.Count > 2 && a[0].K == 'v' && a[1].T == "=";
+                            var val = named ? a.GetRange(2, a.Count - 2) : a;
+                            if (val.Count > 0 && (val.Last().W("OUTPUT") || val.Last().W("OUT"))) val = val.Take(val.Count - 1).ToList();
+                            object v = val.Count == 1 && val[0].W("DEFAULT") ? (object)Default.Value
+                                : val.Count == 1 && val[0].K == 's' ? val[0].T : Expr(val, vars);
+                            args.Add(new KeyValuePair<string, object>(named ? a[0].T : null, v));
+                        }
+                        CallProc(name, args, res);
+                        return;
+                    }
+                case "CREATE": case "ALTER":
+                    if (w1 == "PROC" || w1 == "PROCEDURE") { SaveProc(s, w0 == "ALTER"); return; }
+                    break;
+                case "DROP":
+                    if (w1 == "PROC" || w1 == "PROCEDURE")
+                    {
+                        int i = 2;
+                        bool ifExists = t[i].W("IF");
+                        if (ifExists) i += 2;
+                        var name = ObjName(t, ref i);
+                        if (NonQuery("DELETE FROM __procs WHERE name = @n", ("@n", name)) == 0 && !ifExists)
+                            throw new SqlError("Cannot drop the procedure '" + name + "', because it does not exist or you do not have permission.", 3701);
+                        return;
+                    }
+                    break;
+            }
+            RunSql(t, vars, res);
+        }
+
+        class Default { public static readonly Default Value = new Default(); }
+
+        int NonQuery(string sql, params (string, object)[] ps)
+        {
+            using (var cmd = new SQLiteCommand(sql, c))
+            {
+                foreach (var p in ps) cmd.Parameters.AddWithValue(p.Item1, p.Item2);
+                return cmd.ExecuteNonQuery();
+            }
+        }
+
+        void SaveProc(Stmt s, bool alter)
+        {
+            var t = s.T;
+            int i = 2;
+            var name = ObjName(t, ref i);
+            int asAt = i;
+            for (int depth = 0; asAt < t.Count && !(depth == 0 && t[asAt].W("AS")); asAt++)
+                if (t[asAt].K == 'p') depth += t[asAt].T == "(" ? 1 : t[asAt].T == ")" ? -1 : 0;
+            if (asAt >= t.Count) throw new SqlError("Incorrect syntax near '" + name + "'.", 102);
+            string pars = i < asAt ? s.Src.Substring(t[i].Pos, t[asAt].Pos - t[i].Pos).Trim() : "";
+            if (pars.StartsWith("(") && pars.EndsWith(")")) pars = pars.Substring(1, pars.Length - 2);
+            string body = asAt + 1 < t.Count ? s.Src.Substring(t[asAt + 1].Pos) : "";
+            bool exists = Convert.ToInt64(new SQLiteCommand("SELECT count(*) FROM __procs WHERE name = @n", c) { Parameters = { new SQLiteParameter("@n", name) } }.ExecuteScalar()) > 0;
+            if (exists && !alter) throw new SqlError("There is already an object named '" + name + "' in the database.", 2714);
+            NonQuery("INSERT OR REPLACE INTO __procs (name, params, body) VALUES (@n, @p, @b)", ("@n", name), ("@p", pars), ("@b", body));
+        }
+
+        void CallProc(string name, List<KeyValuePair<string, object>> args, List<Result> res)
+        {
+            string pars = null, body = null;
+            using (var cmd = new SQLiteCommand("SELECT params, body FROM __procs WHERE name = @n", c))
+            {
+                cmd.Parameters.AddWithValue("@n", name);
+                using (var r = cmd.ExecuteReader())
+                    if (r.Read()) { pars = r.GetString(0); body = r.GetString(1); }
+            }
+            if (body == null) throw new SqlError("Could not find stored procedure '" + name + "'.", 2812);
+            var vars = NewVars();
+            var decl = Lexer.Lex(pars);
+            var defs = Translator.Split(decl, 0, decl.Count);
+            int pos = 0;
+            foreach (var d in defs)
+            {
+                int eq = d.FindIndex(k => k.K == 'p' && k.T == "=");
+                var type = d.Skip(1).Take((eq < 0 ? d.Count : eq) - 1).Where(k => !k.W("AS") && !k.W("OUTPUT") && !k.W("OUT") && !k.W("READONLY")).ToList();
+                var named = args.Where(a => a.Key != null && string.Equals(a.Key, d[0].T, StringComparison.OrdinalIgnoreCase)).ToList();
+                object v;
+                if (named.Count > 0) v = named[0].Value;
+                else if (pos < args.Count && args[pos].Key == null) v = args[pos++].Value;
+                else v = Default.Value;
+                if (v is Default)
+                {
+                    if (eq < 0) throw new SqlError("Procedure or function '" + name + "' expects parameter '" + d[0].T + "', which was not supplied.", 201);
+                    var dv = d.GetRange(eq + 1, d.Count - eq - 1).Where(k => !k.W("OUTPUT") && !k.W("OUT") && !k.W("READONLY")).ToList();
+                    v = dv.Count == 1 && dv[0].K == 's' ? dv[0].T : Expr(dv, vars);
+                }
+                vars[d[0].T] = Coerce(v, type);
+            }
+            try { Exec(new Parser(body).All(), vars, res); }
+            catch (ReturnSignal) { }
+        }
+
+        /// <summary>Converts a value to a declared T-SQL type (dates as DateTime, numbers as long/double).</summary>
+        static object Coerce(object v, List<Tok> type)
+        {
+            if (v == null || v is DBNull || type.Count == 0) return v is DBNull ? null : v;
+            var n = type[0].T.ToLowerInvariant();
+            var inv = CultureInfo.InvariantCulture;
+            if (n.Contains("date") || n.Contains("time"))
+            {
+                var d = v is DateTime dt ? dt : DateTime.Parse(Convert.ToString(v, inv), inv);
+                return n == "date" ? d.Date : d;
+            }
+            if (n.Contains("int") || n == "bit") return Convert.ToInt64(v, inv);
+            if (n == "decimal" || n == "numeric" || n == "float" || n == "real" || n.Contains("money")) return Convert.ToDouble(v, inv);
+            if (n.Contains("char") || n.Contains("text")) return v is DateTime dt2 ? Canon(dt2) : Convert.ToString(v, inv);
+            return v;
+        }
+
+        static string Canon(DateTime d) => d.ToString(d.Millisecond == 0 ? "yyyy-MM-dd HH:mm:ss" : "yyyy-MM-dd HH:mm:ss.fff", CultureInfo.InvariantCulture);
+
+        static object Bindable(object v)
+        {
+            switch (v)
+            {
+                case null: return DBNull.Value;
+                case DateTime d: return Canon(d);
+                case decimal m: return (double)m;
+                case bool b: return b ? 1L : 0L;
+                default: return v;
+            }
+        }
+
+        void RunSql(List<Tok> t, Dictionary<string, object> vars, List<Result> res)
+        {
+            var used = new HashSet<string>(StringComparer.OrdinalIgnoreCase);
+            var sql = Translator.Translate(t, used, out bool databases);
+            if (databases) FillDatabases();
+            using (var cmd = new SQLiteCommand(sql, c))
+            {
+                foreach (var v in used) cmd.Parameters.AddWithValue(v, Bindable(Var(vars, v)));
+                SQLiteDataReader r;
+                try { r = cmd.ExecuteReader(); }
+                catch (SQLiteException e) { throw new SqlError(string.Join(": ", e.Message.Split(new[] { '\r', '\n' }, StringSplitOptions.RemoveEmptyEntries)) + " [" + sql.Trim() + "]"); }
+                using (r)
+                {
+                    var result = new Result();
+                    if (r.FieldCount > 0)
+                    {
+                        result.Names = Enumerable.Range(0, r.FieldCount).Select(r.GetName).ToArray();
+                        result.Types = Enumerable.Range(0, r.FieldCount).Select(i => r.GetDataTypeName(i) ?? "").ToArray();
+                        while (r.Read())
+                        {
+                            var row = new object[r.FieldCount];
+                            for (int i = 0; i < row.Length; i++)
+                            {
+                                try { row[i] = r.GetValue(i); }
+                                catch (Exception) { row[i] = Convert.ToString(r.GetValue(i)); }
+                                if (row[i] is DBNull) row[i] = null;
+                            }
+                            result.Rows.Add(row);
+                        }
+                        result.Count = result.Rows.Count;
+                    }
+                    else result.Count = t[0].W("INSERT") || t[0].W("UPDATE") || t[0].W("DELETE") ? Math.Max(0, r.RecordsAffected) : -1;
+                    res.Add(result);
+                }
+            }
+        }
+
+        void FillDatabases()
+        {
+            NonQuery("DELETE FROM temp.__databases");
+            var names = Directory.GetFiles(dir, "*.db").Select(Path.GetFileNameWithoutExtension)
+                .Where(n => !n.Equals("master", StringComparison.OrdinalIgnoreCase)).OrderBy(n => n, StringComparer.OrdinalIgnoreCase);
+            int id = 1;
+            foreach (var n in new[] { "master" }.Concat(names))
+                NonQuery("INSERT INTO temp.__databases (name, database_id) VALUES (@n, @i)", ("@n", n), ("@i", id++));
+        }
+    }
+
+    /// <summary>Turns one T-SQL statement into SQLite: names, literals, TOP, IsNull, GETDATE, CAST/CONVERT, DATEADD/DATEDIFF, catalog views.</summary>
+    static class Translator
+    {
+        static readonly HashSet<string> Reserved = new HashSet<string>(StringComparer.OrdinalIgnoreCase)
+        { "ORDER", "GROUP", "KEY", "INDEX", "TABLE", "SELECT", "FROM", "WHERE", "DEFAULT", "CHECK", "PRIMARY", "REFERENCES", "VALUES", "TRANSACTION", "TO", "AS", "ON", "BY", "IN", "IS", "NOT", "NULL", "AND", "OR", "SET", "ALL", "CASE", "WHEN", "THEN", "ELSE", "END", "LIMIT", "JOIN", "UNION", "GROUP", "COLUMN" };
+        static readonly string[] CharTypes = { "NVARCHAR", "VARCHAR", "CHAR", "NCHAR", "NTEXT", "TEXT" };
+
+        static string Ident(string n) => Regex.IsMatch(n, @"^[A-Za-z_][A-Za-z0-9_]*$") && !Reserved.Contains(n) ? n : "\"" + n.Replace("\"", "\"\"") + "\"";
+
+        static string Lit(string s) => "'" + s.Replace("'", "''") + "'";
+
+        static int Close(List<Tok> t, int open)
+        {
+            int depth = 0;
+            for (int i = open; i < t.Count; i++)
+            {
+                if (t[i].K != 'p') continue;
+                if (t[i].T == "(") depth++;
+                else if (t[i].T == ")" && --depth == 0) return i;
+            }
+            throw new SqlError("Incorrect syntax: missing ')'.", 102);
+        }
+
+        /// <summary>The comma-separated parts of t[from..to), commas inside parentheses left alone.</summary>
+        internal static List<List<Tok>> Split(List<Tok> t, int from, int to)
+        {
+            var parts = new List<List<Tok>>();
+            var cur = new List<Tok>();
+            int depth = 0;
+            for (int i = from; i < to; i++)
+            {
+                var k = t[i];
+                if (k.K == 'p' && k.T == "(") depth++;
+                if (k.K == 'p' && k.T == ")") depth--;
+                if (depth == 0 && k.K == 'p' && k.T == ",") { parts.Add(cur); cur = new List<Tok>(); continue; }
+                cur.Add(k);
+            }
+            if (cur.Count > 0) parts.Add(cur);
+            return parts;
+        }
+
+        static bool P(List<Tok> t, int i, string p) => i < t.Count && t[i].K == 'p' && t[i].T == p;
+
+        public static string Translate(List<Tok> t, HashSet<string> used, out bool databases)
+        {
+            databases = false;
+            var sb = new StringBuilder();
+            var limits = new Stack<(int depth, string n)>();
+            int depth = 0;
+            bool create = t.Count > 1 && t[0].W("CREATE") && t[1].W("TABLE");
+            for (int i = 0; i < t.Count; i++)
+            {
+                var k = t[i];
+                switch (k.K)
+                {
+                    case 'p':
+                        if (k.T == "(" && i + 2 < t.Count && t[i + 1].W("MAX") && P(t, i + 2, ")")) { i += 2; continue; }
+                        if (k.T == "(") depth++;
+                        else if (k.T == ")")
+                        {
+                            while (limits.Count > 0 && limits.Peek().depth == depth) sb.Append(" LIMIT ").Append(limits.Pop().n);
+                            depth--;
+                        }
+                        sb.Append(' ').Append(k.T);
+                        continue;
+                    case 's': sb.Append(' ').Append(Lit(k.T)); continue;
+                    case 'n': sb.Append(' ').Append(k.T); continue;
+                    case 'v': used.Add(k.T); sb.Append(' ').Append(k.T); continue;
+                }
+                var w = k.T.ToUpperInvariant();
+                if (w == "DBO" && P(t, i + 1, ".")) { i++; continue; }
+                if (create && CharTypes.Contains(w) && i > 0 && (t[i - 1].K == 'w' || t[i - 1].K == 'b'))
+                {
+                    sb.Append(' ').Append(w);
+                    if (P(t, i + 1, "(")) { int j = Close(t, i + 1); if (!t[i + 2].W("MAX")) sb.Append('(').Append(t[i + 2].T).Append(')'); i = j; }
+                    sb.Append(" COLLATE NOCASE");
+                    continue;
+                }
+                if (k.K == 'b') { sb.Append(' ').Append(Ident(k.T)); continue; }
+                if (w == "SYS" && P(t, i + 1, ".") && i + 2 < t.Count)
+                {
+                    databases |= t[i + 2].W("databases");
+                    sb.Append(t[i + 2].W("databases") ? " temp.__databases" : " temp.__sysobjects");
+                    i += 2;
+                    continue;
+                }
+                bool call = P(t, i + 1, "(");
+                switch (w)
+                {
+                    case "SYSOBJECTS": sb.Append(" temp.__sysobjects"); continue;
+                    case "ISNULL": sb.Append(" ifnull"); continue;
+                    case "LEN": sb.Append(" length"); continue;
+                    case "CLUSTERED": case "NONCLUSTERED": continue;
+                    case "DELETE":
+                        sb.Append(" DELETE");
+                        if (!(i + 1 < t.Count && t[i + 1].W("FROM"))) sb.Append(" FROM");
+                        continue;
+                    case "TOP":
+                        if (P(t, i + 1, "(")) { limits.Push((depth, t[i + 2].T)); i += 3; }
+                        else { limits.Push((depth, t[i + 1].T)); i += 1; }
+                        continue;
+                    case "ON":
+                        if (create && depth == 0 && i + 1 < t.Count && string.Equals(t[i + 1].T, "PRIMARY", StringComparison.OrdinalIgnoreCase)) { i++; continue; }
+                        break;
+                    case "TEXTIMAGE_ON": i++; continue;
+                    case "WITH": case "OPTION":
+                        if (call) { i = Close(t, i + 1); continue; }
+                        break;
+                    case "GETDATE": case "SYSDATETIME":
+                        if (call) { i = Close(t, i + 1); sb.Append(" datetime('now', 'localtime')"); continue; }
+                        break;
+                    case "OBJECT_ID":
+                        if (call)
+                        {
+                            int j = Close(t, i + 1);
+                            var name = t[i + 2].T.Split('.').Last().Trim('[', ']');
+                            sb.Append(" (SELECT id FROM temp.__sysobjects WHERE name = ").Append(Lit(name)).Append(" COLLATE NOCASE)");
+                            i = j;
+                            continue;
+                        }
+                        break;
+                    case "CAST": case "CONVERT": case "DATEADD": case "DATEDIFF":
+                        if (call)
+                        {
+                            int j = Close(t, i + 1);
+                            sb.Append(' ').Append(Function(w, t, i + 2, j, used, ref databases));
+                            i = j;
+                            continue;
+                        }
+                        break;
+                }
+                sb.Append(' ').Append(k.T);
+            }
+            while (limits.Count > 0) sb.Append(" LIMIT ").Append(limits.Pop().n);
+            return sb.ToString();
+        }
+
+        static string Function(string f, List<Tok> t, int from, int to, HashSet<string> used, ref bool databases)
+        {
+            var args = Split(t, from, to);
+            bool db = false;
+            string Tr(List<Tok> x) { var s = Translate(x, used, out bool d); db |= d; return s; }
+            string result;
+            if (f == "CAST")
+            {
+                var a = args[0];
+                int asAt = a.FindLastIndex(k => k.W("AS"));
+                result = Conv(a.Skip(asAt + 1).ToList(), Tr(a.Take(asAt).ToList()), null);
+            }
+            else if (f == "CONVERT") result = Conv(args[0], Tr(args[1]), args.Count > 2 ? args[2][0].T : null);
+            else
+            {
+                var part = args[0][0].T.ToLowerInvariant();
+                if (f == "DATEDIFF")
+                    result = "CAST(julianday(date(" + Tr(args[2]) + ")) - julianday(date(" + Tr(args[1]) + ")) AS INTEGER)";
+                else
+                {
+                    var unit = part.StartsWith("d") ? "days" : part.StartsWith("m") && part != "mi" && part != "minute" ? "months" : part.StartsWith("y") ? "years"
+                        : part.StartsWith("h") ? "hours" : part == "mi" || part == "n" || part == "minute" ? "minutes" : "seconds";
+                    result = "datetime(" + Tr(args[2]) + ", (" + Tr(args[1]) + ") || ' " + unit + "')";
+                }
+            }
+            databases |= db;
+            return result;
+        }
+
+        static string Conv(List<Tok> type, string e, string style)
+        {
+            var n = type[0].T.ToLowerInvariant();
+            string scale = type.Count >= 5 && type[1].T == "(" ? type[4].T : null;
+            switch (n)
+            {
+                case "date": return "datetime(date(" + e + "))";
+                case "datetime": case "datetime2": case "smalldatetime": return "datetime(" + e + ")";
+                case "int": case "bigint": case "smallint": case "tinyint": case "bit": return "CAST(" + e + " AS INTEGER)";
+                case "decimal": case "numeric": case "money":
+                    return scale != null ? "round(CAST(" + e + " AS REAL), " + scale + ")" : "CAST(" + e + " AS REAL)";
+                case "float": case "real": return "CAST(" + e + " AS REAL)";
+            }
+            var fmt = style == "112" ? "%Y%m%d" : style == "103" ? "%d/%m/%Y" : style == "120" || style == "20" ? "%Y-%m-%d %H:%M:%S"
+                : style == "23" ? "%Y-%m-%d" : style == "108" ? "%H:%M:%S" : style == "121" ? "%Y-%m-%d %H:%M:%f" : null;
+            return fmt != null ? "strftime('" + fmt + "', " + e + ")" : "CAST(" + e + " AS TEXT)";
+        }
+    }
+}

@@ -1,0 +1,163 @@
+// Jobs carried by 003's windows (issue 4), driven through the windows' own handlers on windows
+// that are created but never shown modally.
+using System;
+using System.IO;
+using System.Net;
+using System.Net.Sockets;
+using System.Reflection;
+using DevExpress.Xpo;
+using DevExpress.Xpo.DB;
+using Xunit;
+using Zaswiadczenia;
+using Ustawienia = Zaswiadczenia.Properties.Settings;
+
+namespace Zaswiadczenia.Tests
+{
+    [Collection("XPO")]
+    public class OknaTests
+    {
+        readonly string plik = Path.Combine(Path.GetTempPath(), "okna-" + Guid.NewGuid().ToString("N") + ".ddb");
+
+        public OknaTests()
+        {
+            OtworzBaze();
+        }
+
+        void OtworzBaze()
+        {
+            XpoDefault.DataLayer = XpoDefault.GetDataLayer(SQLiteConnectionProvider.GetConnectionString(plik), AutoCreateOption.DatabaseAndSchema);
+        }
+
+        static T Pole<T>(object okno, string nazwa)
+        {
+            return (T)okno.GetType().GetField(nazwa, BindingFlags.Instance | BindingFlags.NonPublic).GetValue(okno);
+        }
+
+        static void Wywolaj(object okno, string metoda)
+        {
+            okno.GetType().GetMethod(metoda, BindingFlags.Instance | BindingFlags.NonPublic).Invoke(okno, new object[] { null, EventArgs.Empty });
+        }
+
+        [Fact]
+        public void NotatkaDodanaJestDoWyboruNaLiscie()
+        {
+            using (var edytor = new DomyslnaNotatka_Okno())
+            {
+                Pole<DevExpress.XtraEditors.MemoEdit>(edytor, "Tresc").Text = "Pojazd bez akumulatora";
+                Wywolaj(edytor, "PrzyciskOK_Click");
+            }
+            using (var lista = new DomyslnaNotatka_Lista())
+            {
+                Pole<DevExpress.XtraGrid.Views.Grid.GridView>(lista, "WidokListy").FocusedRowHandle = 0;
+                Assert.Equal("Pojazd bez akumulatora", lista.Notatka.Tresc);
+            }
+        }
+
+        [Fact]
+        public void PojazdZZaswiadczeniaJestDoWyboruWKatalogu()
+        {
+            using (var okno = new PrzyjeciePojazdu_Okno())
+            {
+                Wywolaj(okno, "PrzyjeciePojazdu_Okno_Shown");
+                Pole<DevExpress.XtraEditors.TextEdit>(okno, "pojazd_marka").Text = "Fiat";
+                Pole<DevExpress.XtraEditors.TextEdit>(okno, "pojazd_model").Text = "Panda";
+                Pole<DevExpress.XtraEditors.TextEdit>(okno, "pojazd_typ").Text = "169";
+                Pole<DevExpress.XtraEditors.TextEdit>(okno, "pojazd_kategoria").Text = "M1";
+                Pole<DevExpress.XtraEditors.CalcEdit>(okno, "pojazd_masa_wlasna").Value = 860m;
+                Wywolaj(okno, "PrzyciskOK_Click");
+            }
+            using (var katalog = new KatalogPojazdow())
+            {
+                Pole<DevExpress.XtraGrid.Views.Grid.GridView>(katalog, "WidokListy").FocusedRowHandle = 0;
+                DefinicjaPojazdu pojazd = katalog.WybranyPojazd;
+                Assert.Equal(new object[] { "Fiat", "Panda", "169", "M1", 860m },
+                    new object[] { pojazd.Marka, pojazd.Model, pojazd.Typ, pojazd.Kategoria, pojazd.MasaWlasna });
+            }
+        }
+
+        [Fact]
+        public void WybranaDrukarkaIKluczSaZapisaneWUstawieniach()
+        {
+            string drukarka = Ustawienia.Default.NazwaDrukarki, klucz = Ustawienia.Default.Licencja_AktywnyKlucz;
+            try
+            {
+                using (var okno = new OknoUstawieniaWyborDrukarki())
+                {
+                    Pole<DevExpress.XtraEditors.ComboBoxEdit>(okno, "drukarka").Text = "Drukarka biurowa";
+                    Wywolaj(okno, "PrzyciskOK_Click");
+                }
+                using (var okno = new OknoWyborKlucza())
+                {
+                    Pole<DevExpress.XtraEditors.TextEdit>(okno, "sciezka").Text = "/tmp/klucz.dkf";
+                    Wywolaj(okno, "PrzyciskOK_Click");
+                }
+                Ustawienia.Default.Reload();
+                Assert.Equal("Drukarka biurowa", Ustawienia.Default.NazwaDrukarki);
+                Assert.Equal("/tmp/klucz.dkf", Ustawienia.Default.Licencja_AktywnyKlucz);
+            }
+            finally
+            {
+                Ustawienia.Default.NazwaDrukarki = drukarka;
+                Ustawienia.Default.Licencja_AktywnyKlucz = klucz;
+                Ustawienia.Default.Save();
+            }
+        }
+
+        [Fact]
+        public void PieczatkaFirmyJestZapisanaIOdczytana()
+        {
+            using (var okno = new DaneStacji_Okno())
+            {
+                Wywolaj(okno, "DaneStacji_Okno_Shown");
+                Pole<DevExpress.XtraEditors.TextEdit>(okno, "nazwa").Text = "Auto-Złom Sp. z o.o.";
+                Pole<DevExpress.XtraEditors.TextEdit>(okno, "nip").Text = "1234563218";
+                Pole<DevExpress.XtraEditors.ComboBoxEdit>(okno, "rodzaj_dzialalnosci").SelectedIndex = 1;
+                Pole<DevExpress.XtraEditors.TextEdit>(okno, "seria_kompletnych").Text = "%NUMER%/%ROK%/S";
+                Wywolaj(okno, "PrzyciskOK_Click");
+            }
+            OtworzBaze();
+            UstawieniaPieczatki pieczatka = UstawieniaPieczatki.PobierzDane();
+            Assert.Equal("Auto-Złom Sp. z o.o.", pieczatka.Nazwa);
+            Assert.Equal("1234563218", pieczatka.NIP);
+            Assert.NotEqual((int)TypDzialalnosciStacji.StacjaDemontazu, pieczatka.RodzajDzialalnosci);
+            Assert.Equal("%NUMER%/%ROK%/S", KonfiguracjaUstawien.PobierzDane().Stacja_SeriaNumeracjiKompletnych);
+        }
+    
+        [Fact]
+        public void PytanieIZgloszenieBleduDocierajaDoSerwisuZgloszen()
+        {
+            var wolny = new TcpListener(IPAddress.Loopback, 0);
+            wolny.Start();
+            int port = ((IPEndPoint)wolny.LocalEndpoint).Port;
+            wolny.Stop();
+            string plikZgloszen = Path.Combine(Path.GetTempPath(), "zgloszenia-" + Guid.NewGuid().ToString("N") + ".txt");
+            var serwis = new ZgloszenieService.SerwisZgloszen(port, plikZgloszen);
+            serwis.Start();
+            object adres = Ustawienia.Default["Zaswiadczenia_pl_allemex_zgloszenie_WyslijZgloszenie"];
+            Ustawienia.Default["Zaswiadczenia_pl_allemex_zgloszenie_WyslijZgloszenie"] = "http://127.0.0.1:" + port + "/WyslijZgloszenie.asmx";
+            try
+            {
+                using (var okno = new Allemex.Dodatki.OknoBledu { Info = true })
+                {
+                    Pole<DevExpress.XtraEditors.TextEdit>(okno, "email").Text = "jan@example.com";
+                    Pole<DevExpress.XtraEditors.MemoEdit>(okno, "komentarz").Text = "Jak dodać logo?";
+                    okno.GetType().GetMethod("Wyslij", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(okno, null);
+                }
+                using (var okno = new Allemex.Dodatki.OknoBledu { Blad = "Błąd zapisu", Klasa = "Klasa: Test", OpisBledu = "at Test()" })
+                {
+                    Pole<DevExpress.XtraEditors.MemoEdit>(okno, "komentarz").Text = "Po kliknięciu Zapisz";
+                    okno.GetType().GetMethod("Wyslij", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(okno, null);
+                }
+                string zapis = File.ReadAllText(plikZgloszen);
+                foreach (string pole in new[] { "EmailKlienta: jan@example.com", "KomentarzKlienta: Jak dodać logo?",
+                    "Blad: Błąd zapisu", "Klasa: Klasa: Test", "OpisBledu: at Test()", "KomentarzKlienta: Po kliknięciu Zapisz" })
+                    Assert.Contains(pole, zapis);
+            }
+            finally
+            {
+                Ustawienia.Default["Zaswiadczenia_pl_allemex_zgloszenie_WyslijZgloszenie"] = adres;
+                serwis.Stop();
+            }
+        }
+    }
+}
