@@ -21,14 +21,36 @@ Public Class MallPellaNo
     Private FAuthenticationKey As String
 
     ''' <summary>
+    ''' The service's address, ending in a slash: the appSettings key PellaNoServiceUrl of the
+    ''' program's i-Mall.exe.config, read at each call, else the mall's own address.
+    ''' </summary>
+    Public Shared ReadOnly Property ServiceUrl As String
+        Get
+            Dim setting As System.Configuration.KeyValueConfigurationElement = System.Configuration.ConfigurationManager.OpenExeConfiguration(GetType(MallPellaNo).Assembly.Location).AppSettings.Settings("PellaNoServiceUrl")
+            Return If(setting Is Nothing, "http://tms.1utama.com.my/POS/POSService.svc/", setting.Value)
+        End Get
+    End Property
+    ''' <summary>
     ''' Used as is, with no trailing slash.
     ''' </summary>
-    Public Const SendReceiptUrl As String = "http://tms.1utama.com.my/POS/POSService.svc/SendReceipts"
+    Public Shared ReadOnly Property SendReceiptUrl As String
+        Get
+            Return ServiceUrl & "SendReceipts"
+        End Get
+    End Property
     ''' <summary>
     ''' This address and the next one end in a slash, so callers append a further path segment.
     ''' </summary>
-    Public Const GetReceiptUrl As String = "http://tms.1utama.com.my/POS/POSService.svc/GetReceipts/"
-    Public Const DeleteTestDataUrl As String = "http://tms.1utama.com.my/POS/POSService.svc/ClearTestData/"
+    Public Shared ReadOnly Property GetReceiptUrl As String
+        Get
+            Return ServiceUrl & "GetReceipts/"
+        End Get
+    End Property
+    Public Shared ReadOnly Property DeleteTestDataUrl As String
+        Get
+            Return ServiceUrl & "ClearTestData/"
+        End Get
+    End Property
     Public Const UserAgent As String = ".NET Framework Test Client"
 
     Public Property POSDatabaseInstance() As String

@@ -916,6 +916,7 @@ Public Class SmartClientEmbeddedDB
                 .MallFtpPortNo = MyDS.Tables("AcMallWestCoastPlaza").Rows(0)("MallFtpPortNo").ToString
                 .MallFtpUserName = MyDS.Tables("AcMallWestCoastPlaza").Rows(0)("MallFtpUserName").ToString
                 .MallFtpPassword = MyDS.Tables("AcMallWestCoastPlaza").Rows(0)("MallFtpPassword").ToString
+                .AutoRunningNo = MyDS.Tables("AcMallWestCoastPlaza").Rows(0)("AutoRunningNo").ToString
             End With
 
             With Me.MyMallNUSentral

@@ -143,12 +143,12 @@ Public Class SubmitSalesPellaNoM2RESTful
 
                 Dim byteArray As Byte() = encoding.GetBytes(postData)
 
-                Dim myHttpWebRequest As System.Net.HttpWebRequest = CType(System.Net.WebRequest.Create("http://tms.1utama.com.my/POS/POSService.svc/SendReceipts"), System.Net.HttpWebRequest)
+                Dim myHttpWebRequest As System.Net.HttpWebRequest = CType(System.Net.WebRequest.Create(MallPellaNo.SendReceiptUrl), System.Net.HttpWebRequest)
                 ' set up the web request for a PUT
                 myHttpWebRequest.Method = "PUT"
                 myHttpWebRequest.ContentType = "text/json"
                 myHttpWebRequest.Accept = "text/json"
-                myHttpWebRequest.Referer = "http://tms.1utama.com.my/POS/POSService.svc/SendReceipts"
+                myHttpWebRequest.Referer = MallPellaNo.SendReceiptUrl
                 myHttpWebRequest.UserAgent = ".NET Framework Test Client"
                 myHttpWebRequest.PreAuthenticate = True
                 myHttpWebRequest.AuthenticationLevel = System.Net.Security.AuthenticationLevel.MutualAuthRequested
@@ -174,7 +174,7 @@ Public Class SubmitSalesPellaNoM2RESTful
                 Dim GETresp As System.Net.HttpWebResponse
                 Dim GETstrm As System.IO.Stream
                 Dim strdat As String
-                Dim strUrl As String = "http://tms.1utama.com.my/POS/POSService.svc/GetReceipts/" & dtDocumentDate.ToString("yyyyMMdd") & "/" & dtDocumentDate.ToString("yyyyMMdd")
+                Dim strUrl As String = MallPellaNo.GetReceiptUrl & dtDocumentDate.ToString("yyyyMMdd") & "/" & dtDocumentDate.ToString("yyyyMMdd")
                 GETreq = System.Net.WebRequest.Create(strUrl)
                 GETreq.Proxy = Nothing
                 GETreq.UserAgent = ".NET Framework Test Client"

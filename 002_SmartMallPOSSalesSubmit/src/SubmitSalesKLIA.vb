@@ -2,10 +2,10 @@ Imports System.Text
 Imports System.Text.RegularExpressions
 
 ''' <summary>
-''' KLIA2: the day's sales of the POS database and of every reachable registered POS terminal go
-''' into one CSV file {TenantID}_{yyyyMMdd}.csv in the export folder, which is then sent by FTP when
-''' the mall's settings ask for it. KLIA keeps no running number. Each result row is logged in
-''' dbo.AcMallProcessLog of the POS database.
+''' KLIA2: the day's sales of the POS database and, for a POS product other than Smart POS, of every
+''' reachable registered POS terminal go into one CSV file {TenantID}_{yyyyMMdd}.csv in the export
+''' folder, which is then sent by FTP when the mall's settings ask for it. KLIA keeps no running
+''' number. Each result row is logged in dbo.AcMallProcessLog of the POS database.
 ''' </summary>
 Public Class SubmitSalesKLIA
     Inherits SubmitSalesBased
@@ -18,7 +18,10 @@ Public Class SubmitSalesKLIA
         sCmd.SetParameter("DocumentDate", dtDocumentDate)
         Dim dtbSales As DataTable = sCmd.ExecuteDataTable
 
+        ' Smart POS terminals get no procedure of their own (execSubmitSales installs it only for
+        ' the other products), so only the other products' terminals are asked.
         For Each drMall As DataRow In SmartClientEmbeddedDB.Instance.MyMallKLIA.MallPosReg.Rows
+            If SmartClientEmbeddedDB.Instance.POSProduct = "Smart POS" Then Exit For
             SmartMallSQLClient.ReInitInstance(drMall("POSDatabaseConnectionString").ToString)
             If SmartLib.GetPOSTerminalConnectionStatus(drMall("POSDatabaseConnectionString")) = True Then
                 Dim sCmdPOS As New SmartMallSQLClientCommand("Exec dbo.pfMallPOSSalesIntegration @EID#s, @DocumentDate#d")

@@ -35,12 +35,12 @@ Public Class SubmitSalestheStarling
 
         dt = cmd.ExecuteDataTable()
 
-        For Each row As DataRow In SmartClientEmbeddedDB.Instance().MyMallNUSentral.MallPosReg.Rows
+        For Each row As DataRow In SmartClientEmbeddedDB.Instance().MyMalltheStarling.MallPosReg.Rows
             SmartMallSQLClient.ReInitInstance(row("POSDatabaseConnectionString").ToString)
             If SmartLib.GetPOSTerminalConnectionStatus(row("POSDatabaseConnectionString")) Then
                 ' Terminals always use the plain procedure, whatever POSProduct is.
                 Dim cmdMall As New SmartMallSQLClientCommand("Exec dbo.pfMallPOSSalesIntegration @EID#s, @DocumentDate#d")
-                cmdMall.SetParameter("EID", SmartClientEmbeddedDB.Instance.MyMallNUSentral.TenantID)
+                cmdMall.SetParameter("EID", SmartClientEmbeddedDB.Instance.MyMalltheStarling.TenantID)
                 cmdMall.SetParameter("DocumentDate", dtDocumentDate)
                 dtSales = cmdMall.ExecuteDataTable()
 
@@ -73,10 +73,10 @@ Public Class SubmitSalestheStarling
         Dim rpt As New StiReport
         Dim ds As New DataSet
         Dim dtb As DataTable
-        ' There are three report layouts. TouchPos and TouchF&B render an end-of-day report per
+        ' There are three report layouts. TouchPOS and TouchF&B render an end-of-day report per
         ' terminal code. The Touch N POS family renders a date-range summary. Every other product
         ' merges the Z-report into a single row.
-        If SmartClientEmbeddedDB.Instance().POSProduct = "TouchPos" Or SmartClientEmbeddedDB.Instance().POSProduct = "TouchF&B" Then
+        If SmartClientEmbeddedDB.Instance().POSProduct = "TouchPOS" Or SmartClientEmbeddedDB.Instance().POSProduct = "TouchF&B" Then
             Dim strPath As String = System.IO.Path.GetDirectoryName(Application.ExecutablePath) + "\Mall API\Script\theStarling\TouchPOS\EndOfDay.mrt"
 
             'get terminal
@@ -386,6 +386,11 @@ Public Class SubmitSalestheStarling
                 .AppendLine("UPDATE AcMallProcessLog SET LastProcessDate = @LastProcessDate#d, LastProcessTime = @LastProcessTime#t WHERE DocumentDate = @DocumentDate#d ")
                 .AppendLine("END")
             End With
+            Dim cmdLog As New SmartSQLClientCommand(tranMall.ToString)
+            cmdLog.SetParameter("DocumentDate", dtDocumentDate)
+            cmdLog.SetParameter("LastProcessDate", Now.Date)
+            cmdLog.SetParameter("LastProcessTime", Now)
+            cmdLog.ExecuteNonQueryCommand(eMalls)
         Catch ex As Exception
             eMalls.Add("Unable to export sales." + vbCrLf + ex.Message)
         End Try

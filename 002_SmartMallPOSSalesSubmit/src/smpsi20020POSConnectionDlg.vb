@@ -83,10 +83,10 @@ Public Class smpsi20020POSConnectionDlg
             ' For example, ".\smart" and "TouchPOS" give "Data Source=.\smart;Initial
             ' Catalog=TouchPOS;Integrated Security=True;...". User name and password are left out
             ' in this mode.
-            strConString = String.Format("Data Source={0};Initial Catalog={1};Integrated Security=True;Asynchronous Processing = True", Me.DatabaseInstanceName, Me.DatabaseName)
+            strConString = String.Format("Data Source={0};Initial Catalog={1};Integrated Security=True", Me.DatabaseInstanceName, Me.DatabaseName)
         Else
             ' Values are inserted as typed, with no quoting.
-            strConString = String.Format("Data Source={0};Initial Catalog={1};Persist Security Info=True;User ID={2};Password={3};Asynchronous Processing = True", Me.DatabaseInstanceName, Me.DatabaseName, Me.UserName, Me.Password)
+            strConString = String.Format("Data Source={0};Initial Catalog={1};Persist Security Info=True;User ID={2};Password={3}", Me.DatabaseInstanceName, Me.DatabaseName, Me.UserName, Me.Password)
         End If
 
         Return strConString

@@ -111,11 +111,10 @@ Public Class smpsi20120POSRegConnectionDlg
         Dim strConn As String = String.Empty
         If IsIntegratedSecurity Then
             ' For example, instance ".\smart" and database "TouchPOS" give "Data
-            ' Source=.\smart;Initial Catalog=TouchPOS;Integrated Security=True;Asynchronous
-            ' Processing = True".
-            strConn = String.Format("Data Source={0};Initial Catalog={1};Integrated Security=True;Asynchronous Processing = True", DatabaseInstanceName, DatabaseName)
+            ' Source=.\smart;Initial Catalog=TouchPOS;Integrated Security=True".
+            strConn = String.Format("Data Source={0};Initial Catalog={1};Integrated Security=True", DatabaseInstanceName, DatabaseName)
         Else
-            strConn = String.Format("Data Source={0};Initial Catalog={1};Persist Security Info=True;User ID={2};Password={3};Asynchronous Processing = True", DatabaseInstanceName, DatabaseName, UserName, Password)
+            strConn = String.Format("Data Source={0};Initial Catalog={1};Persist Security Info=True;User ID={2};Password={3}", DatabaseInstanceName, DatabaseName, UserName, Password)
         End If
         Return strConn
     End Function
@@ -292,7 +291,7 @@ Public Class smpsi20120POSRegConnectionDlg
             ' database is chosen.
             connectionString = "Data Source=" & server & " ;Integrated Security=True;Initial Catalog=master"
         Else
-            connectionString = "Data Source=" & server & " ;Initial Catalog=master;Persist Security Info=True;User ID=" & UserName & ";Password=" & Password & ";Asynchronous Processing = True"
+            connectionString = "Data Source=" & server & " ;Initial Catalog=master;Persist Security Info=True;User ID=" & UserName & ";Password=" & Password
         End If
         ' The list is filled only once. Choosing another instance later does not reload it.
         If Me.cboDatabaseName.Properties.Items.Count = 0 Then

@@ -327,7 +327,7 @@ Public Class ucMallPellaNoFormat
         Dim data As String
         If Not AuthenticationKey = "" Then
             Try
-                Dim strUrl As String = "http://pos-service.example/POS/POSService.svc/GetReceipts/" & Now.ToString("yyyyMMdd") & "/" & Now.ToString("yyyyMMdd")
+                Dim strUrl As String = MallPellaNo.GetReceiptUrl & Now.ToString("yyyyMMdd") & "/" & Now.ToString("yyyyMMdd")
                 Dim request As HttpWebRequest = DirectCast(HttpWebRequest.Create(strUrl), HttpWebRequest)
                 request.Proxy = Nothing
                 request.UserAgent = ".NET Framework Test Client"

@@ -20,7 +20,16 @@ CREATE TABLE [dbo].[AcCSM](
 	[Card] [numeric](18, 4) NULL,
 	[Other] [numeric](18, 4) NULL,
 	[Change] [numeric](18, 4) NULL,
-	[IsVoid] [nvarchar](1) NULL
+	[IsVoid] [nvarchar](1) NULL,
+	[TableNo] [nvarchar](10) NULL,
+	[Tax1] [numeric](18, 4) NULL,
+	[CardType] [nvarchar](20) NULL,
+	[CardNo] [nvarchar](30) NULL,
+	[ApprovalCode] [nvarchar](20) NULL,
+	[Voucher] [numeric](18, 4) NULL,
+	[Coupon] [numeric](18, 4) NULL,
+	[Deposit] [numeric](18, 4) NULL,
+	[DepositStatus] [nvarchar](1) NULL
 ) ON [PRIMARY]
 END
 GO
@@ -47,6 +56,23 @@ CREATE TABLE [dbo].[SysCompanyProfile](
 	[GSTRegistrationNo] [nvarchar](30) NULL,
 	[Address] [nvarchar](255) NULL,
 	[Phone] [nvarchar](30) NULL
+) ON [PRIMARY]
+END
+GO
+-- The mall's own database of PellaNo (method 1) and Empire Shopping Gallery, made from this script too:
+-- dbo.posmaster, one row a receipt, which the program fills.
+IF NOT EXISTS (SELECT * FROM sysobjects WHERE id = OBJECT_ID(N'[dbo].[posmaster]') AND type in (N'U'))
+BEGIN
+CREATE TABLE [dbo].[posmaster](
+	[sale_id] [nvarchar](30) NOT NULL PRIMARY KEY,
+	[sale_datetime] [datetime] NULL,
+	[sale_status] [nvarchar](10) NULL,
+	[sub_total] [numeric](18, 4) NULL,
+	[discount_percent] [numeric](18, 4) NULL,
+	[discount_amount] [numeric](18, 4) NULL,
+	[tax_percent] [numeric](18, 4) NULL,
+	[tax_amount] [numeric](18, 4) NULL,
+	[grand_total] [numeric](18, 4) NULL
 ) ON [PRIMARY]
 END
 GO

@@ -9,11 +9,7 @@ namespace DevExpress.XtraBars.Ribbon
 {
     public delegate void BackstageViewItemEventHandler(object sender, BackstageViewItemEventArgs e);
 
-    public partial class BackstageViewItemEventArgs : EventArgs
-    {
-        public BackstageViewItemEventArgs(BackstageViewItemBase item) { Item = item; }
-        public BackstageViewItemBase Item { get; private set; }
-    }
+    public partial class BackstageViewItemEventArgs : EventArgs { }
 
     public partial class BackstageViewItemBase : Component
     {
@@ -53,7 +49,7 @@ namespace DevExpress.XtraBars.Ribbon
     public partial class BackstageViewButtonItem : BackstageViewItemBase
     {
         public event BackstageViewItemEventHandler ItemClick;
-        internal override void OnClick() { if (Enabled && ItemClick != null) ItemClick(this, new BackstageViewItemEventArgs(this)); }
+        internal override void OnClick() { if (Enabled && ItemClick != null) ItemClick(this, new BackstageViewItemEventArgs()); }
     }
 
     public partial class BackstageViewTabItem : BackstageViewItemBase
@@ -149,26 +145,18 @@ namespace DevExpress.XtraBars.Ribbon
         public bool Checked { get; set; }
     }
 
-    public partial class GalleryItemCollection : List<GalleryItem>
-    {
-        public new void AddRange(IEnumerable<GalleryItem> items) { base.AddRange(items); }
-    }
 
     public partial class GalleryItemGroup
     {
         public string Caption { get; set; }
         public bool Visible { get; set; } = true;
-        public GalleryItemCollection Items { get; } = new GalleryItemCollection();
+        public List<GalleryItem> Items { get; } = new List<GalleryItem>();
     }
 
-    public partial class GalleryItemGroupCollection : List<GalleryItemGroup>
-    {
-        public new void AddRange(IEnumerable<GalleryItemGroup> groups) { base.AddRange(groups); }
-    }
 
     public partial class RibbonGalleryBarItemGallery
     {
-        public GalleryItemGroupCollection Groups { get; } = new GalleryItemGroupCollection();
+        public List<GalleryItemGroup> Groups { get; } = new List<GalleryItemGroup>();
         public bool AllowHoverImages { get; set; }
         public int ColumnCount { get; set; }
         public int RowCount { get; set; }

@@ -11,15 +11,14 @@ namespace DevExpress.XtraBars
 
     public partial class ItemClickEventArgs : EventArgs
     {
-        public ItemClickEventArgs(BarItem item, BarItemLink link) { Item = item; Link = link; }
+        public ItemClickEventArgs(BarItem item) { Item = item; }
         public BarItem Item { get; private set; }
-        public BarItemLink Link { get; private set; }
     }
 
     public enum BarItemLinkAlignment { Default, Right }
     public enum BarItemPaintStyle { Standard, CaptionInMenu, CaptionGlyph }
     public enum BarLinkUserDefines { None, PaintStyle }
-    public enum BarDockStyle { None, Left, Top, Right, Bottom }
+    public enum BarDockStyle { None, Top }
 
     public partial class BarItem : Component
     {
@@ -43,7 +42,7 @@ namespace DevExpress.XtraBars
 
         protected internal virtual void OnClick(BarItemLink link)
         {
-            if (ItemClick != null) ItemClick(this, new ItemClickEventArgs(this, link));
+            if (ItemClick != null) ItemClick(this, new ItemClickEventArgs(this));
         }
 
         internal void Refresh()
@@ -155,7 +154,7 @@ namespace DevExpress.XtraBars
 
         internal ToolStrip CreateToolStrip()
         {
-            var ts = new ToolStrip { Dock = System.Windows.Forms.DockStyle.Fill, GripStyle = ToolStripGripStyle.Hidden, Text = Text };
+            var ts = new ToolStrip { Dock = System.Windows.Forms.DockStyle.Top, GripStyle = ToolStripGripStyle.Hidden, Text = Text };
             foreach (var l in ItemLinks)
             {
                 if (l.BeginGroup) ts.Items.Add(new ToolStripSeparator());
@@ -169,13 +168,13 @@ namespace DevExpress.XtraBars
 
     public partial class BarDockControl : Panel { }
 
-    // Puts each bar, as a ToolStrip, into the dock control on its side of the form.
+    // Puts each top bar, as a ToolStrip, into the form's top dock control.
     public partial class BarManager : Component, ISupportInitialize
     {
         public BarManager(IContainer container) { if (container != null) container.Add(this); }
         public List<Bar> Bars { get; } = new List<Bar>();
         public List<BarDockControl> DockControls { get; } = new List<BarDockControl>();
-        public BarItems Items { get; } = new BarItems();
+        public List<BarItem> Items { get; } = new List<BarItem>();
         public Control Form { get; set; }
         public int MaxItemId { get; set; }
         public bool AllowCustomization { get; set; }
@@ -185,21 +184,15 @@ namespace DevExpress.XtraBars
         public void BeginInit() { }
         public void EndInit()
         {
+            var dc = DockControls.Find(d => d.Dock == DockStyle.Top);
+            if (dc == null) return;
             foreach (var b in Bars)
             {
-                var ds = b.DockStyle == BarDockStyle.Bottom ? DockStyle.Bottom : b.DockStyle == BarDockStyle.Left ? DockStyle.Left : b.DockStyle == BarDockStyle.Right ? DockStyle.Right : DockStyle.Top;
-                var dc = DockControls.Find(d => d.Dock == ds);
-                if (dc == null) continue;
+                if (b.DockStyle != BarDockStyle.Top) continue;
                 var ts = b.CreateToolStrip();
-                if (ds == DockStyle.Left || ds == DockStyle.Right) { ts.LayoutStyle = ToolStripLayoutStyle.VerticalStackWithOverflow; dc.Width = Math.Max(dc.Width, ts.PreferredSize.Width); }
-                else dc.Height = Math.Max(dc.Height, ts.PreferredSize.Height);
+                dc.Height = Math.Max(dc.Height, ts.PreferredSize.Height);
                 dc.Controls.Add(ts);
             }
         }
-    }
-
-    public partial class BarItems : List<BarItem>
-    {
-        public new void AddRange(IEnumerable<BarItem> items) { base.AddRange(items); }
     }
 }

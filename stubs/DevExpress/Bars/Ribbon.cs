@@ -29,14 +29,10 @@ namespace DevExpress.XtraBars.Ribbon
         public bool AllowTextClipping { get; set; }
     }
 
-    public partial class RibbonPageGroupCollection : List<RibbonPageGroup>
-    {
-        public new void AddRange(IEnumerable<RibbonPageGroup> gs) { base.AddRange(gs); }
-    }
 
     public partial class RibbonPage : Component
     {
-        public RibbonPageGroupCollection Groups { get; } = new RibbonPageGroupCollection();
+        public List<RibbonPageGroup> Groups { get; } = new List<RibbonPageGroup>();
         public string Text { get; set; }
         public string Name { get; set; }
         public bool Visible { get; set; } = true;
@@ -44,22 +40,12 @@ namespace DevExpress.XtraBars.Ribbon
 
     public partial class RibbonPageCategory : Component
     {
-        public RibbonPageCollection Pages { get; } = new RibbonPageCollection();
+        public List<RibbonPage> Pages { get; } = new List<RibbonPage>();
         public string Name { get; set; }
         public bool Visible { get; set; } = true;
     }
 
-    public partial class RibbonPageCollection : List<RibbonPage>
-    {
-        public new void AddRange(IEnumerable<RibbonPage> ps) { base.AddRange(ps); }
-    }
 
-    public partial class RibbonPageCategoryCollection : List<RibbonPageCategory>
-    {
-        public new void AddRange(IEnumerable<RibbonPageCategory> cs) { base.AddRange(cs); }
-    }
-
-    public partial class RibbonBarItems : BarItems { }
 
     public partial class RibbonQuickAccessToolbar
     {
@@ -87,9 +73,9 @@ namespace DevExpress.XtraBars.Ribbon
             tabs.SelectedIndexChanged += (s, e) => { if (tabs.SelectedTab != null) selected = (RibbonPage)tabs.SelectedTab.Tag; };
         }
 
-        public RibbonPageCollection Pages { get; } = new RibbonPageCollection();
-        public RibbonPageCategoryCollection PageCategories { get; } = new RibbonPageCategoryCollection();
-        public RibbonBarItems Items { get; } = new RibbonBarItems();
+        public List<RibbonPage> Pages { get; } = new List<RibbonPage>();
+        public List<RibbonPageCategory> PageCategories { get; } = new List<RibbonPageCategory>();
+        public List<BarItem> Items { get; } = new List<BarItem>();
         public RibbonExpandCollapseItem ExpandCollapseItem { get; } = new RibbonExpandCollapseItem();
         public RibbonQuickAccessToolbar Toolbar { get; } = new RibbonQuickAccessToolbar();
         public List<DevExpress.XtraEditors.Repository.RepositoryItem> RepositoryItems { get; } = new List<DevExpress.XtraEditors.Repository.RepositoryItem>();

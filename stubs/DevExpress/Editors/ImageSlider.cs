@@ -12,6 +12,7 @@ namespace DevExpress.XtraEditors.Controls
     public partial class ImageSlider : PictureBox, ISupportInitialize
     {
         int current;
+        ImageLayoutMode layoutMode = ImageLayoutMode.Stretch;
         public ImageSlider() { SizeMode = PictureBoxSizeMode.StretchImage; }
         public List<Image> Images { get; } = new List<Image>();
         public ImageLayoutMode LayoutMode
@@ -19,14 +20,9 @@ namespace DevExpress.XtraEditors.Controls
             get => layoutMode;
             set { layoutMode = value; SizeMode = value == ImageLayoutMode.Stretch ? PictureBoxSizeMode.StretchImage : value == ImageLayoutMode.TopLeft ? PictureBoxSizeMode.Normal : PictureBoxSizeMode.Zoom; }
         }
-        ImageLayoutMode layoutMode = ImageLayoutMode.Stretch;
-        public int CurrentImageIndex { get => current; set { current = value; ShowCurrent(); } }
-        public Image CurrentImage => Images.Count > 0 ? Images[current] : null;
-        public void SlideNext() => CurrentImageIndex = Images.Count == 0 ? 0 : (current + 1) % Images.Count;
-        public void SlidePrev() => CurrentImageIndex = Images.Count == 0 ? 0 : (current + Images.Count - 1) % Images.Count;
-        void ShowCurrent() { if (Images.Count > 0) { current = Math.Max(0, Math.Min(current, Images.Count - 1)); Image = Images[current]; } }
+        void Show(int index) { if (Images.Count > 0) { current = (index + Images.Count) % Images.Count; Image = Images[current]; } }
         public void BeginInit() { }
-        public void EndInit() => ShowCurrent();
-        protected override void OnMouseClick(MouseEventArgs e) { base.OnMouseClick(e); if (e.X > Width / 2) SlideNext(); else SlidePrev(); }
+        public void EndInit() => Show(current);
+        protected override void OnMouseClick(MouseEventArgs e) { base.OnMouseClick(e); Show(e.X > Width / 2 ? current + 1 : current - 1); }
     }
 }

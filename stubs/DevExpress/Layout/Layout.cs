@@ -13,25 +13,22 @@ using DevExpress.XtraLayout.Utils;
 
 namespace DevExpress.XtraLayout.Utils
 {
-    public enum LayoutVisibility { Always, Never, OnlyInCustomization, OnlyInRuntime }
+    public enum LayoutVisibility { Always, Never }
 
     public partial struct Padding
     {
-        public Padding(int all) : this(all, all, all, all) { }
         public Padding(int left, int right, int top, int bottom) { Left = left; Right = right; Top = top; Bottom = bottom; }
         public int Left { get; set; }
         public int Right { get; set; }
         public int Top { get; set; }
         public int Bottom { get; set; }
-        public int All { get => Left; set { Left = Right = Top = Bottom = value; } }
     }
 }
 
 namespace DevExpress.XtraLayout
 {
-    public enum SizeConstraintsType { Default, SupportHorzAlignment, Custom }
-    public enum TextAlignModeItem { UseParentOptions, AutoSize, CustomSize }
-    public enum TextAlignModeGroup { UseParentOptions, AlignLocal, AlignWithChildren, AutoSize, CustomSize }
+    public enum SizeConstraintsType { Default, Custom }
+    public enum TextAlignModeItem { UseParentOptions, AutoSize }
 
     public partial class BaseLayoutItem : Component, ISupportInitialize
     {
@@ -45,8 +42,6 @@ namespace DevExpress.XtraLayout
         public LayoutVisibility Visibility { get => visibility; set { visibility = value; Relayout(); } }
         public Point Location { get; set; }
         public Size Size { get; set; }
-        public int Width { get => Size.Width; set => Size = new Size(value, Size.Height); }
-        public int Height { get => Size.Height; set => Size = new Size(Size.Width, value); }
         public Size MinSize { get; set; }
         public Size MaxSize { get; set; }
         public SizeConstraintsType SizeConstraintsType { get; set; }
@@ -57,11 +52,8 @@ namespace DevExpress.XtraLayout
         public DevExpress.XtraLayout.Utils.Padding Spacing { get; set; }
         public bool AllowHotTrack { get; set; }
         public bool AllowHtmlStringInCaption { get; set; }
-        public bool ShowInCustomizationForm { get; set; } = true;
         public AppearanceObject AppearanceItemCaption { get; } = new AppearanceObject();
         public LayoutControlGroup Parent { get; internal set; }
-        public object Tag { get; set; }
-        public bool IsHidden => Visibility == LayoutVisibility.Never || Visibility == LayoutVisibility.OnlyInCustomization;
         internal virtual LayoutControl Owner => Parent?.Owner;
         protected void Relayout() => Owner?.ArrangeItems();
         public void BeginInit() { }
@@ -73,40 +65,28 @@ namespace DevExpress.XtraLayout
         Control control;
         public Control Control { get => control; set { control = value; Relayout(); } }
         public TextAlignModeItem TextAlignMode { get; set; }
-        public SuperToolTip OptionsToolTip { get; set; }
     }
 
     public partial class EmptySpaceItem : BaseLayoutItem { public EmptySpaceItem() { TextVisible = false; } }
-    public partial class SplitterItem : BaseLayoutItem { }
-    public partial class SimpleSeparator : BaseLayoutItem { }
-    public partial class SimpleLabelItem : BaseLayoutItem { }
 
     public partial class LayoutItemCollection : Collection<BaseLayoutItem>
     {
         readonly LayoutControlGroup group;
         public LayoutItemCollection(LayoutControlGroup group) { this.group = group; }
         public void AddRange(BaseLayoutItem[] items) { foreach (var i in items) Add(i); }
-        protected override void InsertItem(int index, BaseLayoutItem item) { item.Parent = group; base.InsertItem(index, item); group.OwnerRelayout(); }
+        protected override void InsertItem(int index, BaseLayoutItem item) { item.Parent = group; base.InsertItem(index, item); group.Owner?.ArrangeItems(); }
     }
 
     public partial class LayoutControlGroup : BaseLayoutItem
     {
+        internal LayoutControl RootOwner;
         public LayoutControlGroup() { Items = new LayoutItemCollection(this); }
         public LayoutItemCollection Items { get; }
         public bool GroupBordersVisible { get; set; } = true;
         public DefaultBoolean EnableIndentsWithoutBorders { get; set; }
         public AppearanceObject AppearanceGroup { get; } = new AppearanceObject();
-        public TextAlignModeGroup TextAlignMode { get; set; }
-        public DefaultBoolean ExpandButtonVisible { get; set; }
-        public bool Expanded { get; set; } = true;
-        public LayoutMode LayoutMode { get; set; }
-        internal LayoutControl RootOwner;
         internal override LayoutControl Owner => RootOwner ?? Parent?.Owner;
-        internal void OwnerRelayout() => Relayout();
-        public LayoutControlItem AddItem() { var i = new LayoutControlItem(); Items.Add(i); return i; }
-        public LayoutControlItem AddItem(string text, Control control) { var i = new LayoutControlItem { Text = text, Control = control }; Items.Add(i); return i; }
     }
-    public enum LayoutMode { Regular, Flow, Table }
 
     public partial class TabbedControlGroup : LayoutControlGroup
     {
@@ -116,14 +96,13 @@ namespace DevExpress.XtraLayout
         public LayoutControlGroup SelectedTabPage
         {
             get => selected ?? TabPages.OfType<LayoutControlGroup>().FirstOrDefault();
-            set { selected = value; Relayout(); SelectedPageChanged?.Invoke(this, EventArgs.Empty); }
+            set { selected = value; Relayout(); }
         }
         public int SelectedTabPageIndex
         {
             get => TabPages.IndexOf(SelectedTabPage);
             set { if (value >= 0 && value < TabPages.Count) SelectedTabPage = TabPages[value] as LayoutControlGroup; }
         }
-        public event EventHandler SelectedPageChanged;
     }
 
     public partial class LayoutControl : Panel, ISupportInitialize
@@ -132,22 +111,17 @@ namespace DevExpress.XtraLayout
         readonly Dictionary<BaseLayoutItem, Control> captions = new Dictionary<BaseLayoutItem, Control>();
         bool initializing, arranging;
 
-        public LayoutControl() { AutoScroll = true; Root = new LayoutControlGroup { Name = "Root", GroupBordersVisible = false, TextVisible = false }; }
+        public LayoutControl() { AutoScroll = true; }
         public LayoutControlGroup Root { get => root; set { if (root != null) root.RootOwner = null; root = value; if (root != null) root.RootOwner = this; ArrangeItems(); } }
-        public Rectangle CustomizationFormBounds { get; set; }
-        public bool AllowCustomizationMenu { get; set; } = true;
-        public AppearanceObject Appearance { get; } = new AppearanceObject();
-        public DevExpress.LookAndFeel.UserLookAndFeel LookAndFeel { get; } = new DevExpress.LookAndFeel.UserLookAndFeel();
-        public object OptionsView { get; } = new object();
         public void BeginInit() => initializing = true;
         public void EndInit() { initializing = false; ArrangeItems(); }
-        public void BeginUpdate() => initializing = true;
-        public void EndUpdate() => EndInit();
         protected override void OnCreateControl() { base.OnCreateControl(); ArrangeItems(); }
+
+        static bool Hidden(BaseLayoutItem item) => item.Visibility == LayoutVisibility.Never;
 
         IEnumerable<(BaseLayoutItem item, bool shown)> Walk(BaseLayoutItem item, bool shown)
         {
-            shown = shown && !item.IsHidden;
+            shown = shown && !Hidden(item);
             yield return (item, shown);
             if (item is TabbedControlGroup tabs)
             {
@@ -218,7 +192,8 @@ namespace DevExpress.XtraLayout
             var strip = new FlowLayoutPanel { Location = new Point(x, y), Height = 23, Width = Math.Max(50, all.Max(c => c.Right) - x), Margin = System.Windows.Forms.Padding.Empty, Padding = System.Windows.Forms.Padding.Empty };
             foreach (var page in tabs.TabPages.OfType<LayoutControlGroup>())
             {
-                var b = new Button { Text = page.Text, AutoSize = true, Height = 22, Margin = new System.Windows.Forms.Padding(0, 0, 2, 0), FlatStyle = page == tabs.SelectedTabPage ? FlatStyle.Standard : FlatStyle.Flat, Font = page == tabs.SelectedTabPage ? new Font(Font, FontStyle.Bold) : Font };
+                bool current = page == tabs.SelectedTabPage;
+                var b = new Button { Text = page.Text, AutoSize = true, Height = 22, Margin = new System.Windows.Forms.Padding(0, 0, 2, 0), FlatStyle = current ? FlatStyle.Standard : FlatStyle.Flat, Font = current ? new Font(Font, FontStyle.Bold) : Font };
                 var p = page;
                 b.Click += (s, e) => BeginInvoke((Action)(() => tabs.SelectedTabPage = p));
                 strip.Controls.Add(b);
@@ -234,7 +209,7 @@ namespace DevExpress.XtraLayout
             Rectangle r = Rectangle.Empty;
             foreach (var item in g is TabbedControlGroup t ? t.TabPages : g.Items)
             {
-                if (item.IsHidden) continue;
+                if (Hidden(item)) continue;
                 Rectangle b = Rectangle.Empty;
                 if (item is LayoutControlItem li && li.Control != null && li.Control.Visible)
                 {

@@ -95,6 +95,9 @@ namespace DevExpress.XtraEditors
             View.Text = string.Join(Environment.NewLine, lines).Replace("&", "&&");
             View.Image = img;
             View.Visible = visible;
+            var a = AppearanceItem.Normal;
+            if (!a.BackColor.IsEmpty) View.BackColor = a.BackColor;
+            if (!a.ForeColor.IsEmpty) View.ForeColor = a.ForeColor;
             View.Size = ItemSize == TileItemSize.Wide ? new Size(250, 120) : new Size(120, 120);
         }
     }
@@ -138,11 +141,12 @@ namespace DevExpress.XtraEditors
 
         public TileGroupCollection Groups { get; private set; }
         public int MaxId { get; set; }
-        public int Position { get { return -flow.AutoScrollPosition.Y; } set { flow.AutoScrollPosition = new Point(0, value); } }
+        public int Position { get; set; }
         public TileControlScrollMode ScrollMode { get; set; }
         bool showGroupText;
         public bool ShowGroupText { get { return showGroupText; } set { showGroupText = value; Rebuild(); } }
-        public bool ShowText { get { return title.Visible; } set { title.Visible = value; } }
+        bool showText;
+        public bool ShowText { get { return showText; } set { showText = value; title.Visible = value; } }
         public override string Text { get { return base.Text; } set { base.Text = value; title.Text = value; } }
 
         protected override void OnHandleCreated(EventArgs e) { base.OnHandleCreated(e); Rebuild(); }
@@ -160,7 +164,7 @@ namespace DevExpress.XtraEditors
                     flow.SetFlowBreak(l, true);
                 }
                 Control last = null;
-                foreach (var i in g.Items) { last = i.View ?? i.CreateView(); flow.Controls.Add(last); }
+                foreach (var i in g.Items) { last = i.View ?? i.CreateView(); i.Refresh(); flow.Controls.Add(last); flow.SetFlowBreak(last, false); }
                 if (last != null) flow.SetFlowBreak(last, true);
             }
             flow.ResumeLayout();
