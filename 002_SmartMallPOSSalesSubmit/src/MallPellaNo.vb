@@ -46,11 +46,7 @@ Public Class MallPellaNo
             Return ServiceUrl & "GetReceipts/"
         End Get
     End Property
-    Public Shared ReadOnly Property DeleteTestDataUrl As String
-        Get
-            Return ServiceUrl & "ClearTestData/"
-        End Get
-    End Property
+    Public Const DeleteTestDataUrl As String = "http://tms.1utama.com.my/POS/POSService.svc/ClearTestData/"
     Public Const UserAgent As String = ".NET Framework Test Client"
 
     Public Property POSDatabaseInstance() As String

@@ -37,11 +37,10 @@ namespace Zaswiadczenia
 
         private void PrzyciskOK_Click(object sender, EventArgs e)
         {
-            if (!WidokListy.IsDataRow(WidokListy.FocusedRowHandle))
+            if (WybranyPojazd == null)
             {
                 XtraMessageBox.Show("Nie wybrano pojazdu", "Katalog pojazdów", MessageBoxButtons.OK, MessageBoxIcon.Hand);
                 DialogResult = DialogResult.None;
-                return;
             }
         }
     }

@@ -419,7 +419,7 @@ namespace Zaswiadczenia
                     {
                         zezwolenie = String.Format("oraz działając na podstawie zezwolenia <b>{0}</b> w zakresie gospodarki odpadami wydanego przez ", decyzja.NumerDecyzji);
                     }
-                    else if (decyzja.RodzajDecyzji.ToLower().Equals("pozwolenie zintegrowane w zakresie gospodarki odpadami") || decyzja.RodzajDecyzji.ToLower().Equals("pozwolenie zintegrowane w zakresie gospodarki odpadami "))
+                    else if (decyzja.RodzajDecyzji.ToLower().Trim().Equals("pozwolenie zintegrowane w zakresie gospodarki odpadami"))
                     {
                         zezwolenie = String.Format("oraz działając na podstawie pozwolenia zintegrowanego <b>{0}</b> w zakresie gospodarki odpadami wydanego przez ", decyzja.NumerDecyzji);
                     }
@@ -606,7 +606,7 @@ namespace Zaswiadczenia
                     {
                         zezwolenie = String.Format("oraz działając na podstawie zezwolenia <b>{0}</b> w zakresie gospodarki odpadami wydanego przez ", decyzja.NumerDecyzji);
                     }
-                    else if (decyzja.RodzajDecyzji.ToLower().Equals("pozwolenie zintegrowane w zakresie gospodarki odpadami") || decyzja.RodzajDecyzji.ToLower().Equals("pozwolenie zintegrowane w zakresie gospodarki odpadami "))
+                    else if (decyzja.RodzajDecyzji.ToLower().Trim().Equals("pozwolenie zintegrowane w zakresie gospodarki odpadami"))
                     {
                         zezwolenie = String.Format("oraz działając na podstawie pozwolenia zintegrowanego <b>{0}</b> w zakresie gospodarki odpadami wydanego przez ", decyzja.NumerDecyzji);
                     }

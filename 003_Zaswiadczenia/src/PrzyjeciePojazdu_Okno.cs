@@ -198,6 +198,8 @@ namespace Zaswiadczenia
 				this.upowazniony_miasto.Text = Dokument.UpowaznionyMiasto;			
 				this.uwagi.Text = Dokument.Uwagi;
 				this.Notatka.Text = Dokument.Notatka;
+				kod_odpadu = Dokument.KodOdpadu;
+				rodzaj_odpadu = Dokument.RodzajOdpadu;
 				this.KodOdpadu_Info.Text = string.Format("{0}\r\n{1}", kod_odpadu, rodzaj_odpadu);
 			}
 		}
@@ -345,6 +347,8 @@ namespace Zaswiadczenia
 			Dokument.UpowaznionyLokal = this.upowazniony_lokal.Text;
 			Dokument.UpowaznionyKodPocztowy = this.upowazniony_kod_pocztowy.Text;
 			Dokument.UpowaznionyMiasto = this.upowazniony_miasto.Text;
+			Dokument.KodOdpadu = this.kod_odpadu;
+			Dokument.RodzajOdpadu = this.rodzaj_odpadu;
 			Dokument.Uwagi = this.uwagi.Text;
 			Dokument.Notatka = this.Notatka.Text;
 		}

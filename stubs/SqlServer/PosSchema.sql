@@ -51,11 +51,7 @@ GO
 IF NOT EXISTS (SELECT * FROM sysobjects WHERE id = OBJECT_ID(N'[dbo].[SysCompanyProfile]') AND type in (N'U'))
 BEGIN
 CREATE TABLE [dbo].[SysCompanyProfile](
-	[CompanyName] [nvarchar](100) NULL,
-	[RegistrationNo] [nvarchar](30) NULL,
-	[GSTRegistrationNo] [nvarchar](30) NULL,
-	[Address] [nvarchar](255) NULL,
-	[Phone] [nvarchar](30) NULL
+	[GSTRegistrationNo] [nvarchar](30) NULL
 ) ON [PRIMARY]
 END
 GO

@@ -37,14 +37,13 @@ namespace SqlServer
 
     class Stmt
     {
-        public string Kind; // simple, block, IF, WHILE
+        public string Kind; // simple, block, IF
         public List<Tok> T;
         public List<Stmt> Body;
         public Stmt A, B;
         public string Src;
     }
 
-    class ReturnSignal : Exception { }
 
     static class Lexer
     {
@@ -103,8 +102,7 @@ namespace SqlServer
     {
         static readonly HashSet<string> Starts = new HashSet<string>(StringComparer.OrdinalIgnoreCase)
         {
-            "SELECT", "INSERT", "UPDATE", "DELETE", "IF", "BEGIN", "END", "ELSE", "WHILE", "CREATE", "DROP", "ALTER", "DECLARE",
-            "SET", "EXEC", "EXECUTE", "USE", "PRINT", "RETURN", "WITH", "TRUNCATE", "COMMIT", "ROLLBACK"
+            "SELECT", "INSERT", "UPDATE", "DELETE", "IF", "BEGIN", "END", "ELSE", "CREATE", "DROP", "SET", "EXEC", "EXECUTE", "WITH"
         };
         readonly List<Tok> t;
         readonly string src;
@@ -124,7 +122,7 @@ namespace SqlServer
         Stmt One()
         {
             if (t[p].K == 'p' && t[p].T == ";") { p++; return null; }
-            if (Is(p, "BEGIN") && !Is(p + 1, "TRAN") && !Is(p + 1, "TRANSACTION"))
+            if (Is(p, "BEGIN"))
             {
                 p++;
                 var b = new Stmt { Kind = "block", Body = new List<Stmt>() };
@@ -132,16 +130,16 @@ namespace SqlServer
                 p++;
                 return b;
             }
-            if (Is(p, "IF") || Is(p, "WHILE"))
+            if (Is(p, "IF"))
             {
-                var s = new Stmt { Kind = t[p].T.ToUpperInvariant() };
+                var s = new Stmt { Kind = "IF" };
                 p++;
                 s.T = Take(true);
                 s.A = Next();
-                if (s.Kind == "IF" && Is(p, "ELSE")) { p++; s.B = Next(); }
+                if (Is(p, "ELSE")) { p++; s.B = Next(); }
                 return s;
             }
-            if ((Is(p, "CREATE") || Is(p, "ALTER")) && (Is(p + 1, "PROC") || Is(p + 1, "PROCEDURE")))
+            if (Is(p, "CREATE") && (Is(p + 1, "PROC") || Is(p + 1, "PROCEDURE")))
             {
                 var s = new Stmt { Kind = "simple", T = t.GetRange(p, t.Count - p), Src = src };
                 p = t.Count;
@@ -184,12 +182,11 @@ namespace SqlServer
                 var prev = t[p - 1].T.ToUpperInvariant();
                 if (w == "SELECT")
                 {
-                    if (prev == "UNION" || prev == "ALL" || prev == "EXCEPT" || prev == "INTERSECT") continue;
-                    if ((first == "INSERT" || first == "WITH" || (first == "CREATE" && Is(st + 1, "VIEW"))) && !sawSelect) { sawSelect = true; continue; }
+                    if (prev == "UNION" || prev == "ALL") continue;
+                    if ((first == "INSERT" || first == "WITH") && !sawSelect) { sawSelect = true; continue; }
                 }
                 else if (w == "SET" && first == "UPDATE" && !sawSet) { sawSet = true; continue; }
                 else if (w == "WITH" && p + 1 < t.Count && t[p + 1].T == "(") continue;
-                else if ((w == "DROP" || w == "SET") && first == "ALTER") continue;
                 break;
             }
             return t.GetRange(st, p - st);
@@ -234,20 +231,16 @@ namespace SqlServer
         {
             var vars = NewVars();
             if (parameters != null) foreach (var kv in parameters) vars[kv.Key.StartsWith("@") ? kv.Key : "@" + kv.Key] = kv.Value;
-            try { Exec(new Parser(sql).All(), vars, res); }
-            catch (ReturnSignal) { }
+            Exec(new Parser(sql).All(), vars, res);
         }
 
-        /// <summary>Runs an RPC request: sp_executesql or a stored procedure with named parameters.</summary>
+        /// <summary>Runs an RPC request: sp_executesql, which SqlClient sends for a command with parameters.</summary>
         public void Call(string proc, List<KeyValuePair<string, object>> args, List<Result> res)
         {
-            if (string.Equals(proc, "sp_executesql", StringComparison.OrdinalIgnoreCase))
-                Run(Convert.ToString(args[0].Value), args.Skip(2), res);
-            else
-                CallProc(LastPart(proc), args.Select(a => new KeyValuePair<string, object>(string.IsNullOrEmpty(a.Key) ? null : a.Key, a.Value)).ToList(), res);
+            if (!string.Equals(proc, "sp_executesql", StringComparison.OrdinalIgnoreCase))
+                throw new SqlError("Could not find stored procedure '" + proc + "'.", 2812);
+            Run(Convert.ToString(args[0].Value), args.Skip(2), res);
         }
-
-        static string LastPart(string name) => name.Split('.').Last().Trim('[', ']');
 
         void Exec(List<Stmt> list, Dictionary<string, object> vars, List<Result> res)
         {
@@ -261,7 +254,6 @@ namespace SqlServer
             {
                 case "block": Exec(s.Body, vars, res); break;
                 case "IF": if (Truth(s.T, vars)) Exec(s.A, vars, res); else Exec(s.B, vars, res); break;
-                case "WHILE": while (Truth(s.T, vars)) Exec(s.A, vars, res); break;
                 default: Simple(s, vars, res); break;
             }
         }
@@ -314,41 +306,17 @@ namespace SqlServer
             var w1 = t.Count > 1 ? t[1].T.ToUpperInvariant() : "";
             switch (w0)
             {
-                case "USE": Use(t[1].T); return;
-                case "PRINT": case "COMMIT": case "ROLLBACK": return;
-                case "BEGIN": return; // BEGIN TRAN
-                case "RETURN": throw new ReturnSignal();
-                case "SET":
-                    if (t[1].K == 'v') vars[t[1].T] = Expr(t.GetRange(3, t.Count - 3), vars);
-                    return; // SET NOCOUNT ON and other options
-                case "DECLARE":
-                    foreach (var d in Translator.Split(t, 1, t.Count))
-                    {
-                        int eq = d.FindIndex(k => k.K == 'p' && k.T == "=");
-                        var type = d.Skip(1).Take((eq < 0 ? d.Count : eq) - 1).Where(k => !k.W("AS")).ToList();
-                        vars[d[0].T] = Coerce(eq < 0 ? null : Expr(d.GetRange(eq + 1, d.Count - eq - 1), vars), type);
-                    }
-                    return;
+                case "SET": return; // SET NOCOUNT ON
                 case "EXEC": case "EXECUTE":
                     {
                         int i = 1;
-                        if (t[i].K == 'v' && t.Count > i + 1 && t[i + 1].T == "=") i += 2;
                         var name = ObjName(t, ref i);
-                        var args = new List<KeyValuePair<string, object>>();
-                        foreach (var a in Translator.Split(t, i, t.Count))
-                        {
-                            bool named = a.Count > 2 && a[0].K == 'v' && a[1].T == "=";
-                            var val = named ? a.GetRange(2, a.Count - 2) : a;
-                            if (val.Count > 0 && (val.Last().W("OUTPUT") || val.Last().W("OUT"))) val = val.Take(val.Count - 1).ToList();
-                            object v = val.Count == 1 && val[0].W("DEFAULT") ? (object)Default.Value
-                                : val.Count == 1 && val[0].K == 's' ? val[0].T : Expr(val, vars);
-                            args.Add(new KeyValuePair<string, object>(named ? a[0].T : null, v));
-                        }
+                        var args = Translator.Split(t, i, t.Count).Select(a => a.Count == 1 && a[0].K == 's' ? a[0].T : Expr(a, vars)).ToList();
                         CallProc(name, args, res);
                         return;
                     }
-                case "CREATE": case "ALTER":
-                    if (w1 == "PROC" || w1 == "PROCEDURE") { SaveProc(s, w0 == "ALTER"); return; }
+                case "CREATE":
+                    if (w1 == "PROC" || w1 == "PROCEDURE") { SaveProc(s); return; }
                     break;
                 case "DROP":
                     if (w1 == "PROC" || w1 == "PROCEDURE")
@@ -366,7 +334,6 @@ namespace SqlServer
             RunSql(t, vars, res);
         }
 
-        class Default { public static readonly Default Value = new Default(); }
 
         int NonQuery(string sql, params (string, object)[] ps)
         {
@@ -377,7 +344,7 @@ namespace SqlServer
             }
         }
 
-        void SaveProc(Stmt s, bool alter)
+        void SaveProc(Stmt s)
         {
             var t = s.T;
             int i = 2;
@@ -390,11 +357,11 @@ namespace SqlServer
             if (pars.StartsWith("(") && pars.EndsWith(")")) pars = pars.Substring(1, pars.Length - 2);
             string body = asAt + 1 < t.Count ? s.Src.Substring(t[asAt + 1].Pos) : "";
             bool exists = Convert.ToInt64(new SQLiteCommand("SELECT count(*) FROM __procs WHERE name = @n", c) { Parameters = { new SQLiteParameter("@n", name) } }.ExecuteScalar()) > 0;
-            if (exists && !alter) throw new SqlError("There is already an object named '" + name + "' in the database.", 2714);
+            if (exists) throw new SqlError("There is already an object named '" + name + "' in the database.", 2714);
             NonQuery("INSERT OR REPLACE INTO __procs (name, params, body) VALUES (@n, @p, @b)", ("@n", name), ("@p", pars), ("@b", body));
         }
 
-        void CallProc(string name, List<KeyValuePair<string, object>> args, List<Result> res)
+        void CallProc(string name, List<object> args, List<Result> res)
         {
             string pars = null, body = null;
             using (var cmd = new SQLiteCommand("SELECT params, body FROM __procs WHERE name = @n", c))
@@ -407,26 +374,13 @@ namespace SqlServer
             var vars = NewVars();
             var decl = Lexer.Lex(pars);
             var defs = Translator.Split(decl, 0, decl.Count);
-            int pos = 0;
-            foreach (var d in defs)
+            for (int pos = 0; pos < defs.Count; pos++)
             {
-                int eq = d.FindIndex(k => k.K == 'p' && k.T == "=");
-                var type = d.Skip(1).Take((eq < 0 ? d.Count : eq) - 1).Where(k => !k.W("AS") && !k.W("OUTPUT") && !k.W("OUT") && !k.W("READONLY")).ToList();
-                var named = args.Where(a => a.Key != null && string.Equals(a.Key, d[0].T, StringComparison.OrdinalIgnoreCase)).ToList();
-                object v;
-                if (named.Count > 0) v = named[0].Value;
-                else if (pos < args.Count && args[pos].Key == null) v = args[pos++].Value;
-                else v = Default.Value;
-                if (v is Default)
-                {
-                    if (eq < 0) throw new SqlError("Procedure or function '" + name + "' expects parameter '" + d[0].T + "', which was not supplied.", 201);
-                    var dv = d.GetRange(eq + 1, d.Count - eq - 1).Where(k => !k.W("OUTPUT") && !k.W("OUT") && !k.W("READONLY")).ToList();
-                    v = dv.Count == 1 && dv[0].K == 's' ? dv[0].T : Expr(dv, vars);
-                }
-                vars[d[0].T] = Coerce(v, type);
+                var d = defs[pos];
+                if (pos >= args.Count) throw new SqlError("Procedure or function '" + name + "' expects parameter '" + d[0].T + "', which was not supplied.", 201);
+                vars[d[0].T] = Coerce(args[pos], d.Skip(1).Where(k => !k.W("AS")).ToList());
             }
-            try { Exec(new Parser(body).All(), vars, res); }
-            catch (ReturnSignal) { }
+            Exec(new Parser(body).All(), vars, res);
         }
 
         /// <summary>Converts a value to a declared T-SQL type (dates as DateTime, numbers as long/double).</summary>

@@ -1,6 +1,6 @@
 // Stand-in for the vendor's report web service WyslijZgloszenie (SOAP 1.1, namespace
 // http://www.allemex.pl/), written from 003's client proxy pl/allemex/zgloszenie/WyslijZgloszenie.cs.
-// It listens on 127.0.0.1 (and localhost) at the given port, answers the WyslijProblem call at
+// It listens on 127.0.0.1 at the given port, answers the WyslijProblem call at
 // /WyslijZgloszenie.asmx and appends the six fields of each report to a file; any other request
 // gets a SOAP fault.
 using System;
@@ -22,18 +22,14 @@ namespace ZgloszenieService
 
         private readonly HttpListener listener = new HttpListener();
         private readonly object blokadaPliku = new object();
+        private readonly string plikZgloszen;
         private Thread watek;
 
         public SerwisZgloszen(int port, string plikZgloszen)
         {
-            Port = port;
-            PlikZgloszen = plikZgloszen;
+            this.plikZgloszen = plikZgloszen;
             listener.Prefixes.Add("http://127.0.0.1:" + port + "/");
-            listener.Prefixes.Add("http://localhost:" + port + "/");
         }
-
-        public int Port { get; private set; }
-        public string PlikZgloszen { get; private set; }
 
         public void Start()
         {
@@ -118,7 +114,7 @@ namespace ZgloszenieService
                 zapis.AppendLine(pole + ": " + (wezel == null ? "" : wezel.InnerText));
             }
             lock (blokadaPliku)
-                File.AppendAllText(PlikZgloszen, zapis.ToString(), new UTF8Encoding(false));
+                File.AppendAllText(plikZgloszen, zapis.ToString(), new UTF8Encoding(false));
 
             Odpowiedz(kontekst, 200, Koperta("<WyslijProblemResponse xmlns=\"" + UslugaNs + "\" />"));
         }

@@ -9,7 +9,6 @@
 '   Query(db, sql, values...)                             returns a DataTable
 '   CreateDatabase(name)                                  a POS terminal or mall database with PosSchema.sql;
 '                                                         returns its connection string
-'   UseMall(name)                                         points SmartMallSQLClient at that database
 '   RunScript(db, file)                                   runs a script split on GO; returns the errors
 ' Dispose stops the server and deletes the folder and the settings copy. The program's clients are
 ' singletons, so this assembly runs its test classes one at a time (CollectionBehavior, SettingsFormsTests.vb).
@@ -63,10 +62,6 @@ Public Class SqlStandIn
         If errors <> "" Then Throw New Exception(errors)
         Return Server.ConnectionString(strName)
     End Function
-
-    Public Sub UseMall(ByVal strName As String)
-        SmartMallSQLClient.ReInitInstance(Server.ConnectionString(strName))
-    End Sub
 
     Private Function Command(ByVal conn As SqlConnection, ByVal strSQL As String, ByVal values() As Object) As SqlCommand
         Dim cmd As New SqlCommand(strSQL, conn)

@@ -198,25 +198,18 @@ Public Class SubmitFileMallsTests
         db.POSProduct = "TouchPOS"
         db.WriteProperty()
         db.RefreshProperty()
+        ' What an activated licence for two users gives: the server and one POS terminal.
+        Dim intUserCount As Integer = SmartLicenseInfo.Instance.ProductLicenseUserCount
+        SmartLicenseInfo.Instance.ProductLicenseUserCount = 2
         Try
-            ' The terminal count check before these steps is a licence check (execSubmitSales
-            ' refuses any terminal under an unlicensed copy), so the test begins behind it with
-            ' the steps execSubmitSales takes for KLIA2.
-            SmartSQLClient.ReInitInstance(db.POSDatabaseConnectionString)
-            Dim proc As New SubmitSalesKLIA
-            proc.CreateShareScript()
-            proc.CreateProcedure()
-            Assert.True(SmartLib.GetPOSTerminalConnectionStatus(strTerminal))
-            proc.CreateProcedureForPOSTerminal()
-            Dim errors As New SmartAccErrMsgList
-            proc.StartProcess(Day1, errors)
-            proc.StartProcess(Day2, errors)
+            Dim errors As SmartAccErrMsgList = Submit(New SubmitSalesKLIA, Day1, Day2)
 
             Assert.Equal("", errors.Text)
             Assert.Equal("T01,20261201,2,30.75" & Environment.NewLine & "T01,20261201,1,7.25" & Environment.NewLine, File.ReadAllText(Path.Combine(FDir, "T01_20261201.csv")))
             Assert.Equal("T01,20261202,1,5.15" & Environment.NewLine & "T01,20261202,0,0" & Environment.NewLine, File.ReadAllText(Path.Combine(FDir, "T01_20261202.csv")))
             Assert.Equal({Day1, Day2}, LoggedDays(FSql))
         Finally
+            SmartLicenseInfo.Instance.ProductLicenseUserCount = intUserCount
             db.POSProduct = "Smart POS"
             db.WriteProperty()
             db.WriteProperty_MallKLIA(New MallKLIA With {.TenantID = "", .FileExportDirectory = "", .IsUploadToFtp = "N", .MallFtpAddress = "",

@@ -2,7 +2,8 @@
 ' Mall, Bedok Mall, Design Village, Johor Premium Outlets) and of the brand outlet Valmebex, behind the
 ' licence check: the submission form's own execSubmitSales / execSubmitBrandOutletSales with the
 ' program's SubmitSales class, the settings written through the program's WriteProperty_ methods, POS
-' rows inserted in the server's database and in two registered POS terminals' databases.
+' rows inserted in the server's database and in two registered POS terminals' databases; Design Village's
+' file goes by SFTP to an sshd the test starts on this machine.
 Imports System.Reflection
 Imports SLR.SmartAccModule.SharedClass
 Imports SmartMallPOSSalesSubmit
@@ -15,6 +16,7 @@ Public Class SubmitTerminalMallsTests
     Private ReadOnly FDir As String = Path.Combine(Path.GetTempPath(), "mallB-" & Guid.NewGuid.ToString("N"))
     Private ReadOnly FDb As SmartClientEmbeddedDB = SmartClientEmbeddedDB.Instance
     Private ReadOnly FUserCount As Integer = SmartLicenseInfo.Instance.ProductLicenseUserCount
+    Private FSshdPidFile As String
     Private ReadOnly FSideFiles() As String = {FDb.DatasetFile_NUSentral, FDb.DatasetFile_RENNOTIXCityMall, FDb.DatasetFile_DesignVillage, FDb.DatasetFile_BrandOutlet_Valmebex, FDb.DatasetFile_theStarling}
 
     Public Sub New()
@@ -36,6 +38,9 @@ Public Class SubmitTerminalMallsTests
         FDb.DatasetFile_BrandOutlet_Valmebex = FSideFiles(3)
         FDb.DatasetFile_theStarling = FSideFiles(4)
         FSql.Dispose()
+        If FSshdPidFile IsNot Nothing AndAlso File.Exists(FSshdPidFile) Then
+            Diagnostics.Process.GetProcessById(CInt(File.ReadAllText(FSshdPidFile).Trim())).Kill()
+        End If
         Directory.Delete(FDir, True)
     End Sub
 
@@ -242,17 +247,60 @@ Public Class SubmitTerminalMallsTests
         AssertProcessLogged(DocDate)
     End Sub
 
+    ''' <summary>
+    ''' An sshd on a free port of 127.0.0.1 with the account sftptest / sftppass that .ci/run
+    ''' creates; returns the port. Dispose stops it.
+    ''' </summary>
+    Private Function StartSftpServer() As Integer
+        Dim strSsh As String = Path.Combine(FDir, "ssh")
+        Directory.CreateDirectory(strSsh)
+        Dim run = Sub(strFile As String, strArgs As String)
+                      Using p As Diagnostics.Process = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo(strFile, strArgs) With {.UseShellExecute = False})
+                          p.WaitForExit()
+                          Assert.Equal(0, p.ExitCode)
+                      End Using
+                  End Sub
+        run("ssh-keygen", "-q -t ed25519 -N """" -f " & strSsh & "/host_key")
+        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        l.Start()
+        Dim port As Integer = CType(l.LocalEndpoint, Net.IPEndPoint).Port
+        l.Stop()
+        FSshdPidFile = strSsh & "/sshd.pid"
+        File.WriteAllText(strSsh & "/sshd_config", String.Join(vbLf, {"Port " & port, "ListenAddress 127.0.0.1", "HostKey " & strSsh & "/host_key",
+            "PidFile " & FSshdPidFile, "PasswordAuthentication yes", "KbdInteractiveAuthentication no", "UsePAM no", "PermitRootLogin no",
+            "Subsystem sftp internal-sftp"}) & vbLf)
+        run("/usr/sbin/sshd", "-f " & strSsh & "/sshd_config -E " & strSsh & "/sshd.log")
+        For i As Integer = 1 To 100
+            Try
+                Using c As New Net.Sockets.TcpClient("127.0.0.1", port)
+                    Return port
+                End Using
+            Catch ex As Net.Sockets.SocketException
+                Threading.Thread.Sleep(100)
+            End Try
+        Next
+        Throw New TimeoutException("No sshd on port " & port)
+    End Function
+
     <Fact>
-    Public Sub DesignVillageSumsServerAndTerminalsByHourWithPayments()
+    Public Sub DesignVillageSumsServerAndTerminalsByHourWithPaymentsAndSendsItBySftp()
+        Dim strRemote As String = Path.Combine(FDir, "in")
+        Directory.CreateDirectory(strRemote)
+        Diagnostics.Process.Start("chmod", "777 " & FDir & " " & strRemote).WaitForExit()
+        Dim port As Integer = StartSftpServer()
         UseMall(SmartUserSystemSetting.SystemMallName.DesignVillage)
-        FDb.WriteProperty_MallDesignVillage(New MallDesignVillage With {.TenantID = "DV1", .FileExportDirectory = FDir, .IsUploadToSFtp = "N", .MallSFtpPortNo = "22",
-                                                                        .MallSFtpAddress = "", .MallSFtpUserName = "", .MallSFtpPassword = "", .MallSFtpRemotePath = "", .MallPosReg = Terminals()})
+        FDb.WriteProperty_MallDesignVillage(New MallDesignVillage With {.TenantID = "DV1", .FileExportDirectory = FDir, .IsUploadToSFtp = "Y", .MallSFtpPortNo = port.ToString,
+                                                                        .MallSFtpAddress = "127.0.0.1", .MallSFtpUserName = "sftptest", .MallSFtpPassword = "sftppass",
+                                                                        .MallSFtpRemotePath = strRemote, .MallPosReg = Terminals()})
         FDb.RefreshProperty()
         HourlyPaymentSales()
 
         Submit(New SubmitSalesDesignVillage, DocDate)
 
-        AssertHourlyPaymentFile(ExportedFile("HDV1_20261214.txt"), "DV1")
+        ' Sent to the server's folder, then moved to sent.
+        AssertHourlyPaymentFile(Path.Combine(strRemote, "HDV1_20261214.txt"), "DV1")
+        Assert.Equal(File.ReadAllText(Path.Combine(strRemote, "HDV1_20261214.txt")), File.ReadAllText(Path.Combine(FDir, "sent", "HDV1_20261214.txt")))
+        Assert.False(File.Exists(Path.Combine(FDir, "HDV1_20261214.txt")))
         Assert.Equal("1", FDb.MyMallDesignVillage.AutoRunningNo)
         AssertProcessLogged(DocDate)
     End Sub

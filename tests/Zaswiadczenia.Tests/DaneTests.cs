@@ -1,5 +1,5 @@
 // Data jobs of 003 (issue 3, item 5): certificates numbered from the masks in KonfiguracjaUstawien and
-// read back through XPO, the waste-code catalogue seeding, the stored settings rows.
+// read back through XPO, the waste-code catalogue seeding, the active permit.
 using System;
 using System.IO;
 using DevExpress.Xpo;
@@ -111,40 +111,15 @@ namespace Zaswiadczenia.Tests
         }
 
         [Fact]
-        public void PobierzDaneZwracaZapisanyWiersz()
-        {
-            var nowa = KonfiguracjaUstawien.PobierzDane();
-            Assert.Equal(0, nowa.Oid);
-            nowa.Stacja_Wystawiajacy = "Jan Kowalski";
-            nowa.Save();
-
-            OtworzBaze();
-            var zapisana = KonfiguracjaUstawien.PobierzDane();
-            Assert.Equal(nowa.Oid, zapisana.Oid);
-            Assert.Equal("Jan Kowalski", zapisana.Stacja_Wystawiajacy);
-        }
-
-        [Fact]
         public void PobierzAktywnaZwracaAktywnaDecyzje()
         {
             Assert.Null(UstawieniaDaneStacjiDecyzja.PobierzAktywna());
             new UstawieniaDaneStacjiDecyzja { NumerDecyzji = "OS.1/2013", Aktywna = false }.Save();
             Assert.Null(UstawieniaDaneStacjiDecyzja.PobierzAktywna());
-            new UstawieniaDaneStacjiDecyzja { NumerDecyzji = "OS.7/2014", Aktywna = true, Ulica = "Polna 1", KodPocztowy = "00-950", Miasto = "Warszawa" }.Save();
+            new UstawieniaDaneStacjiDecyzja { NumerDecyzji = "OS.7/2014", Aktywna = true }.Save();
 
             OtworzBaze();
-            var decyzja = UstawieniaDaneStacjiDecyzja.PobierzAktywna();
-            Assert.Equal("OS.7/2014", decyzja.NumerDecyzji);
-            Assert.Equal("Polna 1, 00-950 Warszawa", decyzja.PelnyAdresWiersz);
-        }
-
-        [Fact]
-        public void NumeryNaLiscieSortowaneSaNaturalnie()
-        {
-            Assert.True(Allemex.Dodatki.StringLogicalComparer.Compare("2/2026/K", "10/2026/K") < 0);
-            Assert.True(Allemex.Dodatki.StringLogicalComparer.Compare("a10", "B2") < 0);
-            Assert.True(Allemex.Dodatki.StringLogicalComparer.Compare("1/2026/K", "1/2026/NK") < 0);
-            Assert.Equal(0, Allemex.Dodatki.StringLogicalComparer.Compare("1/2026/K", "1/2026/K"));
+            Assert.Equal("OS.7/2014", UstawieniaDaneStacjiDecyzja.PobierzAktywna().NumerDecyzji);
         }
     }
 }

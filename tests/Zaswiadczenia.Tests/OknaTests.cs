@@ -76,6 +76,35 @@ namespace Zaswiadczenia.Tests
         }
 
         [Fact]
+        public void EdycjaZaswiadczeniaZachowujeKodOdpadu()
+        {
+            var dokument = new PrzyjeciePojazdu { Kompletny = true, DataWystawienia = new DateTime(2026, 3, 5), KodOdpadu = "16 01 04*", RodzajOdpadu = "Zużyte lub nie nadające się do użytkowania pojazdy" };
+            dokument.Save();
+            using (var okno = new PrzyjeciePojazdu_Okno { Dokument = dokument })
+            {
+                Wywolaj(okno, "PrzyjeciePojazdu_Okno_Shown");
+                Pole<DevExpress.XtraEditors.TextEdit>(okno, "numer_rejestracyjny").Text = "WE 4711K";
+                Wywolaj(okno, "PrzyciskOK_Click");
+            }
+            OtworzBaze();
+            var zapisany = (PrzyjeciePojazdu)XpoDefault.Session.GetObjectByKey(typeof(PrzyjeciePojazdu), dokument.Oid);
+            Assert.Equal(new[] { "WE 4711K", "16 01 04*" }, new[] { zapisany.NumerRejestracyjny, zapisany.KodOdpadu });
+        }
+
+        [Fact]
+        public void ListaZaswiadczenPokazujeNumeryWPorzadkuNaturalnym()
+        {
+            for (int i = 0; i < 10; i++)
+                new PrzyjeciePojazdu { Kompletny = true, DataWystawienia = new DateTime(2026, 3, 5) }.Save();
+            using (var lista = new PrzyjeciePojazdu_Lista_Okno())
+            {
+                lista.Show();
+                var widok = Pole<DevExpress.XtraGrid.Views.Grid.GridView>(lista, "WidokListy");
+                Assert.Equal(new[] { "10/2026/K", "9/2026/K" }, new[] { ((PrzyjeciePojazdu)widok.GetRow(0)).Numer, ((PrzyjeciePojazdu)widok.GetRow(1)).Numer });
+            }
+        }
+
+        [Fact]
         public void WybranaDrukarkaIKluczSaZapisaneWUstawieniach()
         {
             string drukarka = Ustawienia.Default.NazwaDrukarki, klucz = Ustawienia.Default.Licencja_AktywnyKlucz;

@@ -63,6 +63,8 @@ namespace Zaswiadczenia.Tests
             string wydruk = wynik.Item2;
 
             Assert.False(string.IsNullOrEmpty(dokument.Numer));
+            if (!kompletny)
+                Assert.Equal("16 01 06", dokument.KodOdpadu);
             Assert.Contains(kompletny ? "ZAŚWIADCZENIE O DEMONTAŻU POJAZDU" : "ZAŚWIADCZENIE O PRZYJĘCIU NIEKOMPLETNEGO POJAZDU", wydruk);
             foreach (string tekst in new[] { dokument.Numer, "WE 4711K", "Jan Kowalski", string.Format("{0:n3}", 1.25m), "WERSJA DEMONSTRACYJNA" })
                 Assert.Contains(tekst, wydruk);

@@ -55,7 +55,11 @@ namespace DevExpress.XtraEditors
         }
     }
 
-    public partial class GroupControl : GroupBox { }
+    public partial class GroupControl : GroupBox, System.ComponentModel.ISupportInitialize
+    {
+        public void BeginInit() { }
+        public void EndInit() { }
+    }
 
     public partial class ProgressBarControl : ProgressBar
     {

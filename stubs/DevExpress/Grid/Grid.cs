@@ -181,19 +181,6 @@ namespace DevExpress.XtraGrid
             if (e.KeyCode == Keys.Delete && mainView is GridView gv && gv.OptionsBehavior.AllowDeleteRows == DefaultBoolean.True) { gv.DeleteRow(gv.FocusedRowHandle); e.Handled = true; }
         }
 
-        // Format conditions colour the cells whose value meets them.
-        protected override void OnCellFormatting(DataGridViewCellFormattingEventArgs e)
-        {
-            base.OnCellFormatting(e);
-            if (!(mainView is GridView gv) || e.RowIndex < 0 || e.ColumnIndex < 0 || !(Columns[e.ColumnIndex].Tag is GridColumn col)) return;
-            foreach (var fc in gv.FormatConditions.Where(f => f.Column == col))
-            {
-                bool eq = Convert.ToString(gv.ValueAt(e.RowIndex, col)) == Convert.ToString(fc.Value1);
-                if (!(fc.Condition == FormatConditionEnum.Equal ? eq : fc.Condition == FormatConditionEnum.NotEqual && !eq)) continue;
-                if (fc.Appearance.Options.UseForeColor) e.CellStyle.ForeColor = fc.Appearance.ForeColor;
-                if (fc.Appearance.Options.UseFont && fc.Appearance.Font != null) e.CellStyle.Font = fc.Appearance.Font;
-            }
-        }
         protected override void OnDataError(bool displayErrorDialogIfNoHandler, DataGridViewDataErrorEventArgs e) { e.ThrowException = false; }
     }
 }
@@ -325,7 +312,6 @@ namespace DevExpress.XtraGrid.Views.Grid
             var props = list is ITypedList tl ? tl.GetItemProperties(null) : TypeDescriptor.GetProperties(row);
             return (props.Find(field, true) ?? TypeDescriptor.GetProperties(row).Find(field, true))?.GetValue(row);
         }
-        internal object ValueAt(int rowHandle, GridColumn column) => IsDataRow(rowHandle) ? ValueOf(Rows[rowHandle], column.FieldName, GridControl.list) : null;
 
         // Reads the rows of the source, sorts them and shows them in the grid.
         internal void Fill()

@@ -6,6 +6,7 @@ using System.ComponentModel;
 using System.Drawing;
 using System.Linq;
 using System.Text;
+using System.Text.RegularExpressions;
 using System.Windows.Forms;
 using DevExpress.Utils;
 using DevExpress.XtraPrinting;
@@ -111,63 +112,18 @@ namespace DevExpress.XtraReports.UI
             }
         }
 
-        // A small reduction of RTF to its text: groups of fonts, colours, styles and other hidden
-        // destinations are skipped, \par and \line end lines, \uN and \'hh give their characters.
+        // The RTF that the rich-edit stand-in, the Text setter and the report's resources write, reduced to
+        // its text: the font table is skipped, \par and \line end lines, \uN gives its character.
         internal static string RtfToText(string rtf)
         {
             if (string.IsNullOrEmpty(rtf) || !rtf.TrimStart().StartsWith(@"{\rtf")) return rtf ?? "";
             var text = new StringBuilder();
-            var hidden = new Stack<bool>();
-            bool skip = false;
-            int uc = 1, toSkip = 0;
-            Encoding code = Encoding.GetEncoding(1252);
-            for (int i = 0; i < rtf.Length; i++)
+            foreach (Match m in Regex.Matches(rtf, @"\{\\fonttbl(?:\{[^{}]*\}|[^{}])*\}|\\u(-?\d+)\??|\\([a-z]+)-?\d* ?|\\([\\{}])|[{}\r\n]|[^\\{}\r\n]+"))
             {
-                char c = rtf[i];
-                if (c == '{') { hidden.Push(skip); continue; }
-                if (c == '}') { skip = hidden.Count > 0 && hidden.Pop(); continue; }
-                if (c == '\r' || c == '\n') continue;
-                if (c != '\\')
-                {
-                    if (toSkip > 0) toSkip--;
-                    else if (!skip) text.Append(c);
-                    continue;
-                }
-                if (++i >= rtf.Length) break;
-                c = rtf[i];
-                if (c == '\\' || c == '{' || c == '}') { if (!skip) text.Append(c); continue; }
-                if (c == '*') { skip = true; continue; }
-                if (c == '~') { if (!skip) text.Append(' '); continue; }
-                if (c == '\'')
-                {
-                    if (i + 2 < rtf.Length)
-                    {
-                        byte b = Convert.ToByte(rtf.Substring(i + 1, 2), 16);
-                        if (toSkip > 0) toSkip--;
-                        else if (!skip) text.Append(code.GetString(new[] { b }));
-                    }
-                    i += 2;
-                    continue;
-                }
-                if (!char.IsLetter(c)) continue;
-                int start = i;
-                while (i < rtf.Length && char.IsLetter(rtf[i])) i++;
-                string word = rtf.Substring(start, i - start);
-                int numStart = i;
-                if (i < rtf.Length && rtf[i] == '-') i++;
-                while (i < rtf.Length && char.IsDigit(rtf[i])) i++;
-                int? num = i > numStart ? int.Parse(rtf.Substring(numStart, i - numStart)) : (int?)null;
-                if (i >= rtf.Length || rtf[i] != ' ') i--;
-                switch (word)
-                {
-                    case "par": case "line": if (!skip) text.Append('\n'); break;
-                    case "tab": if (!skip) text.Append('\t'); break;
-                    case "uc": uc = num ?? 1; break;
-                    case "u": if (!skip) text.Append((char)(num ?? 0)); toSkip = uc; break;
-                    case "ansicpg": try { code = Encoding.GetEncoding(num ?? 1252); } catch (Exception) { } break;
-                    case "fonttbl": case "colortbl": case "stylesheet": case "info": case "pict": case "header": case "footer":
-                        skip = true; break;
-                }
+                if (m.Groups[1].Success) text.Append((char)(short)int.Parse(m.Groups[1].Value));
+                else if (m.Groups[2].Success) { if (m.Groups[2].Value == "par" || m.Groups[2].Value == "line") text.Append('\n'); }
+                else if (m.Groups[3].Success) text.Append(m.Groups[3].Value);
+                else if ("{}\r\n".IndexOf(m.Value[0]) < 0) text.Append(m.Value);
             }
             return text.ToString().TrimEnd('\n');
         }

@@ -19,13 +19,7 @@ namespace DevExpress.XtraPrinting
 
     public partial class PaddingInfo
     {
-        private readonly int left, right, top, bottom;
-        private readonly float dpi;
-
-        public PaddingInfo(int left, int right, int top, int bottom, float dpi)
-        {
-            this.left = left; this.right = right; this.top = top; this.bottom = bottom; this.dpi = dpi;
-        }
+        public PaddingInfo(int left, int right, int top, int bottom, float dpi) { }
     }
 }
 

@@ -1,2 +1,0 @@
-// Stand-in for DevExpress (assembly marker).
-namespace DevExpress { }
