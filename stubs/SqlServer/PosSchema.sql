@@ -1,6 +1,7 @@
 -- Stand-in for the POS product's own database: the plainest schema of the tables that part 002's
 -- statements and the Mall API scripts read (sales documents AcCSM, their lines AcCSMD, the company
--- profile). Run batch by batch (split on GO) against a stand-in database; later issues extend it.
+-- profile) and its daily summary report procedure. Run batch by batch (split on GO) against a
+-- stand-in database; later issues extend it.
 IF NOT EXISTS (SELECT * FROM sysobjects WHERE id = OBJECT_ID(N'[dbo].[AcCSM]') AND type in (N'U'))
 BEGIN
 CREATE TABLE [dbo].[AcCSM](
@@ -53,6 +54,27 @@ BEGIN
 CREATE TABLE [dbo].[SysCompanyProfile](
 	[GSTRegistrationNo] [nvarchar](30) NULL
 ) ON [PRIMARY]
+END
+GO
+-- The POS product's daily summary report of the documents of a day range, voided ones only in VoidAmount.
+-- Part 002 calls it as (terminal, from, to) or as (from, to), which runs it again with no terminal (all of them).
+IF EXISTS (SELECT * FROM sysobjects WHERE id = OBJECT_ID(N'[dbo].[pfRpPOSDailySummary]') AND type in (N'P', N'PC'))
+DROP PROCEDURE [dbo].[pfRpPOSDailySummary]
+GO
+CREATE PROCEDURE [dbo].[pfRpPOSDailySummary] @P1 nvarchar(30), @P2 datetime, @P3 datetime = NULL
+AS
+BEGIN
+	SET NOCOUNT ON;
+	IF @P3 IS NULL
+		EXEC [dbo].[pfRpPOSDailySummary] NULL, @P1, @P2
+	ELSE
+		SELECT COUNT(CASE WHEN ISNULL(IsVoid, 'N') <> 'Y' THEN DocumentNo END) AS DocumentCount,
+			CAST(ISNULL(SUM(CASE WHEN ISNULL(IsVoid, 'N') <> 'Y' THEN Amount ELSE 0 END), 0) AS decimal(18, 2)) AS TotalSales,
+			CAST(ISNULL(SUM(CASE WHEN ISNULL(IsVoid, 'N') <> 'Y' THEN Discount ELSE 0 END), 0) AS decimal(18, 2)) AS Discount,
+			CAST(ISNULL(SUM(CASE WHEN ISNULL(IsVoid, 'N') <> 'Y' THEN Tax ELSE 0 END), 0) AS decimal(18, 2)) AS Tax,
+			CAST(ISNULL(SUM(CASE WHEN IsVoid = 'Y' THEN Amount ELSE 0 END), 0) AS decimal(18, 2)) AS VoidAmount
+		FROM dbo.AcCSM
+		WHERE (@P1 IS NULL OR Terminal = @P1) AND CAST(DocumentDate AS date) BETWEEN CAST(@P2 AS date) AND CAST(@P3 AS date)
 END
 GO
 -- The mall's own database of PellaNo (method 1) and Empire Shopping Gallery, made from this script too:

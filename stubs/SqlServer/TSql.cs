@@ -1,5 +1,5 @@
 // Stand-in for Microsoft SQL Server's query engine: runs the T-SQL that part 002 and its Mall API
-// scripts send (batches, IF/ELSE, BEGIN/END, DECLARE/SET, stored procedures kept in the database,
+// scripts send (batches, IF/ELSE, BEGIN/END, SET NOCOUNT, stored procedures kept in the database,
 // EXEC) by translating each statement to SQLite; each database is one SQLite file in the data folder.
 using System;
 using System.Collections.Generic;
@@ -377,8 +377,9 @@ namespace SqlServer
             for (int pos = 0; pos < defs.Count; pos++)
             {
                 var d = defs[pos];
-                if (pos >= args.Count) throw new SqlError("Procedure or function '" + name + "' expects parameter '" + d[0].T + "', which was not supplied.", 201);
-                vars[d[0].T] = Coerce(args[pos], d.Skip(1).Where(k => !k.W("AS")).ToList());
+                int eq = d.FindIndex(k => k.K == 'p' && k.T == "=");
+                if (pos >= args.Count && eq < 0) throw new SqlError("Procedure or function '" + name + "' expects parameter '" + d[0].T + "', which was not supplied.", 201);
+                vars[d[0].T] = Coerce(pos < args.Count ? args[pos] : Expr(d.Skip(eq + 1).ToList(), vars), d.Skip(1).Where(k => !k.W("AS")).ToList());
             }
             Exec(new Parser(body).All(), vars, res);
         }

@@ -193,9 +193,16 @@ Public Class SubmitTerminalMallsTests
         Assert.Contains("NEX1|20261214|2|09|2|120|0|0|1", Directory.GetFiles(FDir, "NEX1_*.txt").Select(Function(f) File.ReadAllText(f)))
     End Sub
 
-    <Fact>
-    Public Sub TheStarlingWritesHourlyFileAndZReportOfServerAndTerminals()
+    ' Smart POS merges the Z-reports into one row (NoOfTransaction | TotalSales | SumCash | SumCard |
+    ' SumOther | SumAmount | SumBillDiscount | SumTax | ...); TouchPOS lists the POS product's daily
+    ' summary of each database (DocumentCount | TotalSales | Discount | Tax | VoidAmount).
+    <Theory>
+    <InlineData("Smart POS", New String() {"(3 | 150.75 | 130.5 | 20.25 | 0 | 152.25 | 1.5 | 9 | 0 | 0 | 141.75)"})>
+    <InlineData("TouchPOS", New String() {"(1 | 100.5 | 1 | 6 | 70)", "(1 | 20.25 | 0.5 | 1 | 0)", "(1 | 30 | 0 | 2 | 0)"})>
+    Public Sub TheStarlingWritesHourlyFileAndZReportOfServerAndTerminals(ByVal strPOSProduct As String, ByVal zReportRows() As String)
         UseMall(SmartUserSystemSetting.SystemMallName.theStarling)
+        FDb.POSProduct = strPOSProduct
+        FDb.WriteProperty()
         FDb.WriteProperty_MalltheStarling(New MalltheStarling With {.TenantID = "STR1", .FileExportDirectory = FDir, .IsUploadToFtp = "N", .MallFtpPortNo = "21",
                                                                     .MallFtpAddress = "", .MallFtpUserName = "", .MallFtpPassword = "",
                                                                     .SalesSubmissionEffectiveDate = New Date(2026, 12, 1), .MallPosReg = Terminals()})
@@ -212,8 +219,7 @@ Public Class SubmitTerminalMallsTests
                      File.ReadAllText(ExportedFile("STR1_*.csv")))
         Dim strPdf As String = File.ReadAllText(Path.Combine(FDir, "STR1_20261214_ZRPT.pdf"))
         Assert.StartsWith("%PDF", strPdf)
-        ' NoOfTransaction | TotalSales | SumCash | SumCard | SumOther | SumAmount | SumBillDiscount | SumTax | ...
-        Assert.Contains("(3 | 150.75 | 130.5 | 20.25 | 0 | 152.25 | 1.5 | 9 | 0 | 0 | 141.75)", strPdf)
+        Assert.All(zReportRows, Sub(strRow) Assert.Contains(strRow, strPdf))
         AssertProcessLogged(DocDate)
     End Sub
 
