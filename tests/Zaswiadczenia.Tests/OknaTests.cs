@@ -28,27 +28,17 @@ namespace Zaswiadczenia.Tests
             XpoDefault.DataLayer = XpoDefault.GetDataLayer(SQLiteConnectionProvider.GetConnectionString(plik), AutoCreateOption.DatabaseAndSchema);
         }
 
-        static T Pole<T>(object okno, string nazwa)
-        {
-            return (T)okno.GetType().GetField(nazwa, BindingFlags.Instance | BindingFlags.NonPublic).GetValue(okno);
-        }
-
-        static void Wywolaj(object okno, string metoda)
-        {
-            okno.GetType().GetMethod(metoda, BindingFlags.Instance | BindingFlags.NonPublic).Invoke(okno, new object[] { null, EventArgs.Empty });
-        }
-
         [Fact]
         public void NotatkaDodanaJestDoWyboruNaLiscie()
         {
             using (var edytor = new DomyslnaNotatka_Okno())
             {
-                Pole<DevExpress.XtraEditors.MemoEdit>(edytor, "Tresc").Text = "Pojazd bez akumulatora";
-                Wywolaj(edytor, "PrzyciskOK_Click");
+                Okno.Pole<DevExpress.XtraEditors.MemoEdit>(edytor, "Tresc").Text = "Pojazd bez akumulatora";
+                Okno.Wywolaj(edytor, "PrzyciskOK_Click", null, EventArgs.Empty);
             }
             using (var lista = new DomyslnaNotatka_Lista())
             {
-                Pole<DevExpress.XtraGrid.Views.Grid.GridView>(lista, "WidokListy").FocusedRowHandle = 0;
+                Okno.Pole<DevExpress.XtraGrid.Views.Grid.GridView>(lista, "WidokListy").FocusedRowHandle = 0;
                 Assert.Equal("Pojazd bez akumulatora", lista.Notatka.Tresc);
             }
         }
@@ -58,17 +48,17 @@ namespace Zaswiadczenia.Tests
         {
             using (var okno = new PrzyjeciePojazdu_Okno())
             {
-                Wywolaj(okno, "PrzyjeciePojazdu_Okno_Shown");
-                Pole<DevExpress.XtraEditors.TextEdit>(okno, "pojazd_marka").Text = "Fiat";
-                Pole<DevExpress.XtraEditors.TextEdit>(okno, "pojazd_model").Text = "Panda";
-                Pole<DevExpress.XtraEditors.TextEdit>(okno, "pojazd_typ").Text = "169";
-                Pole<DevExpress.XtraEditors.TextEdit>(okno, "pojazd_kategoria").Text = "M1";
-                Pole<DevExpress.XtraEditors.CalcEdit>(okno, "pojazd_masa_wlasna").Value = 860m;
-                Wywolaj(okno, "PrzyciskOK_Click");
+                Okno.Wywolaj(okno, "PrzyjeciePojazdu_Okno_Shown", null, EventArgs.Empty);
+                Okno.Pole<DevExpress.XtraEditors.TextEdit>(okno, "pojazd_marka").Text = "Fiat";
+                Okno.Pole<DevExpress.XtraEditors.TextEdit>(okno, "pojazd_model").Text = "Panda";
+                Okno.Pole<DevExpress.XtraEditors.TextEdit>(okno, "pojazd_typ").Text = "169";
+                Okno.Pole<DevExpress.XtraEditors.TextEdit>(okno, "pojazd_kategoria").Text = "M1";
+                Okno.Pole<DevExpress.XtraEditors.CalcEdit>(okno, "pojazd_masa_wlasna").Value = 860m;
+                Okno.Wywolaj(okno, "PrzyciskOK_Click", null, EventArgs.Empty);
             }
             using (var katalog = new KatalogPojazdow())
             {
-                Pole<DevExpress.XtraGrid.Views.Grid.GridView>(katalog, "WidokListy").FocusedRowHandle = 0;
+                Okno.Pole<DevExpress.XtraGrid.Views.Grid.GridView>(katalog, "WidokListy").FocusedRowHandle = 0;
                 DefinicjaPojazdu pojazd = katalog.WybranyPojazd;
                 Assert.Equal(new object[] { "Fiat", "Panda", "169", "M1", 860m },
                     new object[] { pojazd.Marka, pojazd.Model, pojazd.Typ, pojazd.Kategoria, pojazd.MasaWlasna });
@@ -82,9 +72,9 @@ namespace Zaswiadczenia.Tests
             dokument.Save();
             using (var okno = new PrzyjeciePojazdu_Okno { Dokument = dokument })
             {
-                Wywolaj(okno, "PrzyjeciePojazdu_Okno_Shown");
-                Pole<DevExpress.XtraEditors.TextEdit>(okno, "numer_rejestracyjny").Text = "WE 4711K";
-                Wywolaj(okno, "PrzyciskOK_Click");
+                Okno.Wywolaj(okno, "PrzyjeciePojazdu_Okno_Shown", null, EventArgs.Empty);
+                Okno.Pole<DevExpress.XtraEditors.TextEdit>(okno, "numer_rejestracyjny").Text = "WE 4711K";
+                Okno.Wywolaj(okno, "PrzyciskOK_Click", null, EventArgs.Empty);
             }
             OtworzBaze();
             var zapisany = (PrzyjeciePojazdu)XpoDefault.Session.GetObjectByKey(typeof(PrzyjeciePojazdu), dokument.Oid);
@@ -99,7 +89,7 @@ namespace Zaswiadczenia.Tests
             using (var lista = new PrzyjeciePojazdu_Lista_Okno())
             {
                 lista.Show();
-                var widok = Pole<DevExpress.XtraGrid.Views.Grid.GridView>(lista, "WidokListy");
+                var widok = Okno.Pole<DevExpress.XtraGrid.Views.Grid.GridView>(lista, "WidokListy");
                 Assert.Equal(new[] { "10/2026/K", "9/2026/K" }, new[] { ((PrzyjeciePojazdu)widok.GetRow(0)).Numer, ((PrzyjeciePojazdu)widok.GetRow(1)).Numer });
             }
         }
@@ -112,13 +102,13 @@ namespace Zaswiadczenia.Tests
             {
                 using (var okno = new OknoUstawieniaWyborDrukarki())
                 {
-                    Pole<DevExpress.XtraEditors.ComboBoxEdit>(okno, "drukarka").Text = "Drukarka biurowa";
-                    Wywolaj(okno, "PrzyciskOK_Click");
+                    Okno.Pole<DevExpress.XtraEditors.ComboBoxEdit>(okno, "drukarka").Text = "Drukarka biurowa";
+                    Okno.Wywolaj(okno, "PrzyciskOK_Click", null, EventArgs.Empty);
                 }
                 using (var okno = new OknoWyborKlucza())
                 {
-                    Pole<DevExpress.XtraEditors.TextEdit>(okno, "sciezka").Text = "/tmp/klucz.dkf";
-                    Wywolaj(okno, "PrzyciskOK_Click");
+                    Okno.Pole<DevExpress.XtraEditors.TextEdit>(okno, "sciezka").Text = "/tmp/klucz.dkf";
+                    Okno.Wywolaj(okno, "PrzyciskOK_Click", null, EventArgs.Empty);
                 }
                 Ustawienia.Default.Reload();
                 Assert.Equal("Drukarka biurowa", Ustawienia.Default.NazwaDrukarki);
@@ -137,12 +127,12 @@ namespace Zaswiadczenia.Tests
         {
             using (var okno = new DaneStacji_Okno())
             {
-                Wywolaj(okno, "DaneStacji_Okno_Shown");
-                Pole<DevExpress.XtraEditors.TextEdit>(okno, "nazwa").Text = "Auto-Złom Sp. z o.o.";
-                Pole<DevExpress.XtraEditors.TextEdit>(okno, "nip").Text = "1234563218";
-                Pole<DevExpress.XtraEditors.ComboBoxEdit>(okno, "rodzaj_dzialalnosci").SelectedIndex = 1;
-                Pole<DevExpress.XtraEditors.TextEdit>(okno, "seria_kompletnych").Text = "%NUMER%/%ROK%/S";
-                Wywolaj(okno, "PrzyciskOK_Click");
+                Okno.Wywolaj(okno, "DaneStacji_Okno_Shown", null, EventArgs.Empty);
+                Okno.Pole<DevExpress.XtraEditors.TextEdit>(okno, "nazwa").Text = "Auto-Złom Sp. z o.o.";
+                Okno.Pole<DevExpress.XtraEditors.TextEdit>(okno, "nip").Text = "1234563218";
+                Okno.Pole<DevExpress.XtraEditors.ComboBoxEdit>(okno, "rodzaj_dzialalnosci").SelectedIndex = 1;
+                Okno.Pole<DevExpress.XtraEditors.TextEdit>(okno, "seria_kompletnych").Text = "%NUMER%/%ROK%/S";
+                Okno.Wywolaj(okno, "PrzyciskOK_Click", null, EventArgs.Empty);
             }
             OtworzBaze();
             UstawieniaPieczatki pieczatka = UstawieniaPieczatki.PobierzDane();
@@ -168,13 +158,13 @@ namespace Zaswiadczenia.Tests
             {
                 using (var okno = new Allemex.Dodatki.OknoBledu { Info = true })
                 {
-                    Pole<DevExpress.XtraEditors.TextEdit>(okno, "email").Text = "jan@example.com";
-                    Pole<DevExpress.XtraEditors.MemoEdit>(okno, "komentarz").Text = "Jak dodać logo?";
+                    Okno.Pole<DevExpress.XtraEditors.TextEdit>(okno, "email").Text = "jan@example.com";
+                    Okno.Pole<DevExpress.XtraEditors.MemoEdit>(okno, "komentarz").Text = "Jak dodać logo?";
                     okno.GetType().GetMethod("Wyslij", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(okno, null);
                 }
                 using (var okno = new Allemex.Dodatki.OknoBledu { Blad = "Błąd zapisu", Klasa = "Klasa: Test", OpisBledu = "at Test()" })
                 {
-                    Pole<DevExpress.XtraEditors.MemoEdit>(okno, "komentarz").Text = "Po kliknięciu Zapisz";
+                    Okno.Pole<DevExpress.XtraEditors.MemoEdit>(okno, "komentarz").Text = "Po kliknięciu Zapisz";
                     okno.GetType().GetMethod("Wyslij", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(okno, null);
                 }
                 string zapis = File.ReadAllText(plikZgloszen);

@@ -4,7 +4,6 @@
 using System;
 using System.IO;
 using System.Linq;
-using System.Reflection;
 using System.Text.RegularExpressions;
 using System.Windows.Forms;
 using DevExpress.Xpo;
@@ -23,31 +22,21 @@ namespace Zaswiadczenia.Tests
             Moduly.TrybDemo = true;
         }
 
-        static T Pole<T>(object okno, string nazwa)
-        {
-            return (T)okno.GetType().GetField(nazwa, BindingFlags.Instance | BindingFlags.NonPublic).GetValue(okno);
-        }
-
-        static void Wywolaj(object okno, string metoda, params object[] argumenty)
-        {
-            okno.GetType().GetMethod(metoda, BindingFlags.Instance | BindingFlags.NonPublic).Invoke(okno, argumenty);
-        }
-
         // Fills the certificate window and presses "Zapisz i drukuj"; returns the saved certificate and what was printed.
         static Tuple<PrzyjeciePojazdu, string> ZapiszIDrukuj(bool kompletny, string rejestracja, string vin, string wlasciciel)
         {
             using (var okno = new PrzyjeciePojazdu_Okno())
             {
-                Wywolaj(okno, "PrzyjeciePojazdu_Okno_Shown", null, EventArgs.Empty);
-                Pole<DevExpress.XtraEditors.CheckEdit>(okno, "kompletny").Checked = kompletny;
-                Pole<DevExpress.XtraEditors.TextEdit>(okno, "numer_rejestracyjny").Text = rejestracja;
-                Pole<DevExpress.XtraEditors.TextEdit>(okno, "numer_vin").Text = vin;
-                Pole<DevExpress.XtraEditors.TextEdit>(okno, "wlasciciel_nazwa").Text = wlasciciel;
-                Pole<DevExpress.XtraEditors.CalcEdit>(okno, "pojazd_masa_biezaca").Value = 1250m;
+                Okno.Wywolaj(okno, "PrzyjeciePojazdu_Okno_Shown", null, EventArgs.Empty);
+                Okno.Pole<DevExpress.XtraEditors.CheckEdit>(okno, "kompletny").Checked = kompletny;
+                Okno.Pole<DevExpress.XtraEditors.TextEdit>(okno, "numer_rejestracyjny").Text = rejestracja;
+                Okno.Pole<DevExpress.XtraEditors.TextEdit>(okno, "numer_vin").Text = vin;
+                Okno.Pole<DevExpress.XtraEditors.TextEdit>(okno, "wlasciciel_nazwa").Text = wlasciciel;
+                Okno.Pole<DevExpress.XtraEditors.CalcEdit>(okno, "pojazd_masa_biezaca").Value = 1250m;
                 var wydruk = new StringWriter();
                 TextWriter konsola = Console.Out;
                 Console.SetOut(wydruk);
-                try { Wywolaj(okno, "PrzyciskZapiszDrukuj_Click", null, EventArgs.Empty); }
+                try { Okno.Wywolaj(okno, "PrzyciskZapiszDrukuj_Click", null, EventArgs.Empty); }
                 finally { Console.SetOut(konsola); }
                 return Tuple.Create(okno.Dokument, wydruk.ToString());
             }
@@ -82,7 +71,7 @@ namespace Zaswiadczenia.Tests
             using (var lista = new PrzyjeciePojazdu_Lista_Okno())
             {
                 lista.Show();
-                Wywolaj(lista, "PrzyciskDrukuj_ItemClick", null, null);
+                Okno.Wywolaj(lista, "PrzyciskDrukuj_ItemClick", null, null);
                 Form podglad = Application.OpenForms.Cast<Form>().Last();
                 try
                 {
