@@ -1,13 +1,15 @@
 namespace Allemex.Wydruki
 {
     /// <summary>
-    /// Wydruk listy (A4 poziomo): pieczątka firmy, tytuł i lista w sekcji Detail.
+    /// Wydruk listy (A4 poziomo): ten sam układ co WydrukListyUniwersalny, na stronie obróconej.
     /// </summary>
-    public partial class WydrukListyUniwersalnyPoziomy : DevExpress.XtraReports.UI.XtraReport
+    public class WydrukListyUniwersalnyPoziomy : WydrukListyUniwersalny
     {
         public WydrukListyUniwersalnyPoziomy()
         {
-            InitializeComponent();
+            this.PageHeight = 827;
+            this.PageWidth = 1169;
+            this.TytulWydruku.SizeF = new System.Drawing.SizeF(1069F, 25F);
         }
     }
 }
