@@ -66,7 +66,7 @@ Public Class SubmitSalesPellaNo
         Try
             Dim cm = New SmartSQLClientCommand(String.Empty)
             Dim sql As String = String.Empty
-            If SmartClientEmbeddedDB.Instance.POSProduct = "Smart POS" Then
+            If SmartAccLib.SmartClientEmbeddedDB.Instance.POSProduct = "Smart POS" Then
                 sql = System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\Mall API\Script\PellaNo\SmartPOS\pfMallPOSSalesIntegration.sql"
             Else
                 sql = System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\Mall API\Script\PellaNo\TouchPOS\pfMallPOSSalesIntegration.sql"
@@ -96,7 +96,7 @@ Public Class SubmitSalesPellaNoM2RESTful
     Inherits SubmitSalesBased
     Public Overrides Sub StartProcess(ByVal dtDocumentDate As Date, ByRef eRsc As SmartAccErrMsgList)
         Dim erc As New SmartAccErrMsgList
-        If SmartClientEmbeddedDB.Instance.MyMallPellaNo.AuthenticationKey = "" Then
+        If SmartAccLib.SmartClientEmbeddedDB.Instance.MyMallPellaNo.AuthenticationKey = "" Then
             erc.Add("Authentication Key is Blank!" & vbCrLf & "Process Abort!")
         Else
             Dim cmq As New SmartSQLClientCommand("Exec dbo.pfMallPOSSalesIntegration @EID#s, @DocumentDate#d")
@@ -228,11 +228,11 @@ Public Class SubmitSalesPellaNoM2RESTful
         Try
             Dim cm = New SmartSQLClientCommand(String.Empty)
             Dim sql As String = String.Empty
-            If SmartClientEmbeddedDB.Instance.POSProduct = "Smart POS" Then
+            If SmartAccLib.SmartClientEmbeddedDB.Instance.POSProduct = "Smart POS" Then
                 sql = System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\Mall API\Script\PellaNo\PellaNoM2RESTful\SmartPOS\pfMallPOSSalesIntegration.sql"
-            ElseIf SmartClientEmbeddedDB.Instance.POSProduct = "Touch N POS" Or _
-                SmartClientEmbeddedDB.Instance.POSProduct = "OneEz" Or _
-                SmartClientEmbeddedDB.Instance.POSProduct = "OneF&B" Then
+            ElseIf SmartAccLib.SmartClientEmbeddedDB.Instance.POSProduct = "Touch N POS" Or _
+                SmartAccLib.SmartClientEmbeddedDB.Instance.POSProduct = "OneEz" Or _
+                SmartAccLib.SmartClientEmbeddedDB.Instance.POSProduct = "OneF&B" Then
                 sql = System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\Mall API\Script\PellaNo\PellaNoM2RESTful\TouchPOS\pfMallPOSSalesIntegration_TouchNPOS.sql"
             Else
                 sql = System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\Mall API\Script\PellaNo\PellaNoM2RESTful\TouchPOS\pfMallPOSSalesIntegration.sql"
@@ -267,7 +267,7 @@ Public Class SubmitSalesParadigmMall
         cm.SetParameter("DocumentDate", dtDocumentDate)
         Dim dtq As DataTable = cm.ExecuteDataTable
         ' The File Sequence
-        Dim sFileAlphabet As String = SmartClientEmbeddedDB.Instance.MyMallParadigmMall.FileExportDirectory
+        Dim sFileAlphabet As String = SmartAccLib.SmartClientEmbeddedDB.Instance.MyMallParadigmMall.FileExportDirectory
         Dim BReset As Boolean
 
         Dim sbSql As New System.Text.StringBuilder
@@ -352,7 +352,7 @@ Public Class SubmitSalesParadigmMall
         Try
             Dim cm = New SmartSQLClientCommand(String.Empty)
             Dim sql As String = String.Empty
-            If SmartClientEmbeddedDB.Instance.POSProduct = "Smart POS" Then
+            If SmartAccLib.SmartClientEmbeddedDB.Instance.POSProduct = "Smart POS" Then
                 sql = System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\Mall API\Script\ParadigmMall\SmartPOS\pfMallPOSSalesIntegration.sql"
             Else
                 sql = System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\Mall API\Script\ParadigmMall\TouchPOS\pfMallPOSSalesIntegration.sql"
