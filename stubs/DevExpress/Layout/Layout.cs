@@ -1,6 +1,7 @@
 // Stand-in for DevExpress XtraLayout: LayoutControl is a Panel hosting the controls at the places the
 // designer gave them; its items are plain objects that show or hide their control, put a caption label
-// beside it, and let a tabbed group switch its pages with a row of buttons.
+// beside it, show an empty space's visible text in its place, and let a tabbed group switch its pages
+// with a row of buttons.
 using System;
 using System.Collections.Generic;
 using System.Collections.ObjectModel;
@@ -110,12 +111,16 @@ namespace DevExpress.XtraLayout
         LayoutControlGroup root;
         readonly Dictionary<BaseLayoutItem, Control> captions = new Dictionary<BaseLayoutItem, Control>();
         bool initializing, arranging;
+        SizeF scale = new SizeF(1, 1);
 
         public LayoutControl() { AutoScroll = true; }
         public LayoutControlGroup Root { get => root; set { if (root != null) root.RootOwner = null; root = value; if (root != null) root.RootOwner = this; ArrangeItems(); } }
         public void BeginInit() => initializing = true;
         public void EndInit() { initializing = false; ArrangeItems(); }
         protected override void OnCreateControl() { base.OnCreateControl(); ArrangeItems(); }
+        // The form's scaling to its font moves the controls; the items' places, in the designer's units, follow.
+        protected override void ScaleControl(SizeF factor, BoundsSpecified specified) { scale = new SizeF(scale.Width * factor.Width, scale.Height * factor.Height); base.ScaleControl(factor, specified); }
+        Point At(int x, int y) => new Point((int)(x * scale.Width), (int)(y * scale.Height));
 
         static bool Hidden(BaseLayoutItem item) => item.Visibility == LayoutVisibility.Never;
 
@@ -160,6 +165,7 @@ namespace DevExpress.XtraLayout
                         if (shown && li.TextVisible && li.Text.Length > 0) AddCaption(li, c);
                     }
                     else if (item is TabbedControlGroup tabs && shown) AddTabButtons(tabs);
+                    else if (item is EmptySpaceItem es && shown && es.TextVisible && es.Parent != null) AddText(es);
                 }
             }
             finally { ResumeLayout(true); arranging = false; }
@@ -184,6 +190,26 @@ namespace DevExpress.XtraLayout
             captions[li] = label;
         }
 
+        void AddText(EmptySpaceItem es)
+        {
+            Point o = Origin(es.Parent), a = At(es.Location.X, es.Location.Y), b = At(es.Location.X + es.Size.Width, es.Location.Y + es.Size.Height);
+            var label = new Label { Text = es.Text, AutoSize = false, Bounds = new Rectangle(o.X + a.X, o.Y + a.Y, b.X - a.X, b.Y - a.Y), TextAlign = ContentAlignment.MiddleLeft, BackColor = Color.Transparent };
+            Controls.Add(label);
+            captions[es] = label;
+        }
+
+        // Where a group's items start: found from its shown items' controls (each ends at its item's right and
+        // bottom, less the item's padding), or else from its parent's, past its own padding, border and caption.
+        Point Origin(LayoutControlGroup g)
+        {
+            var ends = g.Items.OfType<LayoutControlItem>().Where(i => i.Control != null && !Hidden(i)).Select(i =>
+                { Point e = At(i.Location.X + i.Size.Width, i.Location.Y + i.Size.Height); return new Point(i.Control.Right + i.Padding.Right - e.X, i.Control.Bottom + i.Padding.Bottom - e.Y); }).ToList();
+            if (ends.Count > 0) return new Point(ends.Max(p => p.X), ends.Max(p => p.Y));
+            if (g.Parent == null) return Point.Empty;
+            Point o = Origin(g.Parent), a = At(g.Location.X + g.Padding.Left + (g.GroupBordersVisible ? 3 : 0), g.Location.Y + g.Padding.Top + (g.GroupBordersVisible ? 22 : 0));
+            return new Point(o.X + a.X, o.Y + a.Y);
+        }
+
         void AddTabButtons(TabbedControlGroup tabs)
         {
             var all = ControlsOf(tabs).ToList();
@@ -202,7 +228,7 @@ namespace DevExpress.XtraLayout
             captions[tabs] = strip;
         }
 
-        // A group's frame encloses its shown controls, their captions and the frames of its inner groups.
+        // A group's frame encloses its shown controls, their captions, its empty spaces' texts and the frames of its inner groups.
         Rectangle Frame(LayoutControlGroup g, out int th)
         {
             th = 0;
@@ -217,6 +243,7 @@ namespace DevExpress.XtraLayout
                     if (captions.TryGetValue(li, out var cap)) b = Rectangle.Union(b, cap.Bounds);
                 }
                 else if (item is LayoutControlGroup sub) b = Frame(sub, out _);
+                else if (captions.TryGetValue(item, out var text)) b = text.Bounds;
                 if (!b.IsEmpty) r = r.IsEmpty ? b : Rectangle.Union(r, b);
             }
             if (r.IsEmpty || !g.GroupBordersVisible || g.Parent is TabbedControlGroup) return r;
