@@ -22,12 +22,11 @@ Public Class MallPellaNo
 
     ''' <summary>
     ''' The service's address, ending in a slash: the appSettings key PellaNoServiceUrl of the
-    ''' program's i-Mall.exe.config, read at each call, else the mall's own address.
+    ''' program's i-Mall.exe.config, else the mall's own address.
     ''' </summary>
     Public Shared ReadOnly Property ServiceUrl As String
         Get
-            Dim setting As System.Configuration.KeyValueConfigurationElement = System.Configuration.ConfigurationManager.OpenExeConfiguration(GetType(MallPellaNo).Assembly.Location).AppSettings.Settings("PellaNoServiceUrl")
-            Return If(setting Is Nothing, "http://tms.1utama.com.my/POS/POSService.svc/", setting.Value)
+            Return If(System.Configuration.ConfigurationManager.AppSettings("PellaNoServiceUrl"), "http://tms.1utama.com.my/POS/POSService.svc/")
         End Get
     End Property
     ''' <summary>

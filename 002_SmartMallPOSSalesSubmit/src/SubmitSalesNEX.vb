@@ -52,6 +52,8 @@ Public Class SubmitSalesNEX
 
         'write sales data to file
         Dim FILE_NAME As String = SmartClientEmbeddedDB.Instance.MyMallNEX.FileExportDirectory
+        ' The file name carries the time only to the second (HHmmss).
+        System.Threading.Thread.Sleep(1000)
 
         With SmartClientEmbeddedDB.Instance.MyMallNEX
             If FILE_NAME.EndsWith("\") Then

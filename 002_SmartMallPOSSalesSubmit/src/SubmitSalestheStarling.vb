@@ -265,6 +265,8 @@ Public Class SubmitSalestheStarling
             Next
         End If
 
+        ' The file name carries the time only to the second (HHmmss).
+        System.Threading.Thread.Sleep(1000)
         With SmartClientEmbeddedDB.Instance.MyMalltheStarling
             If strPDFFilePathToExport.EndsWith("\") Then
                 ' The CSV name uses the run date and time, so each run after the first second

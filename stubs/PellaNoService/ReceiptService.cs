@@ -84,7 +84,7 @@ namespace PellaNoService
             {
                 string body;
                 using (var reader = new StreamReader(request.InputStream, Encoding.UTF8)) body = reader.ReadToEnd();
-                var receipts = JsonConvert.DeserializeObject<JArray>(body, new JsonSerializerSettings { DateParseHandling = DateParseHandling.None });
+                var receipts = JsonConvert.DeserializeObject<JArray>(body, new JsonSerializerSettings { DateParseHandling = DateParseHandling.None, FloatParseHandling = FloatParseHandling.Decimal });
                 lock (days)
                     foreach (JObject receipt in receipts)
                     {

@@ -418,7 +418,8 @@ namespace SqlServer
         void RunSql(List<Tok> t, Dictionary<string, object> vars, List<Result> res)
         {
             var used = new HashSet<string>(StringComparer.OrdinalIgnoreCase);
-            var sql = Translator.Translate(t, used, out bool databases);
+            var casts = new Dictionary<string, string>(StringComparer.OrdinalIgnoreCase);
+            var sql = Translator.Translate(t, used, out bool databases, casts);
             if (databases) FillDatabases();
             using (var cmd = new SQLiteCommand(sql, c))
             {
@@ -432,7 +433,7 @@ namespace SqlServer
                     if (r.FieldCount > 0)
                     {
                         result.Names = Enumerable.Range(0, r.FieldCount).Select(r.GetName).ToArray();
-                        result.Types = Enumerable.Range(0, r.FieldCount).Select(i => r.GetDataTypeName(i) ?? "").ToArray();
+                        result.Types = Enumerable.Range(0, r.FieldCount).Select(i => casts.TryGetValue(r.GetName(i), out var cast) ? cast : r.GetDataTypeName(i) ?? "").ToArray();
                         while (r.Read())
                         {
                             var row = new object[r.FieldCount];
@@ -450,6 +451,32 @@ namespace SqlServer
                     res.Add(result);
                 }
             }
+            if (t.Count > 2 && t[0].W("CREATE") && t[1].W("TABLE")) { int i = 2; DateTriggers(ObjName(t, ref i)); }
+        }
+
+        /// <summary>
+        /// SQL Server converts a text assigned to a date or datetime column to that type: triggers store such a
+        /// text (e.g. '2026-12-11') in the form a parameter is stored in ('2026-12-11 00:00:00').
+        /// </summary>
+        void DateTriggers(string table)
+        {
+            var cols = new List<string>();
+            using (var cmd = new SQLiteCommand("SELECT name, lower(type) FROM pragma_table_info(@t)", c))
+            {
+                cmd.Parameters.AddWithValue("@t", table);
+                using (var r = cmd.ExecuteReader())
+                    while (r.Read())
+                    {
+                        string col = Translator.Ident(r.GetString(0)), type = r.GetString(1);
+                        if (!type.Contains("date")) continue;
+                        string value = type.StartsWith("date") && !type.StartsWith("datetime") ? "date(" + col + ") || ' 00:00:00'" : "datetime(" + col + ")";
+                        cols.Add(col + " = CASE WHEN typeof(" + col + ") = 'text' AND " + col + " NOT LIKE '%.%' AND datetime(" + col + ") IS NOT NULL THEN " + value + " ELSE " + col + " END");
+                    }
+            }
+            if (cols.Count == 0) return;
+            string q = Translator.Ident(table), update = " BEGIN UPDATE " + q + " SET " + string.Join(", ", cols) + " WHERE rowid = NEW.rowid; END";
+            NonQuery("CREATE TRIGGER " + Translator.Ident("__dates_" + table + "_i") + " AFTER INSERT ON " + q + update);
+            NonQuery("CREATE TRIGGER " + Translator.Ident("__dates_" + table + "_u") + " AFTER UPDATE ON " + q + update);
         }
 
         void FillDatabases()
@@ -470,7 +497,7 @@ namespace SqlServer
         { "ORDER", "GROUP", "KEY", "INDEX", "TABLE", "SELECT", "FROM", "WHERE", "DEFAULT", "CHECK", "PRIMARY", "REFERENCES", "VALUES", "TRANSACTION", "TO", "AS", "ON", "BY", "IN", "IS", "NOT", "NULL", "AND", "OR", "SET", "ALL", "CASE", "WHEN", "THEN", "ELSE", "END", "LIMIT", "JOIN", "UNION", "GROUP", "COLUMN" };
         static readonly string[] CharTypes = { "NVARCHAR", "VARCHAR", "CHAR", "NCHAR", "NTEXT", "TEXT" };
 
-        static string Ident(string n) => Regex.IsMatch(n, @"^[A-Za-z_][A-Za-z0-9_]*$") && !Reserved.Contains(n) ? n : "\"" + n.Replace("\"", "\"\"") + "\"";
+        internal static string Ident(string n) => Regex.IsMatch(n, @"^[A-Za-z_][A-Za-z0-9_]*$") && !Reserved.Contains(n) ? n : "\"" + n.Replace("\"", "\"\"") + "\"";
 
         static string Lit(string s) => "'" + s.Replace("'", "''") + "'";
 
@@ -506,7 +533,8 @@ namespace SqlServer
 
         static bool P(List<Tok> t, int i, string p) => i < t.Count && t[i].K == 'p' && t[i].T == p;
 
-        public static string Translate(List<Tok> t, HashSet<string> used, out bool databases)
+        /// <summary>Translates a statement; casts (when given) receives the decimal type of each outermost CAST/CONVERT, by its alias and its text.</summary>
+        public static string Translate(List<Tok> t, HashSet<string> used, out bool databases, Dictionary<string, string> casts = null)
         {
             databases = false;
             var sb = new StringBuilder();
@@ -539,6 +567,11 @@ namespace SqlServer
                     sb.Append(' ').Append(w);
                     if (P(t, i + 1, "(")) { int j = Close(t, i + 1); if (!t[i + 2].W("MAX")) sb.Append('(').Append(t[i + 2].T).Append(')'); i = j; }
                     sb.Append(" COLLATE NOCASE");
+                    continue;
+                }
+                if (create && (w == "DECIMAL" || w == "NUMERIC" || w == "MONEY" || w == "SMALLMONEY") && (t[i - 1].K == 'w' || t[i - 1].K == 'b'))
+                {
+                    sb.Append(' ').Append(w).Append(" REAL"); // REAL affinity: a whole amount stays a number with decimals, as its arithmetic needs
                     continue;
                 }
                 if (k.K == 'b') { sb.Append(' ').Append(Ident(k.T)); continue; }
@@ -588,7 +621,16 @@ namespace SqlServer
                         if (call)
                         {
                             int j = Close(t, i + 1);
-                            sb.Append(' ').Append(Function(w, t, i + 2, j, used, ref databases));
+                            var f = Function(w, t, i + 2, j, used, ref databases);
+                            sb.Append(' ').Append(f);
+                            var inner = t.GetRange(i + 2, j - i - 2);
+                            var type = w == "CAST" ? inner.Skip(inner.FindLastIndex(x => x.W("AS")) + 1).ToList() : Split(inner, 0, inner.Count)[0];
+                            if (casts != null && depth == 0 && Regex.IsMatch(type[0].T, "^(decimal|numeric|money)$", RegexOptions.IgnoreCase))
+                            {
+                                var decl = string.Concat(type.Select(x => x.T));
+                                casts[f.Trim()] = decl;
+                                if (j + 2 < t.Count && t[j + 1].W("AS")) casts[t[j + 2].T] = decl;
+                            }
                             i = j;
                             continue;
                         }

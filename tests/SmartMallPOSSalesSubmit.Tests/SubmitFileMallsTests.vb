@@ -34,7 +34,7 @@ Public Class SubmitFileMallsTests
     Private Shared Sub InsertSales(ByVal sql As SqlStandIn, ByVal strDatabase As String)
         sql.Execute(strDatabase, "DELETE FROM dbo.AcCSM")
         For Each r As Object() In {New Object() {"CS0001", Day1.AddHours(10), 10.25, 1.0, 0.6, 0.0, "N"},
-                                  New Object() {"CS0002", Day1.AddHours(15), 20.5, 0.0, 1.2, 0.05, "N"},
+                                  New Object() {"CS0002", Day1.AddHours(15), 19.75, 0.0, 1.2, 0.05, "N"},
                                   New Object() {"CS0003", Day1.AddHours(16), 99.99, 0.0, 5.0, 0.0, "Y"},
                                   New Object() {"CS0004", Day2.AddHours(9), 5.15, 0.0, 0.3, 0.0, "N"}}
             sql.Execute(strDatabase, "INSERT INTO dbo.AcCSM (DocumentNo, DocumentDate, Terminal, Amount, Discount, Tax, RoundAmt, IsVoid) VALUES (@p0, @p1, 'POS01', @p2, @p3, @p4, @p5, @p6)", r)
@@ -102,7 +102,7 @@ Public Class SubmitFileMallsTests
         Dim errors As SmartAccErrMsgList = Submit(Configure(strMall, FDir), Day1, Day2)
 
         Assert.Equal("", errors.Text)
-        Assert.Equal("T01,20261201,2,30.75" & Environment.NewLine, File.ReadAllText(Path.Combine(FDir, strFile1)))
+        Assert.Equal("T01,20261201,2,30.00" & Environment.NewLine, File.ReadAllText(Path.Combine(FDir, strFile1)))
         Assert.Equal("T01,20261202,1,5.15" & Environment.NewLine, File.ReadAllText(Path.Combine(FDir, strFile2)))
         Assert.Equal({Day1, Day2}, LoggedDays(FSql))
     End Sub
@@ -114,8 +114,8 @@ Public Class SubmitFileMallsTests
         Dim errors As SmartAccErrMsgList = Submit(proc, Day1, Day1)
 
         Assert.Equal("", errors.Text)
-        Assert.Equal("T01,20261201,2,30.75" & Environment.NewLine, File.ReadAllText(Path.Combine(FDir, "T01_20261201_A.txt")))
-        Assert.Equal("T01,20261201,2,30.75" & Environment.NewLine, File.ReadAllText(Path.Combine(FDir, "T01_20261201_B.txt")))
+        Assert.Equal("T01,20261201,2,30.00" & Environment.NewLine, File.ReadAllText(Path.Combine(FDir, "T01_20261201_A.txt")))
+        Assert.Equal("T01,20261201,2,30.00" & Environment.NewLine, File.ReadAllText(Path.Combine(FDir, "T01_20261201_B.txt")))
         Assert.Equal("T01,20261202,1,5.15" & Environment.NewLine, File.ReadAllText(Path.Combine(FDir, "T01_20261202_A.txt")))
         Dim dt As DataTable = FSql.Query(SqlStandIn.POSDatabase, "SELECT DocumentDate, PrintCount FROM dbo.AcMallProcessLog ORDER BY DocumentDate")
         Assert.Equal({"2", "1"}, dt.Rows.Cast(Of DataRow).Select(Function(r) r("PrintCount").ToString).ToArray())
@@ -127,7 +127,7 @@ Public Class SubmitFileMallsTests
         Dim errors As SmartAccErrMsgList = Submit(Configure("EastCoastMall", FDir), Day1, Day2)
 
         Assert.Equal("", errors.Text)
-        Assert.Equal("DT012026120100000030.75", File.ReadAllText(Path.Combine(FDir, "DT01.000.txt")))
+        Assert.Equal("DT012026120100000030.00", File.ReadAllText(Path.Combine(FDir, "DT01.000.txt")))
         Assert.Equal("DT012026120200000005.15", File.ReadAllText(Path.Combine(FDir, "DT01.001.txt")))
         Assert.Equal({Day1, Day2}, LoggedDays(FSql))
     End Sub
@@ -141,8 +141,8 @@ Public Class SubmitFileMallsTests
         Assert.Equal(2, files.Length)
         Assert.Matches("^dT01_POS01_1_\d{10}\.txt$", files(0))
         Assert.Matches("^dT01_POS01_2_\d{10}\.txt$", files(1))
-        Assert.Equal("T01|POS01|20261201|1|CS0001|CS0002|2|31.75|1.8|0|0|0|1|0.05|30.75", File.ReadAllText(Path.Combine(FDir, files(0))))
-        Assert.Equal("T01|POS01|20261202|2|CS0004|CS0004|1|5.15|0.3|0|0|0|0|0|5.15", File.ReadAllText(Path.Combine(FDir, files(1))))
+        Assert.Equal("T01|POS01|20261201|1|CS0001|CS0002|2|31.00|1.80|0|0|0|1.00|0.05|30.00", File.ReadAllText(Path.Combine(FDir, files(0))))
+        Assert.Equal("T01|POS01|20261202|2|CS0004|CS0004|1|5.15|0.30|0|0|0|0.00|0.00|5.15", File.ReadAllText(Path.Combine(FDir, files(1))))
         Assert.Equal({Day1, Day2}, LoggedDays(FSql))
     End Sub
 
@@ -169,7 +169,7 @@ Public Class SubmitFileMallsTests
             Dim errors As SmartAccErrMsgList = Submit(Configure("QuillCityMall", FDir, intPort), Day1, Day2)
 
             Assert.Equal("", errors.Text)
-            Assert.Equal("T01,20261201,2,30.75" & Environment.NewLine, File.ReadAllText(Path.Combine(FDir, "sent", "T01-01122026.csv")))
+            Assert.Equal("T01,20261201,2,30.00" & Environment.NewLine, File.ReadAllText(Path.Combine(FDir, "sent", "T01-01122026.csv")))
             Assert.Equal("T01,20261202,1,5.15" & Environment.NewLine, File.ReadAllText(Path.Combine(FDir, "sent", "T01-02122026.csv")))
             For Each strZip As String In {"T01-01122026.zip", "T01-02122026.zip"}
                 Assert.Equal(File.ReadAllBytes(Path.Combine(FDir, "sent", strZip)), File.ReadAllBytes(Path.Combine(strRoot, strZip)))
@@ -205,8 +205,8 @@ Public Class SubmitFileMallsTests
             Dim errors As SmartAccErrMsgList = Submit(New SubmitSalesKLIA, Day1, Day2)
 
             Assert.Equal("", errors.Text)
-            Assert.Equal("T01,20261201,2,30.75" & Environment.NewLine & "T01,20261201,1,7.25" & Environment.NewLine, File.ReadAllText(Path.Combine(FDir, "T01_20261201.csv")))
-            Assert.Equal("T01,20261202,1,5.15" & Environment.NewLine & "T01,20261202,0,0" & Environment.NewLine, File.ReadAllText(Path.Combine(FDir, "T01_20261202.csv")))
+            Assert.Equal("T01,20261201,2,30.00" & Environment.NewLine & "T01,20261201,1,7.25" & Environment.NewLine, File.ReadAllText(Path.Combine(FDir, "T01_20261201.csv")))
+            Assert.Equal("T01,20261202,1,5.15" & Environment.NewLine & "T01,20261202,0,0.00" & Environment.NewLine, File.ReadAllText(Path.Combine(FDir, "T01_20261202.csv")))
             Assert.Equal({Day1, Day2}, LoggedDays(FSql))
         Finally
             SmartLicenseInfo.Instance.ProductLicenseUserCount = intUserCount

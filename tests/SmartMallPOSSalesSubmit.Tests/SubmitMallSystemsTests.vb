@@ -15,11 +15,9 @@ Public Class SubmitMallSystemsTests
     Private Const Key As String = "UGVsbGFObzpUMDE="
     Private ReadOnly FSql As New SqlStandIn
     Private ReadOnly FDb As SmartClientEmbeddedDB = SmartClientEmbeddedDB.Instance
-    Private ReadOnly FConfigFile As String = GetType(MallPellaNo).Assembly.Location & ".config"
-    Private ReadOnly FConfig As String = File.ReadAllText(FConfigFile)
 
     Public Sub New()
-        For Each r As Object() In {New Object() {"CS0001", Day1.AddHours(10), 10.25D, 1D, 0.6D, 0D, 0D},
+        For Each r As Object() In {New Object() {"CS0001", Day1.AddHours(10), 100D, 10D, 6D, 0D, 0D},
                                   New Object() {"CS0002", Day1.AddHours(15), 20.5D, 0D, 1.2D, 2.05D, 0.05D},
                                   New Object() {"CS0003", Day2.AddHours(9), 5.15D, 0D, 0.3D, 0D, 0D}}
             FSql.Execute(SqlStandIn.POSDatabase, "INSERT INTO dbo.AcCSM (DocumentNo, DocumentDate, DocumentTime, Terminal, Amount, Discount, Tax, Tax1, RoundAmt, IsVoid) " &
@@ -30,16 +28,23 @@ Public Class SubmitMallSystemsTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        File.WriteAllText(FConfigFile, FConfig)
+        SetServiceUrl(Nothing)
         FSql.Dispose()
     End Sub
 
-    ''' <summary>Points the program's PellaNoServiceUrl setting (i-Mall.exe.config beside it) at the address.</summary>
-    Private Sub SetServiceUrl(ByVal strUrl As String)
-        Dim config As New Xml.XmlDocument
-        config.LoadXml(FConfig)
-        CType(config.SelectSingleNode("//appSettings/add[@key='PellaNoServiceUrl']"), Xml.XmlElement).SetAttribute("value", strUrl)
-        config.Save(FConfigFile)
+    ''' <summary>
+    ''' Writes the PellaNoServiceUrl setting (Nothing removes it) into the running program's config, which the
+    ''' program reads through ConfigurationManager.AppSettings.
+    ''' </summary>
+    Private Shared Sub SetServiceUrl(ByVal strUrl As String)
+        Dim config As System.Configuration.Configuration = System.Configuration.ConfigurationManager.OpenExeConfiguration(System.Configuration.ConfigurationUserLevel.None)
+        config.AppSettings.Settings.Remove("PellaNoServiceUrl")
+        If strUrl IsNot Nothing Then config.AppSettings.Settings.Add("PellaNoServiceUrl", strUrl)
+        config.Save(System.Configuration.ConfigurationSaveMode.Modified, True)
+        System.Configuration.ConfigurationManager.RefreshSection("appSettings")
+        ' Mono's RefreshSection keeps the file it loaded first: drop it, so that the next read loads the saved one.
+        Dim configSystem As Object = GetType(System.Configuration.ConfigurationManager).GetField("configSystem", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
+        configSystem.GetType().GetField("cfg", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(configSystem, Nothing)
     End Sub
 
     ''' <summary>What btnSubmit_Click does after the licence check and the confirmation; returns the errors.</summary>
@@ -87,7 +92,7 @@ Public Class SubmitMallSystemsTests
 
         Dim rows = FSql.Query("MallDB", "SELECT * FROM dbo.posmaster ORDER BY sale_id").Rows.Cast(Of DataRow).
             Select(Function(r) String.Join("|", r.ItemArray.Select(Function(v) If(TypeOf v Is Date, CDate(v).ToString("yyyy-MM-dd HH:mm"), If(TypeOf v Is String, v, CDec(v).ToString("0.##", Globalization.CultureInfo.InvariantCulture)))))).ToArray()
-        Assert.Equal({"CS0001|2026-12-01 10:00|SALE|11.25|8.89|1|5.85|0.6|10.85", "CS0002|2026-12-01 15:00|VOID|20.5|0|0|5.85|1.2|23.8"},
+        Assert.Equal({"CS0001|2026-12-01 10:00|SALE|110|9.09|10|6|6|106", "CS0002|2026-12-01 15:00|VOID|20.5|0|0|5.85|1.2|23.8"},
                      rows)
         Assert.Equal({Day1}, LoggedDays())
     End Sub
@@ -118,10 +123,10 @@ Public Class SubmitMallSystemsTests
             ' The third day has no receipts: the service returns none, so that day is reported and not logged.
             Assert.Equal("Sales Submission 2026-12-03 Unsuccessful!" & vbCrLf & "Please try again later.", errors.Text.Trim())
 
-            Assert.Equal("[{""ReceiptNo"":""CS0001"",""ReceiptDateAndTime"":""2026-12-01T10:00:00"",""SubTotal"":11.25,""DiscountPercent"":8.89,""DiscountAmount"":1," &
-                         """GstPercent"":5.85,""GstAmount"":0.6,""ServiceChargePercent"":0,""ServiceChargeAmount"":0,""GrandTotal"":10.85,""IsTest"":false,""IsVoid"":false}," &
-                         "{""ReceiptNo"":""CS0002"",""ReceiptDateAndTime"":""2026-12-01T15:00:00"",""SubTotal"":20.5,""DiscountPercent"":0,""DiscountAmount"":0," &
-                         """GstPercent"":5.85,""GstAmount"":1.2,""ServiceChargePercent"":10,""ServiceChargeAmount"":2.05,""GrandTotal"":23.8,""IsTest"":false,""IsVoid"":false}]",
+            Assert.Equal("[{""ReceiptNo"":""CS0001"",""ReceiptDateAndTime"":""2026-12-01T10:00:00"",""SubTotal"":110.00,""DiscountPercent"":9.09,""DiscountAmount"":10.00," &
+                         """GstPercent"":6.00,""GstAmount"":6.00,""ServiceChargePercent"":0.00,""ServiceChargeAmount"":0.00,""GrandTotal"":106.00,""IsTest"":false,""IsVoid"":false}," &
+                         "{""ReceiptNo"":""CS0002"",""ReceiptDateAndTime"":""2026-12-01T15:00:00"",""SubTotal"":20.50,""DiscountPercent"":0.00,""DiscountAmount"":0.00," &
+                         """GstPercent"":5.85,""GstAmount"":1.20,""ServiceChargePercent"":10.00,""ServiceChargeAmount"":2.05,""GrandTotal"":23.80,""IsTest"":false,""IsVoid"":false}]",
                          GetReceipts(service, "20261201/20261201"))
             Assert.Contains("""ReceiptNo"":""CS0003""", GetReceipts(service, "20261202/20261202"))
             Assert.Equal({Day1, Day2}, LoggedDays())

@@ -98,7 +98,7 @@ Public Class SubmitTerminalMallsTests
     End Function
 
     Private Sub AssertProcessLogged(ByVal ParamArray dates() As Date)
-        Dim strTable As String = If(dates.Length > 1, "AcMallBrandOutletProcessLog", "AcMallProcessLog")
+        Dim strTable As String = If(FDb.EnableBrandOutletSalesIntegration = "Y", "AcMallBrandOutletProcessLog", "AcMallProcessLog")
         Dim dt As DataTable = FSql.Query(SqlStandIn.POSDatabase, "SELECT DocumentDate, LastProcessDate FROM dbo." & strTable & " ORDER BY DocumentDate")
         Assert.Equal(dates, dt.Rows.Cast(Of DataRow).Select(Function(r) CDate(r("DocumentDate"))).ToArray())
         Assert.All(dt.Rows.Cast(Of DataRow), Sub(r) Assert.Equal(Today, CDate(r("LastProcessDate"))))
@@ -129,7 +129,7 @@ Public Class SubmitTerminalMallsTests
         Submit(New SubmitSalesNUSentral, DocDate)
 
         Dim strFile As String = ExportedFile("NUS1_20261214_*.txt")
-        Assert.Equal(HourLines("NUS1|20261214|1|{0}|", "0|0|0|0|0", New Dictionary(Of Integer, String) From {{10, "4|179.75|10|1.5|5"}, {15, "1|30|2|0|3"}}),
+        Assert.Equal(HourLines("NUS1|20261214|1|{0}|", "0|0.00|0.00|0.00|0", New Dictionary(Of Integer, String) From {{10, "4|179.75|10.00|1.50|5"}, {15, "1|30.00|2.00|0.00|3"}}),
                      File.ReadAllText(strFile))
         Assert.Equal("1", FDb.MyMallNUSentral.AutoRunningNo)
         Dim ds As New DataSet
@@ -167,12 +167,15 @@ Public Class SubmitTerminalMallsTests
         Sale("POS01", "A1", 10, 20.25D, 1, 0.5D, 4)
         Sale("POS02", "B1", 20, 30, 2, 0, 3)
 
-        Submit(New SubmitSalesNEX, DocDate)
+        Submit(New SubmitSalesNEX, DocDate.AddDays(-1), DocDate)
 
-        ' Hour and pax are the server's; counts and amounts add every terminal's.
-        Assert.Equal("NEX1|20261214|1|18|4|200.75|12|1.5|3", File.ReadAllText(ExportedFile("NEX1_*.txt")))
-        Assert.Equal("1", FDb.MyMallNEX.AutoRunningNo)
-        AssertProcessLogged(DocDate)
+        ' A file a day; hour and pax are the server's; counts and amounts add every terminal's.
+        Dim files() As String = Directory.GetFiles(FDir, "NEX1_*.txt").OrderBy(Function(f) f).ToArray()
+        Assert.Equal(2, files.Length)
+        Assert.StartsWith("NEX1|20261213|1|", File.ReadAllText(files(0)))
+        Assert.Equal("NEX1|20261214|2|18|4|200.75|12|1.5|3", File.ReadAllText(files(1)))
+        Assert.Equal("2", FDb.MyMallNEX.AutoRunningNo)
+        AssertProcessLogged(DocDate.AddDays(-1), DocDate)
     End Sub
 
     <Fact>
@@ -198,7 +201,7 @@ Public Class SubmitTerminalMallsTests
     ' summary of each database (DocumentCount | TotalSales | Discount | Tax | VoidAmount).
     <Theory>
     <InlineData("Smart POS", New String() {"(3 | 150.75 | 130.5 | 20.25 | 0 | 152.25 | 1.5 | 9 | 0 | 0 | 141.75)"})>
-    <InlineData("TouchPOS", New String() {"(1 | 100.5 | 1 | 6 | 70)", "(1 | 20.25 | 0.5 | 1 | 0)", "(1 | 30 | 0 | 2 | 0)"})>
+    <InlineData("TouchPOS", New String() {"(1 | 100.50 | 1.00 | 6.00 | 70.00)", "(1 | 20.25 | 0.50 | 1.00 | 0.00)", "(1 | 30.00 | 0.00 | 2.00 | 0.00)"})>
     Public Sub TheStarlingWritesHourlyFileAndZReportOfServerAndTerminals(ByVal strPOSProduct As String, ByVal zReportRows() As String)
         UseMall(SmartUserSystemSetting.SystemMallName.theStarling)
         FDb.POSProduct = strPOSProduct
@@ -212,21 +215,24 @@ Public Class SubmitTerminalMallsTests
         Sale("POS01", "A1", 10, 20.25D, 1, 0.5D, 1, strCardType:="VISA")
         Sale("POS02", "B1", 15, 30, 2, 0, 3)
 
-        Submit(New SubmitSalestheStarling, DocDate)
+        Submit(New SubmitSalestheStarling, DocDate.AddDays(-1), DocDate)
 
-        ' Day 14 counted from the effective date 2026-12-01.
-        Assert.Equal(HourLines("STR1|20261214|14|{0}|", "0|0|0|0|0|0", New Dictionary(Of Integer, String) From {{10, "2|120.75|7|1.5|70|3"}, {15, "1|30|2|0|0|3"}}),
-                     File.ReadAllText(ExportedFile("STR1_*.csv")))
+        ' A file a day; day 14 counted from the effective date 2026-12-01.
+        Dim files() As String = Directory.GetFiles(FDir, "STR1_*.csv").OrderBy(Function(f) f).ToArray()
+        Assert.Equal(2, files.Length)
+        Assert.StartsWith("STR1|20261213|13|00|", File.ReadAllText(files(0)))
+        Assert.Equal(HourLines("STR1|20261214|14|{0}|", "0|0.00|0.00|0.00|0.00|0", New Dictionary(Of Integer, String) From {{10, "2|120.75|7.00|1.50|70.00|3"}, {15, "1|30.00|2.00|0.00|0.00|3"}}),
+                     File.ReadAllText(files(1)))
         Dim strPdf As String = File.ReadAllText(Path.Combine(FDir, "STR1_20261214_ZRPT.pdf"))
         Assert.StartsWith("%PDF", strPdf)
         Assert.All(zReportRows, Sub(strRow) Assert.Contains(strRow, strPdf))
-        AssertProcessLogged(DocDate)
+        AssertProcessLogged(DocDate.AddDays(-1), DocDate)
     End Sub
 
     Private Sub AssertHourlyPaymentFile(ByVal strFile As String, ByVal strTenant As String)
         ' EID|run no.|date|hour|receipts|sales|GST|discount|service charge|pax|cash|NETS|Visa|Master|Amex|voucher|others|GST registered
-        Assert.Equal(HourLines(strTenant & "|1|20261214|{0}|", "0|0|0|0|0|0|0|0|0|0|0|0|0|N",
-                               New Dictionary(Of Integer, String) From {{10, "3|150.75|8|1.5|0|4|100.5|0|20.25|0|0|0|30|N"}, {15, "1|30|2|0|0|3|0|30|0|0|0|0|0|N"}}),
+        Assert.Equal(HourLines(strTenant & "|1|20261214|{0}|", "0|0.00|0.00|0.00|0.00|0|0.00|0.00|0.00|0.00|0.00|0.00|0.00|N",
+                               New Dictionary(Of Integer, String) From {{10, "3|150.75|8.00|1.50|0.00|4|100.50|0.00|20.25|0.00|0.00|0.00|30.00|N"}, {15, "1|30.00|2.00|0.00|0.00|3|0.00|30.00|0.00|0.00|0.00|0.00|0.00|N"}}),
                      File.ReadAllText(strFile))
     End Sub
 
@@ -345,6 +351,8 @@ Public Class SubmitTerminalMallsTests
         Line(SqlStandIn.POSDatabase, "R1", 2, "222", 1, 5)
         Sale(SqlStandIn.POSDatabase, "R2", 11, 8, strCardType:="VISA")
         Line(SqlStandIn.POSDatabase, "R2", 1, "111", 1, 8)
+        ' A voided receipt of the day, its date written as a literal.
+        FSql.Execute(SqlStandIn.POSDatabase, "INSERT INTO dbo.AcCSM (DocumentNo, DocumentDate, DocumentTime, Terminal, Cashier, Amount, IsVoid) VALUES ('R3', '2026-12-14', '2026-12-14 12:00:00', '02', 'BOB', 5, 'Y')")
 
         Submit(New SubmitSalesJohorPremiumOutlets, DocDate)
 
@@ -385,7 +393,7 @@ Public Class SubmitTerminalMallsTests
         Assert.StartsWith("MSG,TP1,VX1,", lines(0))
         Assert.EndsWith(",1,SALESO", lines(0))
         Assert.StartsWith("HDR,261206T261212,20261212,SOLD1,SHIP1,", lines(1))
-        Assert.Equal({"DTL,1,,B111,5,50,10", "DTL,2,,B222,1,5,5", "TRL,4,261206T261212", "END,1,1"}, lines.Skip(2).Take(4).ToArray())
+        Assert.Equal({"DTL,1,,B111,5.00,50.00,10.00", "DTL,2,,B222,1.00,5.00,5.00", "TRL,4,261206T261212", "END,1,1"}, lines.Skip(2).Take(4).ToArray())
         AssertProcessLogged(Enumerable.Range(6, 7).Select(Function(d) New Date(2026, 12, d)).ToArray())
     End Sub
 End Class
