@@ -621,11 +621,9 @@ namespace SqlServer
                         if (call)
                         {
                             int j = Close(t, i + 1);
-                            var f = Function(w, t, i + 2, j, used, ref databases);
+                            var f = Function(w, t, i + 2, j, used, ref databases, out var type);
                             sb.Append(' ').Append(f);
-                            var inner = t.GetRange(i + 2, j - i - 2);
-                            var type = w == "CAST" ? inner.Skip(inner.FindLastIndex(x => x.W("AS")) + 1).ToList() : Split(inner, 0, inner.Count)[0];
-                            if (casts != null && depth == 0 && Regex.IsMatch(type[0].T, "^(decimal|numeric|money)$", RegexOptions.IgnoreCase))
+                            if (casts != null && depth == 0 && type != null && Regex.IsMatch(type[0].T, "^(decimal|numeric|money)$", RegexOptions.IgnoreCase))
                             {
                                 var decl = string.Concat(type.Select(x => x.T));
                                 casts[f.Trim()] = decl;
@@ -642,8 +640,10 @@ namespace SqlServer
             return sb.ToString();
         }
 
-        static string Function(string f, List<Tok> t, int from, int to, HashSet<string> used, ref bool databases)
+        /// <summary>Translates CAST, CONVERT, DATEADD or DATEDIFF; type is the target type of CAST and CONVERT, else null.</summary>
+        static string Function(string f, List<Tok> t, int from, int to, HashSet<string> used, ref bool databases, out List<Tok> type)
         {
+            type = null;
             var args = Split(t, from, to);
             bool db = false;
             string Tr(List<Tok> x) { var s = Translate(x, used, out bool d); db |= d; return s; }
@@ -652,9 +652,10 @@ namespace SqlServer
             {
                 var a = args[0];
                 int asAt = a.FindLastIndex(k => k.W("AS"));
-                result = Conv(a.Skip(asAt + 1).ToList(), Tr(a.Take(asAt).ToList()), null);
+                type = a.Skip(asAt + 1).ToList();
+                result = Conv(type, Tr(a.Take(asAt).ToList()), null);
             }
-            else if (f == "CONVERT") result = Conv(args[0], Tr(args[1]), args.Count > 2 ? args[2][0].T : null);
+            else if (f == "CONVERT") result = Conv(type = args[0], Tr(args[1]), args.Count > 2 ? args[2][0].T : null);
             else
             {
                 var part = args[0][0].T.ToLowerInvariant();
