@@ -13,7 +13,7 @@ Public Class MalltheStarling
     Private FMallFtpUserName As String
     Private FMallFtpPassword As String
     Private FSalesSubmissionEffectiveDate As Date
-    Private FMallPosReg As DataTable
+    Private FMallPosReg As DataTable = New DataTable("AcMalltheStarlingPosReg")
 
     Public Property TenantID() As String
         Get
