@@ -68,17 +68,21 @@ namespace DevExpress.XtraEditors.Repository
         public AppearanceObject Appearance { get; } = new AppearanceObject();
         public BorderStyles BorderStyle { get; set; }
         public bool AutoHeight { get; set; } = true;
-        public bool ReadOnly { get => readOnly; set { readOnly = value; Changed?.Invoke(); } }
+        public bool ReadOnly { get => readOnly; set { readOnly = value; OnChanged(); } }
         public string Name { get; set; }
         public void BeginInit() { }
         public void EndInit() { }
+        // A change applies to the editor at once.
+        protected void OnChanged() => Changed?.Invoke();
     }
 
     public partial class RepositoryItemTextEdit : RepositoryItem
     {
+        char passwordChar;
+        int maxLength;
         public MaskProperties Mask { get; } = new MaskProperties();
-        public char PasswordChar { get; set; }
-        public int MaxLength { get; set; }
+        public char PasswordChar { get => passwordChar; set { passwordChar = value; OnChanged(); } }
+        public int MaxLength { get => maxLength; set { maxLength = value; OnChanged(); } }
     }
 
     public partial class RepositoryItemButtonEdit : RepositoryItemTextEdit
