@@ -433,7 +433,9 @@ namespace SqlServer
                     if (r.FieldCount > 0)
                     {
                         result.Names = Enumerable.Range(0, r.FieldCount).Select(r.GetName).ToArray();
-                        result.Types = Enumerable.Range(0, r.FieldCount).Select(i => casts.TryGetValue(r.GetName(i), out var cast) ? cast : r.GetDataTypeName(i) ?? "").ToArray();
+                        var numerics = NumericItems(t);
+                        result.Types = Enumerable.Range(0, r.FieldCount).Select(i => casts.TryGetValue(r.GetName(i), out var cast) ? cast
+                            : numerics != null && i < numerics.Count && numerics[i] >= 0 ? "decimal(38," + numerics[i] + ")" : r.GetDataTypeName(i) ?? "").ToArray();
                         while (r.Read())
                         {
                             var row = new object[r.FieldCount];
@@ -452,6 +454,112 @@ namespace SqlServer
                 }
             }
             if (t.Count > 2 && t[0].W("CREATE") && t[1].W("TABLE")) { int i = 2; DateTriggers(ObjName(t, ref i)); }
+        }
+
+        /// <summary>
+        /// The scale SQL Server gives each top-level select item built from numeric columns through ISNULL, COALESCE,
+        /// CASE, SUM, MIN, MAX, CAST, CONVERT, + or - (the largest scale among them), by position; -1 for any other item.
+        /// Null when the list holds a *, whose columns are not known by position.
+        /// </summary>
+        List<int> NumericItems(List<Tok> t)
+        {
+            int sel = -1, from = t.Count, depth = 0;
+            var tables = new Dictionary<string, string>(StringComparer.OrdinalIgnoreCase);
+            for (int i = 0; i < t.Count; i++)
+            {
+                if (t[i].K == 'p') depth += t[i].T == "(" ? 1 : t[i].T == ")" ? -1 : 0;
+                else if (depth == 0 && sel < 0 && t[i].W("SELECT")) sel = i;
+                else if (depth == 0 && sel >= 0 && from == t.Count && t[i].W("FROM")) from = i;
+                if (i + 1 < t.Count && (t[i].W("FROM") || t[i].W("JOIN")) && (t[i + 1].K == 'w' || t[i + 1].K == 'b'))
+                {
+                    int j = i + 1;
+                    var name = ObjName(t, ref j);
+                    tables[name] = name;
+                    if (j < t.Count && t[j].W("AS")) j++;
+                    if (j < t.Count && (t[j].K == 'w' || t[j].K == 'b') && !Translator.Keyword(t[j].T)) tables[t[j].T] = name;
+                }
+            }
+            if (sel < 0) return null;
+            var columns = new Dictionary<string, Dictionary<string, string>>(StringComparer.OrdinalIgnoreCase);
+            foreach (var name in tables.Values.Distinct(StringComparer.OrdinalIgnoreCase))
+                using (var cmd = new SQLiteCommand("SELECT name, type FROM pragma_table_info(@t)", c))
+                {
+                    cmd.Parameters.AddWithValue("@t", name);
+                    var cols = columns[name] = new Dictionary<string, string>(StringComparer.OrdinalIgnoreCase);
+                    using (var r = cmd.ExecuteReader()) while (r.Read()) cols[r.GetString(0)] = r.GetString(1);
+                }
+            int Column(string table, string col)
+            {
+                var types = table != null ? (tables.TryGetValue(table, out var n) ? new[] { columns[n] } : new Dictionary<string, string>[0]) : columns.Values.ToArray();
+                var d = types.Select(x => x.TryGetValue(col, out var ty) ? ty.ToLowerInvariant() : null).FirstOrDefault(x => x != null) ?? "";
+                if (!d.StartsWith("decimal") && !d.StartsWith("numeric") && !d.Contains("money")) return -1;
+                var m = Regex.Match(d, @"\(\s*\d+\s*,\s*(\d+)\s*\)");
+                return m.Success ? int.Parse(m.Groups[1].Value) : d.Contains("money") ? 4 : 0;
+            }
+            int Scale(List<Tok> e)
+            {
+                while (e.Count > 2 && Translator.P(e, 0, "(") && Translator.Close(e, 0) == e.Count - 1) e = e.GetRange(1, e.Count - 2);
+                if (e.Count == 0) return -1;
+                // + and - outside parentheses and CASE: the largest scale of the terms; *, / and % change the scale
+                var terms = new List<List<Tok>> { new List<Tok>() };
+                int d = 0;
+                for (int i = 0; i < e.Count; i++)
+                {
+                    var k = e[i];
+                    if (k.K == 'p' && k.T == "(" || k.W("CASE")) d++;
+                    if (k.K == 'p' && k.T == ")" || k.W("END")) d--;
+                    if (d == 0 && k.K == 'p' && (k.T == "*" || k.T == "/" || k.T == "%")) return -1;
+                    if (d == 0 && k.K == 'p' && (k.T == "+" || k.T == "-") && terms.Last().Count > 0) { terms.Add(new List<Tok>()); continue; }
+                    terms.Last().Add(k);
+                }
+                if (terms.Count > 1) return terms.Select(Scale).Max();
+                if (e[0].W("CASE") && e.Last().W("END"))
+                {
+                    var results = new List<int>();
+                    d = 0;
+                    for (int i = 1, at = -1; i < e.Count; i++)
+                    {
+                        if (e[i].W("CASE")) { d++; continue; }
+                        if (e[i].W("END") && d > 0) { d--; continue; }
+                        if (d == 0 && (e[i].W("WHEN") || e[i].W("ELSE") || e[i].W("END")))
+                        {
+                            if (at >= 0) results.Add(Scale(e.GetRange(at, i - at)));
+                            at = e[i].W("ELSE") ? i + 1 : -1;
+                        }
+                        else if (d == 0 && e[i].W("THEN")) at = i + 1;
+                    }
+                    return results.DefaultIfEmpty(-1).Max();
+                }
+                if (e[0].K == 'w' && Translator.P(e, 1, "(") && Translator.Close(e, 1) == e.Count - 1)
+                {
+                    var args = Translator.Split(e, 2, e.Count - 1);
+                    switch (e[0].T.ToUpperInvariant())
+                    {
+                        case "ISNULL": return Scale(args[0]);
+                        case "COALESCE": case "SUM": case "MIN": case "MAX": return args.Select(Scale).Max();
+                        case "CAST": case "CONVERT":
+                            var type = e[0].W("CAST") ? args[0].Skip(args[0].FindLastIndex(k => k.W("AS")) + 1).ToList() : args[0];
+                            if (!Regex.IsMatch(type[0].T, "^(decimal|numeric|money)$", RegexOptions.IgnoreCase)) return -1;
+                            return type.Count >= 5 && Translator.P(type, 1, "(") ? int.Parse(type[4].T) : type[0].W("money") ? 4 : 0;
+                    }
+                    return -1;
+                }
+                if (e.Count == 3 && Translator.P(e, 1, ".")) return Column(e[0].T, e[2].T);
+                return e.Count == 1 && (e[0].K == 'w' || e[0].K == 'b') ? Column(null, e[0].T) : -1;
+            }
+            var items = Translator.Split(t, sel + 1, from);
+            var scales = new List<int>();
+            foreach (var item in items)
+            {
+                var e = item;
+                if (scales.Count == 0 && e.Count > 0 && e[0].W("DISTINCT")) e = e.Skip(1).ToList();
+                if (scales.Count == 0 && e.Count > 1 && e[0].W("TOP")) e = e.Skip(Translator.P(e, 1, "(") ? Translator.Close(e, 1) + 1 : 2).ToList();
+                if (e.Count > 0 && Translator.P(e, e.Count - 1, "*") && (e.Count == 1 || Translator.P(e, e.Count - 2, "."))) return null;
+                if (e.Count > 2 && e[e.Count - 2].W("AS")) e = e.Take(e.Count - 2).ToList();
+                else if (e.Count > 1 && (e.Last().K == 'w' || e.Last().K == 'b') && !Translator.P(e, e.Count - 2, ".") && !e.Last().W("END")) e = e.Take(e.Count - 1).ToList();
+                scales.Add(Scale(e));
+            }
+            return scales;
         }
 
         /// <summary>
@@ -497,11 +605,13 @@ namespace SqlServer
         { "ORDER", "GROUP", "KEY", "INDEX", "TABLE", "SELECT", "FROM", "WHERE", "DEFAULT", "CHECK", "PRIMARY", "REFERENCES", "VALUES", "TRANSACTION", "TO", "AS", "ON", "BY", "IN", "IS", "NOT", "NULL", "AND", "OR", "SET", "ALL", "CASE", "WHEN", "THEN", "ELSE", "END", "LIMIT", "JOIN", "UNION", "GROUP", "COLUMN" };
         static readonly string[] CharTypes = { "NVARCHAR", "VARCHAR", "CHAR", "NCHAR", "NTEXT", "TEXT" };
 
+        internal static bool Keyword(string n) => Reserved.Contains(n) || Regex.IsMatch(n, "^(LEFT|RIGHT|INNER|OUTER|FULL|CROSS|WHERE|HAVING)$", RegexOptions.IgnoreCase);
+
         internal static string Ident(string n) => Regex.IsMatch(n, @"^[A-Za-z_][A-Za-z0-9_]*$") && !Reserved.Contains(n) ? n : "\"" + n.Replace("\"", "\"\"") + "\"";
 
         static string Lit(string s) => "'" + s.Replace("'", "''") + "'";
 
-        static int Close(List<Tok> t, int open)
+        internal static int Close(List<Tok> t, int open)
         {
             int depth = 0;
             for (int i = open; i < t.Count; i++)
@@ -531,7 +641,7 @@ namespace SqlServer
             return parts;
         }
 
-        static bool P(List<Tok> t, int i, string p) => i < t.Count && t[i].K == 'p' && t[i].T == p;
+        internal static bool P(List<Tok> t, int i, string p) => i < t.Count && t[i].K == 'p' && t[i].T == p;
 
         /// <summary>Translates a statement; casts (when given) receives the decimal type of each outermost CAST/CONVERT, by its alias and its text.</summary>
         public static string Translate(List<Tok> t, HashSet<string> used, out bool databases, Dictionary<string, string> casts = null)

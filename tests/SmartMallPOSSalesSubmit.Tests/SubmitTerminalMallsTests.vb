@@ -364,6 +364,9 @@ Public Class SubmitTerminalMallsTests
         Assert.StartsWith("1|OPENED|JPO1|OS|R0|1|", lines(0))
         Assert.Equal({"1", "101", "111", "111", "121", "131", "101", "111", "121", "131", "1"}, lines.Select(Function(l) l.Split("|"c)(0)).ToArray())
         Assert.StartsWith("101|R1|1|20261214|10:15:00|ANN|", lines(1))
+        ' Amounts read through ISNULL and CASE keep their numeric(18,4) columns' scale, as SQL Server gives them.
+        Assert.Equal("111|STK-111|2.0000|10.0000|10.0000||NA||0.0000|COM|NA|||20.0000|0.0000|$|0|", lines(2))
+        Assert.Equal("121|25.0000|0.0000|0|0.0000|1.0000|E|N||0|0|0.0000", lines(4))
         AssertProcessLogged(DocDate)
     End Sub
 
