@@ -418,8 +418,7 @@ namespace SqlServer
         void RunSql(List<Tok> t, Dictionary<string, object> vars, List<Result> res)
         {
             var used = new HashSet<string>(StringComparer.OrdinalIgnoreCase);
-            var casts = new Dictionary<string, string>(StringComparer.OrdinalIgnoreCase);
-            var sql = Translator.Translate(t, used, out bool databases, casts);
+            var sql = Translator.Translate(t, used, out bool databases);
             if (databases) FillDatabases();
             using (var cmd = new SQLiteCommand(sql, c))
             {
@@ -434,8 +433,7 @@ namespace SqlServer
                     {
                         result.Names = Enumerable.Range(0, r.FieldCount).Select(r.GetName).ToArray();
                         var numerics = NumericItems(t);
-                        result.Types = Enumerable.Range(0, r.FieldCount).Select(i => casts.TryGetValue(r.GetName(i), out var cast) ? cast
-                            : numerics != null && i < numerics.Count && numerics[i] >= 0 ? "decimal(38," + numerics[i] + ")" : r.GetDataTypeName(i) ?? "").ToArray();
+                        result.Types = Enumerable.Range(0, r.FieldCount).Select(i => numerics.TryGetValue(r.GetName(i), out var scale) ? "decimal(38," + scale + ")" : r.GetDataTypeName(i) ?? "").ToArray();
                         while (r.Read())
                         {
                             var row = new object[r.FieldCount];
@@ -458,10 +456,10 @@ namespace SqlServer
 
         /// <summary>
         /// The scale SQL Server gives each top-level select item built from numeric columns through ISNULL, COALESCE,
-        /// CASE, SUM, MIN, MAX, CAST, CONVERT, + or - (the largest scale among them), by position; -1 for any other item.
-        /// Null when the list holds a *, whose columns are not known by position.
+        /// CASE, SUM, MIN, MAX, CAST, CONVERT, + or - (the largest scale among them), by the name SQLite gives its
+        /// column: its alias, else its translated text.
         /// </summary>
-        List<int> NumericItems(List<Tok> t)
+        Dictionary<string, int> NumericItems(List<Tok> t)
         {
             int sel = -1, from = t.Count, depth = 0;
             var tables = new Dictionary<string, string>(StringComparer.OrdinalIgnoreCase);
@@ -479,7 +477,8 @@ namespace SqlServer
                     if (j < t.Count && (t[j].K == 'w' || t[j].K == 'b') && !Translator.Keyword(t[j].T)) tables[t[j].T] = name;
                 }
             }
-            if (sel < 0) return null;
+            var scales = new Dictionary<string, int>(StringComparer.OrdinalIgnoreCase);
+            if (sel < 0) return scales;
             var columns = new Dictionary<string, Dictionary<string, string>>(StringComparer.OrdinalIgnoreCase);
             foreach (var name in tables.Values.Distinct(StringComparer.OrdinalIgnoreCase))
                 using (var cmd = new SQLiteCommand("SELECT name, type FROM pragma_table_info(@t)", c))
@@ -540,7 +539,8 @@ namespace SqlServer
                         case "CAST": case "CONVERT":
                             var type = e[0].W("CAST") ? args[0].Skip(args[0].FindLastIndex(k => k.W("AS")) + 1).ToList() : args[0];
                             if (!Regex.IsMatch(type[0].T, "^(decimal|numeric|money)$", RegexOptions.IgnoreCase)) return -1;
-                            return type.Count >= 5 && Translator.P(type, 1, "(") ? int.Parse(type[4].T) : type[0].W("money") ? 4 : 0;
+                            var scale = Translator.Scale(type);
+                            return scale != null ? int.Parse(scale) : type[0].W("money") ? 4 : 0;
                     }
                     return -1;
                 }
@@ -548,16 +548,17 @@ namespace SqlServer
                 return e.Count == 1 && (e[0].K == 'w' || e[0].K == 'b') ? Column(null, e[0].T) : -1;
             }
             var items = Translator.Split(t, sel + 1, from);
-            var scales = new List<int>();
-            foreach (var item in items)
+            for (int n = 0; n < items.Count; n++)
             {
-                var e = item;
-                if (scales.Count == 0 && e.Count > 0 && e[0].W("DISTINCT")) e = e.Skip(1).ToList();
-                if (scales.Count == 0 && e.Count > 1 && e[0].W("TOP")) e = e.Skip(Translator.P(e, 1, "(") ? Translator.Close(e, 1) + 1 : 2).ToList();
-                if (e.Count > 0 && Translator.P(e, e.Count - 1, "*") && (e.Count == 1 || Translator.P(e, e.Count - 2, "."))) return null;
-                if (e.Count > 2 && e[e.Count - 2].W("AS")) e = e.Take(e.Count - 2).ToList();
-                else if (e.Count > 1 && (e.Last().K == 'w' || e.Last().K == 'b') && !Translator.P(e, e.Count - 2, ".") && !e.Last().W("END")) e = e.Take(e.Count - 1).ToList();
-                scales.Add(Scale(e));
+                var e = items[n];
+                if (n == 0 && e.Count > 0 && e[0].W("DISTINCT")) e = e.Skip(1).ToList();
+                if (n == 0 && e.Count > 1 && e[0].W("TOP")) e = e.Skip(Translator.P(e, 1, "(") ? Translator.Close(e, 1) + 1 : 2).ToList();
+                string name;
+                if (e.Count > 2 && e[e.Count - 2].W("AS")) { name = e.Last().T; e = e.Take(e.Count - 2).ToList(); }
+                else if (e.Count > 1 && (e.Last().K == 'w' || e.Last().K == 'b') && !Translator.P(e, e.Count - 2, ".") && !e.Last().W("END")) { name = e.Last().T; e = e.Take(e.Count - 1).ToList(); }
+                else name = Translator.Translate(e, new HashSet<string>(), out _).Trim();
+                int s = Scale(e);
+                if (s >= 0) scales[name] = s;
             }
             return scales;
         }
@@ -643,8 +644,8 @@ namespace SqlServer
 
         internal static bool P(List<Tok> t, int i, string p) => i < t.Count && t[i].K == 'p' && t[i].T == p;
 
-        /// <summary>Translates a statement; casts (when given) receives the decimal type of each outermost CAST/CONVERT, by its alias and its text.</summary>
-        public static string Translate(List<Tok> t, HashSet<string> used, out bool databases, Dictionary<string, string> casts = null)
+        /// <summary>Translates a statement.</summary>
+        public static string Translate(List<Tok> t, HashSet<string> used, out bool databases)
         {
             databases = false;
             var sb = new StringBuilder();
@@ -731,14 +732,7 @@ namespace SqlServer
                         if (call)
                         {
                             int j = Close(t, i + 1);
-                            var f = Function(w, t, i + 2, j, used, ref databases, out var type);
-                            sb.Append(' ').Append(f);
-                            if (casts != null && depth == 0 && type != null && Regex.IsMatch(type[0].T, "^(decimal|numeric|money)$", RegexOptions.IgnoreCase))
-                            {
-                                var decl = string.Concat(type.Select(x => x.T));
-                                casts[f.Trim()] = decl;
-                                if (j + 2 < t.Count && t[j + 1].W("AS")) casts[t[j + 2].T] = decl;
-                            }
+                            sb.Append(' ').Append(Function(w, t, i + 2, j, used, ref databases));
                             i = j;
                             continue;
                         }
@@ -750,10 +744,9 @@ namespace SqlServer
             return sb.ToString();
         }
 
-        /// <summary>Translates CAST, CONVERT, DATEADD or DATEDIFF; type is the target type of CAST and CONVERT, else null.</summary>
-        static string Function(string f, List<Tok> t, int from, int to, HashSet<string> used, ref bool databases, out List<Tok> type)
+        /// <summary>Translates CAST, CONVERT, DATEADD or DATEDIFF.</summary>
+        static string Function(string f, List<Tok> t, int from, int to, HashSet<string> used, ref bool databases)
         {
-            type = null;
             var args = Split(t, from, to);
             bool db = false;
             string Tr(List<Tok> x) { var s = Translate(x, used, out bool d); db |= d; return s; }
@@ -762,10 +755,9 @@ namespace SqlServer
             {
                 var a = args[0];
                 int asAt = a.FindLastIndex(k => k.W("AS"));
-                type = a.Skip(asAt + 1).ToList();
-                result = Conv(type, Tr(a.Take(asAt).ToList()), null);
+                result = Conv(a.Skip(asAt + 1).ToList(), Tr(a.Take(asAt).ToList()), null);
             }
-            else if (f == "CONVERT") result = Conv(type = args[0], Tr(args[1]), args.Count > 2 ? args[2][0].T : null);
+            else if (f == "CONVERT") result = Conv(args[0], Tr(args[1]), args.Count > 2 ? args[2][0].T : null);
             else
             {
                 var part = args[0][0].T.ToLowerInvariant();
@@ -782,10 +774,13 @@ namespace SqlServer
             return result;
         }
 
+        /// <summary>The scale s of a type written decimal(p,s), else null.</summary>
+        internal static string Scale(List<Tok> type) => type.Count >= 5 && P(type, 1, "(") ? type[4].T : null;
+
         static string Conv(List<Tok> type, string e, string style)
         {
             var n = type[0].T.ToLowerInvariant();
-            string scale = type.Count >= 5 && type[1].T == "(" ? type[4].T : null;
+            string scale = Scale(type);
             switch (n)
             {
                 case "date": return "datetime(date(" + e + "))";
