@@ -491,7 +491,7 @@ namespace Zaswiadczenia
                 wydruk.Oswiadczenie.Rtf = edytor.RtfText;
 
                 edytor.HtmlText = String.Format("<span style=\"font-family:Arial; font-size:10pt\">8. Uwagi przedsiębiorcy: <b>{0}</b></span>",
-                    this.Uwagi.Replace("\r\n", "<br/>"));
+                    (this.Uwagi ?? "").Replace("\r\n", "<br/>"));
                 wydruk.Uwagi.Rtf = edytor.RtfText;
 
                 if(podglad)
@@ -677,7 +677,7 @@ namespace Zaswiadczenia
                 wydruk.Oswiadczenie.Rtf = edytor.RtfText;
 
                 edytor.HtmlText = String.Format("<span style=\"font-family:Arial; font-size:10pt\">8. Uwagi przedsiębiorcy: <b>{0}</b></span>",
-                    this.Uwagi.Replace("\r\n", "<br/>"));
+                    (this.Uwagi ?? "").Replace("\r\n", "<br/>"));
                 wydruk.Uwagi.Rtf = edytor.RtfText;
 
                 if (podglad)
