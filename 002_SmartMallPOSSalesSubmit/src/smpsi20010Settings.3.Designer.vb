@@ -1,4 +1,0 @@
-Partial Class smpsi20010Settings
-    Inherits DevExpress.XtraEditors.XtraForm
-
-End Class
