@@ -1,4 +1,0 @@
-Partial Class smpsi70011DashboardDesigner
-    Inherits DevExpress.XtraEditors.XtraForm
-
-End Class
