@@ -1,7 +1,7 @@
 -- Stand-in for the POS product's own database: the plainest schema of the tables that part 002's
 -- statements and the Mall API scripts read (sales documents AcCSM, their lines AcCSMD, the company
 -- profile) and its daily summary report procedure. Run batch by batch (split on GO) against a
--- stand-in database; later issues extend it.
+-- stand-in database.
 IF NOT EXISTS (SELECT * FROM sysobjects WHERE id = OBJECT_ID(N'[dbo].[AcCSM]') AND type in (N'U'))
 BEGIN
 CREATE TABLE [dbo].[AcCSM](

@@ -1,4 +1,4 @@
-// Data jobs of 003 (issue 3, item 5): certificates numbered from the masks in KonfiguracjaUstawien and
+// Data jobs of 003: certificates numbered from the masks in KonfiguracjaUstawien and
 // read back through XPO, the waste-code catalogue seeding, the active permit.
 using System;
 using System.IO;

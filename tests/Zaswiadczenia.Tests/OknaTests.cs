@@ -1,4 +1,4 @@
-// Jobs carried by 003's windows (issue 4), driven through the windows' own handlers on windows
+// Jobs carried by 003's windows, driven through the windows' own handlers on windows
 // that are created but never shown modally.
 using System;
 using System.IO;

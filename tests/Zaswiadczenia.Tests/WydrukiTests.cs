@@ -1,4 +1,4 @@
-// Printouts of 003 (issue 5): "Zapisz i drukuj" in the certificate window saves the certificate and
+// Printouts of 003: "Zapisz i drukuj" in the certificate window saves the certificate and
 // prints its copies (the printer stand-in writes them to standard output); "Drukuj listę" in the list
 // window previews the certificate list (a plain window, not modal).
 using System;
