@@ -75,7 +75,7 @@ namespace Zaswiadczenia
             try
             {
                 var wydrukodbiorcy = new WydrukListyUniwersalnyPoziomy();
-                wydrukodbiorcy.PrinterName = wydrukodbiorcy.PrinterName = Properties.Settings.Default.NazwaDrukarki;
+                wydrukodbiorcy.PrinterName = Properties.Settings.Default.NazwaDrukarki;
 
 
                 var l = new WinControlContainer();
