@@ -105,7 +105,7 @@ namespace DevExpress.XtraReports.UI
                 {
                     if (c == '\n') rtf.Append(@"\par ");
                     else if (c == '\\' || c == '{' || c == '}') rtf.Append('\\').Append(c);
-                    else if (c > 127) rtf.Append(@"\u").Append((int)(short)c).Append('?');
+                    else if (c > 127) rtf.Append(@"\u").Append((short)c).Append('?');
                     else rtf.Append(c);
                 }
                 Rtf = rtf.Append('}').ToString();
