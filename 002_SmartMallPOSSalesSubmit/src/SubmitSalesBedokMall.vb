@@ -19,7 +19,7 @@ Public Class SubmitSalesBedokMall : Inherits SubmitSalesBased
     ''' errors, which are shown in a message box.
     ''' </summary>
     Public Overrides Sub StartProcess(ByVal dtDocumentDate As Date, ByRef eRsc As SmartAccErrMsgList)
-        Dim [MyClass] As New SmartAccErrMsgList
+        Dim errList As New SmartAccErrMsgList
         Dim strRunningNo As String
         Dim strLastRunningNo As String
         Dim infn As DataSet
@@ -179,16 +179,16 @@ Public Class SubmitSalesBedokMall : Inherits SubmitSalesBased
                     .SetParameter("DocumentDate", dtDocumentDate)
                     .SetParameter("LastProcessDate", Now.Date)
                     .SetParameter("LastProcessTime", Now)
-                    .ExecuteNonQueryCommand([MyClass])
+                    .ExecuteNonQueryCommand(errList)
                 End With
             Next
         Catch ex As Exception
-            [MyClass].Add("Unable to export sales." & vbCrLf & ex.Message)
+            errList.Add("Unable to export sales." & vbCrLf & ex.Message)
         End Try
 
         ' All errors from this run are joined into one eRsc entry.
-        If [MyClass].Count > 0 Then
-            eRsc.Add([MyClass].Text)
+        If errList.Count > 0 Then
+            eRsc.Add(errList.Text)
         End If
     End Sub
 

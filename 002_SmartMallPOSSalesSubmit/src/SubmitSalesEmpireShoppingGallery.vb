@@ -9,20 +9,20 @@ Public Class SubmitSalesEmpireShoppingGallery
         Dim exportSales As DataTable = cmd.ExecuteDataTable()
 
         Try
-            Dim headerDetailLine As New Text.StringBuilder
+            Dim sbSQL As New Text.StringBuilder
 
-            headerDetailLine.AppendLine("IF NOT EXISTS (Select 1 From dbo.posmaster WHERE sale_id = @sale_id#s) BEGIN")
-            headerDetailLine.AppendLine("INSERT INTO dbo.posmaster(sale_id, sale_datetime, sale_status, sub_total, discount_percent, discount_amount, tax_percent, tax_amount, grand_total)")
-            headerDetailLine.AppendLine(" VALUES(@sale_id#s, @sale_datetime#t, @sale_status#s, @sub_total#n, @discount_percent#n ,@discount_amount#n, @tax_percent#n, @tax_amount#n, @grand_total#n)")
-            headerDetailLine.AppendLine("END")
-            headerDetailLine.AppendLine("ELSE BEGIN")
-            headerDetailLine.AppendLine("DELETE dbo.posmaster WHERE sale_id = @sale_id#s ")
-            headerDetailLine.AppendLine("INSERT INTO dbo.posmaster(sale_id, sale_datetime, sale_status, sub_total, discount_percent, discount_amount, tax_percent, tax_amount, grand_total)")
-            headerDetailLine.AppendLine(" VALUES(@sale_id#s, @sale_datetime#t, @sale_status#s, @sub_total#n, @discount_percent#n ,@discount_amount#n, @tax_percent#n, @tax_amount#n, @grand_total#n)")
-            headerDetailLine.AppendLine("END")
+            sbSQL.AppendLine("IF NOT EXISTS (Select 1 From dbo.posmaster WHERE sale_id = @sale_id#s) BEGIN")
+            sbSQL.AppendLine("INSERT INTO dbo.posmaster(sale_id, sale_datetime, sale_status, sub_total, discount_percent, discount_amount, tax_percent, tax_amount, grand_total)")
+            sbSQL.AppendLine(" VALUES(@sale_id#s, @sale_datetime#t, @sale_status#s, @sub_total#n, @discount_percent#n ,@discount_amount#n, @tax_percent#n, @tax_amount#n, @grand_total#n)")
+            sbSQL.AppendLine("END")
+            sbSQL.AppendLine("ELSE BEGIN")
+            sbSQL.AppendLine("DELETE dbo.posmaster WHERE sale_id = @sale_id#s ")
+            sbSQL.AppendLine("INSERT INTO dbo.posmaster(sale_id, sale_datetime, sale_status, sub_total, discount_percent, discount_amount, tax_percent, tax_amount, grand_total)")
+            sbSQL.AppendLine(" VALUES(@sale_id#s, @sale_datetime#t, @sale_status#s, @sub_total#n, @discount_percent#n ,@discount_amount#n, @tax_percent#n, @tax_amount#n, @grand_total#n)")
+            sbSQL.AppendLine("END")
 
             Dim dr As DataRow
-            Dim mallCmd As New SmartMallSQLClientCommand(headerDetailLine.ToString)
+            Dim mallCmd As New SmartMallSQLClientCommand(sbSQL.ToString)
             With mallCmd
                 For Each dr In exportSales.Rows
                     .SetParameter("sale_id", dr.Item("sale_id").ToString)

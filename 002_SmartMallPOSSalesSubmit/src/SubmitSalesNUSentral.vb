@@ -67,7 +67,7 @@ Public Class SubmitSalesNUSentral
 
         ' True means this date has no log entry and gets a new number. False means the date was
         ' exported before and its logged number is used again.
-        Dim canReuseNumber As Boolean = True
+        Dim needsNewNumber As Boolean = True
         Dim createAutoRunningNumber As String
 
         Dim ds As New DataSet
@@ -75,14 +75,14 @@ Public Class SubmitSalesNUSentral
             ds.ReadXml(SmartClientEmbeddedDB.Instance.DatasetFile_NUSentral)
 
             If ds.Tables.IndexOf("Mall_NUSentral_Log") < 0 Then
-                canReuseNumber = True
+                needsNewNumber = True
             Else
                 For i As Integer = 0 To ds.Tables("Mall_NUSentral_Log").Rows.Count - 1
                     With ds.Tables("Mall_NUSentral_Log")
                         ' The date is compared as a "yyyy-MM-dd" string. The log rows are written
                         ' in the same format, so both places must change together.
                         If .Rows(i)("DocumentDate") = dtDocumentDate.ToString("yyyy-MM-dd") Then
-                            canReuseNumber = False
+                            needsNewNumber = False
                             createAutoRunningNumber = .Rows(i)("AutoRunningNo")
                             Exit For
                         End If
@@ -90,13 +90,13 @@ Public Class SubmitSalesNUSentral
                 Next
             End If
         Catch ex As Exception
-            ' If the log cannot be read, canReuseNumber stays True and a fresh number is issued.
+            ' If the log cannot be read, needsNewNumber stays True and a fresh number is issued.
             MessageBox.Show(ex.ToString, "Error Reading Auto Running Number Log!", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             ds.Dispose()
         End Try
 
-        If canReuseNumber = True Then
+        If needsNewNumber = True Then
             'add new auto running number
             Dim intAutoRunNo As Integer
             ' A stored value of "41" gives "42". A value above 32767, or one that is not a number,
@@ -167,7 +167,7 @@ Public Class SubmitSalesNUSentral
 
             ' The counter and the log are updated only after WriteAllText succeeds. A failed write
             ' therefore does not use up a number.
-            If canReuseNumber Then
+            If needsNewNumber Then
                 Dim ds_NUSentral As New DataSet
                 Try
 

@@ -7,7 +7,7 @@ Public Class SubmitSalesParadigmMall
         cm.SetParameter("DocumentDate", dtDocumentDate)
         Dim dtq As DataTable = cm.ExecuteDataTable
         ' The File Sequence
-        Dim sFileAlphabet As String = SmartAccLib.SmartClientEmbeddedDB.Instance.MyMallParadigmMall.FileExportDirectory
+        Dim sFilePath As String = SmartAccLib.SmartClientEmbeddedDB.Instance.MyMallParadigmMall.FileExportDirectory
         Dim BReset As Boolean
 
         Dim sbSql As New System.Text.StringBuilder
@@ -40,18 +40,18 @@ Public Class SubmitSalesParadigmMall
 
 
         With SmartClientEmbeddedDB.Instance.MyMallParadigmMall
-            If sFileAlphabet.EndsWith("\") Then
-                sFileAlphabet += String.Format("{0}_{1}_{2}.txt", .TenantID,
+            If sFilePath.EndsWith("\") Then
+                sFilePath += String.Format("{0}_{1}_{2}.txt", .TenantID,
                                                dtDocumentDate.ToString("yyyyMMdd"), strFileSequence)
             Else
-                sFileAlphabet += "\" & String.Format("{0}_{1}_{2}.txt", .TenantID,
+                sFilePath += "\" & String.Format("{0}_{1}_{2}.txt", .TenantID,
                                                dtDocumentDate.ToString("yyyyMMdd"), strFileSequence)
             End If
 
         End With
 
         Try
-            My.Computer.FileSystem.WriteAllText(sFileAlphabet, DataExtensions.ToCSV(dtq, False, False), False)
+            My.Computer.FileSystem.WriteAllText(sFilePath, DataExtensions.ToCSV(dtq, False, False), False)
 
             Dim sbLogSQL As New System.Text.StringBuilder
             With sbLogSQL

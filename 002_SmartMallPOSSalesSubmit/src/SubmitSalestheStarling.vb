@@ -243,7 +243,7 @@ Public Class SubmitSalestheStarling
         ' Create PDF
         Dim pdfExport As New StiPdfExportService
         Dim strPDFFilePath As String = SmartClientEmbeddedDB.Instance.MyMalltheStarling.FileExportDirectory
-        Dim strPDFFilePathToExport As String = SmartClientEmbeddedDB.Instance.MyMalltheStarling.FileExportDirectory
+        Dim strCSVFilePath As String = SmartClientEmbeddedDB.Instance.MyMalltheStarling.FileExportDirectory
         Dim strLastSuffix As String = ""
 
         If Directory.Exists(SmartClientEmbeddedDB.Instance.MyMalltheStarling.FileExportDirectory) Then
@@ -268,14 +268,14 @@ Public Class SubmitSalestheStarling
         ' The file name carries the time only to the second (HHmmss).
         System.Threading.Thread.Sleep(1000)
         With SmartClientEmbeddedDB.Instance.MyMalltheStarling
-            If strPDFFilePathToExport.EndsWith("\") Then
+            If strCSVFilePath.EndsWith("\") Then
                 ' The CSV name uses the run date and time, so each run after the first second
                 ' writes a new file. The PDF name uses the document date, so a rerun for the same
                 ' day overwrites it.
-                strPDFFilePathToExport = strPDFFilePathToExport + String.Format("{0}_{1}_{2}.csv", .TenantID, Today.ToString("yyyyMMdd"), Now.ToString("HHmmss"))
+                strCSVFilePath = strCSVFilePath + String.Format("{0}_{1}_{2}.csv", .TenantID, Today.ToString("yyyyMMdd"), Now.ToString("HHmmss"))
                 strPDFFilePath = strPDFFilePath + String.Format("{0}_{1}_ZRPT.pdf", .TenantID, dtDocumentDate.ToString("yyyyMMdd"))
             Else
-                strPDFFilePathToExport = strPDFFilePathToExport & "\" & String.Format("{0}_{1}_{2}.csv", .TenantID, Today.ToString("yyyyMMdd"), Now.ToString("HHmmss"))
+                strCSVFilePath = strCSVFilePath & "\" & String.Format("{0}_{1}_{2}.csv", .TenantID, Today.ToString("yyyyMMdd"), Now.ToString("HHmmss"))
                 strPDFFilePath = strPDFFilePath + "\" + String.Format("{0}_{1}_ZRPT.pdf", .TenantID, dtDocumentDate.ToString("yyyyMMdd"))
             End If
         End With
@@ -331,9 +331,9 @@ Public Class SubmitSalestheStarling
         Next
 
         Try
-            File.WriteAllText(strPDFFilePathToExport, sb.ToString)
+            File.WriteAllText(strCSVFilePath, sb.ToString)
         Catch ex As Exception
-            eMalls.Add(String.Format("Write to Txt file {0} Failed! {1}", strPDFFilePathToExport, ex.Message & vbCrLf))
+            eMalls.Add(String.Format("Write to Txt file {0} Failed! {1}", strCSVFilePath, ex.Message & vbCrLf))
         End Try
 
         ' Upload To FTP
@@ -343,7 +343,7 @@ Public Class SubmitSalestheStarling
             If .IsUploadToFtp.Equals("Y") Then
                 ' Both files must exist. When the PDF export fails or is skipped, the text file is
                 ' not uploaded either.
-                If File.Exists(strPDFFilePathToExport) And File.Exists(strPDFFilePath) Then
+                If File.Exists(strCSVFilePath) And File.Exists(strPDFFilePath) Then
 
                     Using fTp As New Atp.Net.Ftp
                         Try
@@ -351,7 +351,7 @@ Public Class SubmitSalestheStarling
                             fTp.Encoding = Encoding.Default
                             fTp.Connect(.MallFtpAddress, Convert.ToInt32(.MallFtpPortNo), Atp.Net.SecurityMode.None)
                             fTp.Authenticate(.MallFtpUserName, .MallFtpPassword, .MallFtpUserName)
-                            fTp.UploadFile(strPDFFilePathToExport, Path.GetFileName(strPDFFilePathToExport))
+                            fTp.UploadFile(strCSVFilePath, Path.GetFileName(strCSVFilePath))
                             fTp.UploadFile(strPDFFilePath, Path.GetFileName(strPDFFilePath))
                             ' move uploaded files to sent folder
                             Dim strFilePath As String = SmartClientEmbeddedDB.Instance().MyMalltheStarling.FileExportDirectory
@@ -362,7 +362,7 @@ Public Class SubmitSalestheStarling
 
                             ' Files move to "sent" only after both uploads succeed. An existing
                             ' file of the same name there is overwritten.
-                            My.Computer.FileSystem.MoveFile(strPDFFilePathToExport, strFilePath + "sent\" + Path.GetFileName(strPDFFilePathToExport), True)
+                            My.Computer.FileSystem.MoveFile(strCSVFilePath, strFilePath + "sent\" + Path.GetFileName(strCSVFilePath), True)
                             My.Computer.FileSystem.MoveFile(strPDFFilePath, strFilePath + "sent\" + Path.GetFileName(strPDFFilePath), True)
                         Catch ex As Exception
                             eRsc.Add(String.Format("Sales Files Not Able to Upload to Mall Ftp. {0}{1}", ex.Message, vbCrLf))
