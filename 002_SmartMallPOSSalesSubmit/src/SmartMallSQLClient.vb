@@ -81,20 +81,20 @@ Public Class SmartMallSQLClient
     ''' neither checked nor changed.
     ''' </summary>
     Public Function CheckConnectionIsOpen() As Boolean
-        Dim TestConnection As Boolean = False
+        Dim isConnectionOpen As Boolean = False
 
         Dim Connection As New SqlConnection(FSmartMallSQLClientConnectionString)
         Try
             Connection.Open()
-            TestConnection = True
+            isConnectionOpen = True
         Catch ex As Exception
-            TestConnection = False
+            isConnectionOpen = False
         Finally
             Connection.Close()
             Connection.Dispose()
         End Try
 
-        Return TestConnection
+        Return isConnectionOpen
 
     End Function
 

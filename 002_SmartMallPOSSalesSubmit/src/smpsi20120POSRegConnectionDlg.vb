@@ -232,7 +232,7 @@ Public Class smpsi20120POSRegConnectionDlg
     ''' Every input starts blank, and integrated security starts unchecked and hidden, so the SQL
     ''' login form of the connection string is the one built from this screen.
     ''' </summary>
-    Private Sub smpsi20120POSConnectionDlg_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub smpsi20120POSRegConnectionDlg_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         txtConnectionString.Visible = False
         cboDatabaseInstanceName.EditValue = ""
         cboDatabaseName.EditValue = ""
@@ -278,7 +278,7 @@ Public Class smpsi20120POSRegConnectionDlg
         If Me.UserName = "" Or Me.Password = "" Then
             Exit Sub
         End If
-        Dim i As String
+        Dim strSQL As String
         Dim dbList As New List(Of String)
         If Me.cboDatabaseInstanceName.Text = "" Then
             MessageBox.Show("You must select a server.", "Retrieve Database", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -299,8 +299,8 @@ Public Class smpsi20120POSRegConnectionDlg
                 Me.cboDatabaseName.EditValue = "Retrieving...please wait."
                 Using cn As SqlConnection = New SqlConnection(connectionString)
                     cn.Open()
-                    i = "select name from sys.databases;"
-                    Dim sqlComm As SqlCommand = New SqlCommand(i, cn)
+                    strSQL = "select name from sys.databases;"
+                    Dim sqlComm As SqlCommand = New SqlCommand(strSQL, cn)
                     Dim reader As SqlDataReader = sqlComm.ExecuteReader
                     While reader.Read
                         dbList.Add(reader(0).ToString)

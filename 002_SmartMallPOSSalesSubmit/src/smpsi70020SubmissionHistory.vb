@@ -13,7 +13,7 @@ Public Class smpsi70020SubmissionHistory
         Me.Close()
     End Sub
 
-    Private Sub smpsi70010SubmissionDashboard_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub smpsi70020SubmissionHistory_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' Both ranges default to the first of the current month through today, e.g. on the 15th,
         ' the 1st to the 15th.
@@ -71,13 +71,13 @@ Public Class smpsi70020SubmissionHistory
                 ' with GO (any case) and each batch is sent on its own.
                 Dim pattern As New Text.RegularExpressions.Regex("^GO", System.Text.RegularExpressions.RegexOptions.IgnoreCase Or System.Text.RegularExpressions.RegexOptions.Multiline)
                 Dim splittedStatements = pattern.Split(IO.File.ReadAllText(fileName))
-                Dim errCounter As New SmartAccErrMsgList
+                Dim errList As New SmartAccErrMsgList
                 For Each str As String In splittedStatements
                     c.SQL = str
                     Try
                         ' The first failing batch stops the rest, and its exception is caught
                         ' here, so the outer handler shows no message for it.
-                        c.ExecuteNonQueryCommand(errCounter)
+                        c.ExecuteNonQueryCommand(errList)
                     Catch ex As Exception
                         Err = True
                         Exit For

@@ -86,7 +86,7 @@ Public Class ucMallEmpireShoppingGalleryFormat
 
 #Region "Form Events"
 
-    Private Sub ucMallPellaNoFormat_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub ucMallEmpireShoppingGalleryFormat_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         ' The designer also raises Load, and this guard keeps it from reaching the embedded
         ' database and enumerator.
         If Not Me.DesignMode Then
