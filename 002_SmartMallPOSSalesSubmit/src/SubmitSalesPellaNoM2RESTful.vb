@@ -39,11 +39,11 @@ Public Class SubmitSalesPellaNoM2RESTful
                     listOfARs.Add(singleSale)
                 Next
                 Dim json As String = serializer.Serialize(listOfARs)
-                json = json.ToString.Replace("\\/", "\/")
+                json = json.Replace("\\/", "\/")
 
                 Dim authenticationValue As String = "Basic " & SmartClientEmbeddedDB.Instance.MyMallPellaNo.AuthenticationKey
 
-                Dim postData As String = json.ToString
+                Dim postData As String = json
 
                 Dim encoding As New System.Text.UTF8Encoding()
 

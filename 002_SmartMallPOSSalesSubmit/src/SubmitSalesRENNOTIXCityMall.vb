@@ -327,18 +327,16 @@ Public Class SubmitSalesRENNOTIXCityMall
         Try
 
             Dim sbSQL As New StringBuilder
-            Dim sqlSB As StringBuilder
-            sqlSB = sbSQL
 
             ' This is an insert-or-update keyed on DocumentDate, so each document date keeps one
             ' row holding the latest processing time.
-            sqlSB.AppendLine("IF NOT EXISTS (Select 1 From dbo.AcMallProcessLog WHERE DocumentDate = @DocumentDate#d) BEGIN")
-            sqlSB.AppendLine("INSERT INTO dbo.AcMallProcessLog(DocumentDate, LastProcessDate, LastProcessTime)")
-            sqlSB.AppendLine(" VALUES(@DocumentDate#d, @LastProcessDate#d, @LastProcessTime#t)")
-            sqlSB.AppendLine("END")
-            sqlSB.AppendLine("ELSE BEGIN")
-            sqlSB.AppendLine("UPDATE AcMallProcessLog SET LastProcessDate = @LastProcessDate#d, LastProcessTime = @LastProcessTime#t WHERE DocumentDate = @DocumentDate#d ")
-            sqlSB.AppendLine("END")
+            sbSQL.AppendLine("IF NOT EXISTS (Select 1 From dbo.AcMallProcessLog WHERE DocumentDate = @DocumentDate#d) BEGIN")
+            sbSQL.AppendLine("INSERT INTO dbo.AcMallProcessLog(DocumentDate, LastProcessDate, LastProcessTime)")
+            sbSQL.AppendLine(" VALUES(@DocumentDate#d, @LastProcessDate#d, @LastProcessTime#t)")
+            sbSQL.AppendLine("END")
+            sbSQL.AppendLine("ELSE BEGIN")
+            sbSQL.AppendLine("UPDATE AcMallProcessLog SET LastProcessDate = @LastProcessDate#d, LastProcessTime = @LastProcessTime#t WHERE DocumentDate = @DocumentDate#d ")
+            sbSQL.AppendLine("END")
 
             Dim sSQLUpdateLog As New SmartSQLClientCommand(sbSQL.ToString)
 

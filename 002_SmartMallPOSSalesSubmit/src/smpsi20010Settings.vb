@@ -36,7 +36,7 @@ Partial Public Class smpsi20010Settings
         If SmartClientEmbeddedDB.Instance.EnableBrandOutletSalesIntegration.Equals("Y") Then
             lblStep05BrandOutletIntegration.Text = String.Format("Enabled ({0} was selected)", SmartClientEmbeddedDB.Instance.BrandOutletNameToIntegrate)
         Else
-            lblStep05BrandOutletIntegration.Text = String.Format("Disabled")
+            lblStep05BrandOutletIntegration.Text = "Disabled"
         End If
 
     End Sub

@@ -265,7 +265,7 @@ Public Class smpsi20020POSConnectionDlg
         Dim connstring As String = "Data Source=" & server & " ;Integrated Security=True;Initial Catalog=master"
         ' The list is filled only while it is empty; items already loaded are kept for the life of
         ' the dialog.
-        If CType(cboDatabaseName.Properties.Items, System.Collections.CollectionBase).Count = 0 Then
+        If cboDatabaseName.Properties.Items.Count = 0 Then
             Try
                 cboDatabaseName.EditValue = "Retrieving...please wait."
 

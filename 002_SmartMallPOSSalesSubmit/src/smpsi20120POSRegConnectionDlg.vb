@@ -102,7 +102,7 @@ Public Class smpsi20120POSRegConnectionDlg
 
     Public Sub New(strPOSProductName)
         InitializeComponent()
-        Me.lblConnectTo.Text = (String.Format("POS Terminal Registration"))
+        Me.lblConnectTo.Text = "POS Terminal Registration"
         Me.servers = System.Data.Sql.SqlDataSourceEnumerator.Instance
         Me.tableServers = New DataTable
     End Sub
@@ -209,7 +209,6 @@ Public Class smpsi20120POSRegConnectionDlg
                 ' SmartClientEmbeddedDB values must be non-null for ToLower.
                 If SmartClientEmbeddedDB.Instance.POSDatabaseInstance.ToLower() = Me.cboDatabaseInstanceName.Text.ToLower() And SmartClientEmbeddedDB.Instance.POSDatabaseName.ToLower() = Me.cboDatabaseName.Text.ToLower() Then
                     MessageBox.Show("Not allowed to add local POS(POS Server) database connection !", "POS Terminal Registration", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                    VbStrConv.Lowercase.ToString()
 
                 Else
                     If MessageBox.Show("Are you sure you want to add the POS Terminal settings?", "POS Terminal Registration", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then

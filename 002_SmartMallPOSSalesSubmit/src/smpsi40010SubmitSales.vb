@@ -196,7 +196,7 @@ Public Class smpsi40010SubmitSales
                 btnViewLog.Visible = False
                 'Auto Submit Sales Application - Exit after successful submission
                 If SmartClientEmbeddedDB.Instance.ExternalProgramInputIsAutoSubmitSales Then
-                    MessageBox.Show(String.Format("Sales successfully submitted to mall. Press OK to exit the application."), "Auto Sales Submission to Mall", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show("Sales successfully submitted to mall. Press OK to exit the application.", "Auto Sales Submission to Mall", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     ' The application exits only after an error-free automatic run. On errors or
                     ' an abort it stays open so the outcome can be seen.
                     Application.Exit()
