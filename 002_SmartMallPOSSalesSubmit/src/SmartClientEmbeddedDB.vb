@@ -1503,10 +1503,10 @@ Public Class SmartClientEmbeddedDB
 
                 ' This column can be missing in older files, because RefreshProperty sets its
                 ' default in memory only.
-                If Not .Columns.Contains("DefaultSubmissionDay") Then '20170426 #9
-                    .Columns.Add("DefaultSubmissionDay") '20170426 #9
+                If Not .Columns.Contains("DefaultSubmissionDay") Then
+                    .Columns.Add("DefaultSubmissionDay")
                 End If
-                .Rows(0)("DefaultSubmissionDay") = Me.DefaultSubmissionDay                  '20170426 #9
+                .Rows(0)("DefaultSubmissionDay") = Me.DefaultSubmissionDay
 
                 ' These two columns are not checked here. They exist once RefreshProperty has run
                 ' against this file and saved it.

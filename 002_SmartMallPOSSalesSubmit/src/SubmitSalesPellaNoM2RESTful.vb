@@ -55,7 +55,7 @@ Public Class SubmitSalesPellaNoM2RESTful
                 myHttpWebRequest.ContentType = "text/json"
                 myHttpWebRequest.Accept = "text/json"
                 myHttpWebRequest.Referer = MallPellaNo.SendReceiptUrl
-                myHttpWebRequest.UserAgent = ".NET Framework Test Client"
+                myHttpWebRequest.UserAgent = MallPellaNo.UserAgent
                 myHttpWebRequest.PreAuthenticate = True
                 myHttpWebRequest.AuthenticationLevel = System.Net.Security.AuthenticationLevel.MutualAuthRequested
                 ' Add the authorization reference to the headers
@@ -83,7 +83,7 @@ Public Class SubmitSalesPellaNoM2RESTful
                 Dim strUrl As String = MallPellaNo.GetReceiptUrl & dtDocumentDate.ToString("yyyyMMdd") & "/" & dtDocumentDate.ToString("yyyyMMdd")
                 GETreq = System.Net.WebRequest.Create(strUrl)
                 GETreq.Proxy = Nothing
-                GETreq.UserAgent = ".NET Framework Test Client"
+                GETreq.UserAgent = MallPellaNo.UserAgent
                 GETreq.PreAuthenticate = True
                 GETreq.AuthenticationLevel = System.Net.Security.AuthenticationLevel.MutualAuthRequested
                 GETreq.Headers.Add("Authorization", authenticationValue)

@@ -330,7 +330,7 @@ Public Class ucMallPellaNoFormat
                 Dim strUrl As String = MallPellaNo.GetReceiptUrl & Now.ToString("yyyyMMdd") & "/" & Now.ToString("yyyyMMdd")
                 Dim request As HttpWebRequest = DirectCast(HttpWebRequest.Create(strUrl), HttpWebRequest)
                 request.Proxy = Nothing
-                request.UserAgent = ".NET Framework Test Client"
+                request.UserAgent = MallPellaNo.UserAgent
                 key = "Basic " & AuthenticationKey
                 request.PreAuthenticate = True
                 request.AuthenticationLevel = Net.Security.AuthenticationLevel.MutualAuthRequested
