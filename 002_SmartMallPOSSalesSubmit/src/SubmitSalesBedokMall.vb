@@ -24,8 +24,8 @@ Public Class SubmitSalesBedokMall : Inherits SubmitSalesBased
         Dim strLastRunningNo As String
         Dim infn As DataSet
         Dim myFile As String
-        Dim Text As New StringBuilder
-        Dim FileName As String
+        Dim sbLine As New StringBuilder
+        Dim strExportDir As String
         Dim dtProcess As DataTable
 
         Dim strSQL As String = "Exec dbo.pfMallPOSSalesIntegration @EID#s, @DocumentDate#d"
@@ -102,17 +102,17 @@ Public Class SubmitSalesBedokMall : Inherits SubmitSalesBased
             End If
         End With
 
-        Text.Append("D")
-        Text.Append(dtProcess.Rows(0)("EID").ToString)
-        Text.Append(dtProcess.Rows(0)("DocumentDate").ToString)
+        sbLine.Append("D")
+        sbLine.Append(dtProcess.Rows(0)("EID").ToString)
+        sbLine.Append(dtProcess.Rows(0)("DocumentDate").ToString)
         ' The total is left-padded with zeros and cut to its last 11 characters. For example,
         ' "1234.50" becomes "00001234.50".
-        Text.Append(Microsoft.VisualBasic.Right("0000000" & dtProcess.Rows(0)("TotalSales").ToString, 11))
+        sbLine.Append(Microsoft.VisualBasic.Right("0000000" & dtProcess.Rows(0)("TotalSales").ToString, 11))
 
         Try
             ' The running number is saved only after this write succeeds. If the write fails, the
             ' same number is used next run and the error is recorded by the outer catch.
-            System.IO.File.WriteAllText(myFile, Text.ToString, System.Text.Encoding.ASCII)
+            System.IO.File.WriteAllText(myFile, sbLine.ToString, System.Text.Encoding.ASCII)
             infn = New DataSet
             Try
                 infn.ReadXml(SmartClientEmbeddedDB.Instance.DatasetFile)
@@ -138,18 +138,18 @@ Public Class SubmitSalesBedokMall : Inherits SubmitSalesBased
                                 ftpClient.Authenticate(.MallFtpUserName, .MallFtpPassword, .MallFtpUserName)
                                 ftpClient.UploadFile(myFile, Path.GetFileName(myFile))
 
-                                FileName = SmartClientEmbeddedDB.Instance.MyMallBedokMall.FileExportDirectory
+                                strExportDir = SmartClientEmbeddedDB.Instance.MyMallBedokMall.FileExportDirectory
 
-                                If FileName.EndsWith("\") = True Then
+                                If strExportDir.EndsWith("\") = True Then
                                 Else
-                                    FileName = FileName & "\"
+                                    strExportDir = strExportDir & "\"
                                 End If
 
                                 ' The file moves to the sent folder only after a successful
                                 ' upload. On failure it stays in the export directory and the
                                 ' error goes to eRsc. The running number has already advanced by
                                 ' then.
-                                Microsoft.VisualBasic.FileIO.FileSystem.MoveFile(myFile, FileName & "sent\" & Path.GetFileName(myFile), True)
+                                Microsoft.VisualBasic.FileIO.FileSystem.MoveFile(myFile, strExportDir & "sent\" & Path.GetFileName(myFile), True)
                             Catch ex As Exception
                                 eRsc.Add(String.Format("File {0} unable to upload to Mall Ftp. {1}{2}", myFile, ex.Message, vbCrLf))
                             Finally

@@ -64,26 +64,26 @@ Public Class SubmitSalesNEX
         End With
 
         Dim sbLine As New StringBuilder
-        Dim strLine As String = "|"
+        Dim sDelimiter As String = "|"
         'append data into string builder 
         With sbLine
 
             .Append(dtbSales.Rows(0).Item("EID").ToString)
-            .Append(strLine)
+            .Append(sDelimiter)
             .Append(dtbSales.Rows(0).Item("DocumentDate").ToString)
-            .Append(strLine)
+            .Append(sDelimiter)
             .Append(strTranNo)
-            .Append(strLine)
+            .Append(sDelimiter)
             .Append(dtbSales.Rows(0).Item("Hour").ToString)
-            .Append(strLine)
+            .Append(sDelimiter)
             .Append(dtbSales.Rows(0).Item("DocumentCount").ToString)
-            .Append(strLine)
+            .Append(sDelimiter)
             .Append(dtbSales.Rows(0).Item("TotalSales").ToString)
-            .Append(strLine)
+            .Append(sDelimiter)
             .Append(dtbSales.Rows(0).Item("GSTAmt").ToString)
-            .Append(strLine)
+            .Append(sDelimiter)
             .Append(dtbSales.Rows(0).Item("Discount").ToString)
-            .Append(strLine)
+            .Append(sDelimiter)
             .Append(dtbSales.Rows(0).Item("NoPax").ToString)
 
 

@@ -120,7 +120,7 @@ Public Class SubmitSalesNUSentral
 
 
         Dim dd As StringBuilder = New StringBuilder
-        Dim space As String = "|"
+        Dim sDelimiter As String = "|"
         Dim intLineCount As Integer = 0
         '---- Mall Sales ----'
         For Each dr As DataRow In dtMallSales.Rows
@@ -128,29 +128,29 @@ Public Class SubmitSalesNUSentral
             intLineCount += 1
 
             dd.Append(dr("EID").ToString)
-            dd.Append(space)
+            dd.Append(sDelimiter)
 
             dd.Append(dr("DocumentDate").ToString)
-            dd.Append(space)
+            dd.Append(sDelimiter)
 
             ' Every line in one file carries the same batch number.
             dd.Append(createAutoRunningNumber)
-            dd.Append(space)
+            dd.Append(sDelimiter)
 
             dd.Append(dr("Hour").ToString)
-            dd.Append(space)
+            dd.Append(sDelimiter)
 
             dd.Append(dr("DocumentCount").ToString)
-            dd.Append(space)
+            dd.Append(sDelimiter)
 
             dd.Append(dr("TotalSales").ToString)
-            dd.Append(space)
+            dd.Append(sDelimiter)
 
             dd.Append(dr("GSTAmt").ToString)
-            dd.Append(space)
+            dd.Append(sDelimiter)
 
             dd.Append(dr("Discount").ToString)
-            dd.Append(space)
+            dd.Append(sDelimiter)
 
             dd.Append(dr("NoPax").ToString)
 
@@ -326,7 +326,7 @@ Public Class SubmitSalesNUSentral
     ''' </summary>
     Public Overrides Sub CreateProcedure()
         Dim eMsgList As New SmartAccErrMsgList
-        Dim blnIsSQL2000 As Boolean
+        Dim blnSqlError As Boolean
 
         Try
             Dim cmd As New SmartSQLClientCommand(String.Empty)
@@ -356,7 +356,7 @@ Public Class SubmitSalesNUSentral
                         ' the user.
                         SmartSQLClient.Instance.ExecuteNonQuery(stmt)
                     Catch ex As Exception
-                        blnIsSQL2000 = True
+                        blnSqlError = True
                         Exit For
                     End Try
                 Next
@@ -373,7 +373,7 @@ Public Class SubmitSalesNUSentral
     ''' </summary>
     Public Sub CreateProcedureForPOSTerminal()
         Dim eMsgList As New SmartAccErrMsgList
-        Dim blnIsSQL2000 As Boolean
+        Dim blnSqlError As Boolean
 
         Try
             Dim cmd As New SmartMallSQLClientCommand(String.Empty)
@@ -400,7 +400,7 @@ Public Class SubmitSalesNUSentral
                         ' The first batch that fails stops the rest without any message.
                         SmartMallSQLClient.Instance.ExecuteNonQuery(stmt)
                     Catch ex As Exception
-                        blnIsSQL2000 = True
+                        blnSqlError = True
                         Exit For
                     End Try
                 Next

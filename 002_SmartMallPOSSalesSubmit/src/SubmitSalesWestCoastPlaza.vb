@@ -69,11 +69,11 @@ Public Class SubmitSalesWestCoastPlaza
             End If
         End With
         Dim strBuff As StringBuilder = New StringBuilder
-        Dim strSpace As String = "|"
+        Dim sDelimiter As String = "|"
         ' Only the first row of the procedure result is written. An empty result throws here,
         ' before any file is written or any upload happens.
         strBuff.Append(dt.Rows(0).Item("EID").ToString)
-        strBuff.Append(strSpace)
+        strBuff.Append(sDelimiter)
 
         ' Only the first six characters of the terminal go into the file body, but the file name
         ' uses the full terminal.
@@ -82,11 +82,11 @@ Public Class SubmitSalesWestCoastPlaza
         Else
             strBuff.Append(strTerminal)
         End If
-        strBuff.Append(strSpace)
+        strBuff.Append(sDelimiter)
         strBuff.Append(dt.Rows(0).Item("DocumentDate").ToString)
-        strBuff.Append(strSpace)
+        strBuff.Append(sDelimiter)
         strBuff.Append(strReceiptNo)
-        strBuff.Append(strSpace)
+        strBuff.Append(sDelimiter)
 
         ' Receipt numbers keep their last ten characters, so "AB1234567890" becomes "1234567890".
         If Len(dt.Rows(0).Item("OPEN_RECEIPT").ToString) > 10 Then
@@ -95,29 +95,29 @@ Public Class SubmitSalesWestCoastPlaza
             strBuff.Append(dt.Rows(0).Item("OPEN_RECEIPT").ToString)
         End If
 
-        strBuff.Append(strSpace)
+        strBuff.Append(sDelimiter)
         If Len(dt.Rows(0).Item("CLOSE_RECEIPT").ToString) > 10 Then
             strBuff.Append(dt.Rows(0).Item("CLOSE_RECEIPT").ToString.Substring(dt.Rows(0).Item("CLOSE_RECEIPT").ToString.Length - 10, 10))
         Else
             strBuff.Append(dt.Rows(0).Item("CLOSE_RECEIPT").ToString)
         End If
-        strBuff.Append(strSpace)
+        strBuff.Append(sDelimiter)
         strBuff.Append(dt.Rows(0).Item("TOTAL_RECEIPT").ToString)
-            strBuff.Append(strSpace)
+            strBuff.Append(sDelimiter)
             strBuff.Append(dt.Rows(0).Item("GROSS_SALES").ToString)
-            strBuff.Append(strSpace)
+            strBuff.Append(sDelimiter)
             strBuff.Append(dt.Rows(0).Item("TAX").ToString)
-            strBuff.Append(strSpace)
+            strBuff.Append(sDelimiter)
             strBuff.Append(dt.Rows(0).Item("MISC_TAX").ToString)
-            strBuff.Append(strSpace)
+            strBuff.Append(sDelimiter)
             strBuff.Append(dt.Rows(0).Item("SVR_CHARGE").ToString)
-            strBuff.Append(strSpace)
+            strBuff.Append(sDelimiter)
             strBuff.Append(dt.Rows(0).Item("MISC_CHARGE").ToString)
-            strBuff.Append(strSpace)
+            strBuff.Append(sDelimiter)
             strBuff.Append(dt.Rows(0).Item("DISCOUNT").ToString)
-            strBuff.Append(strSpace)
+            strBuff.Append(sDelimiter)
             strBuff.Append(dt.Rows(0).Item("ROUNDING_AMT").ToString)
-            strBuff.Append(strSpace)
+            strBuff.Append(sDelimiter)
             strBuff.Append(dt.Rows(0).Item("NET_SALES").ToString)
         Try
             ' ASCII encoding turns any non-ASCII character in the data into "?".

@@ -126,22 +126,22 @@ Public Class ucMallQuillCityMallFormat
     End Sub
 
     Private Sub btnTestPOSConnection_Click(sender As Object, e As EventArgs) Handles btnTestPOSConnection.Click
-        Using sftFTP As New Atp.Net.Ftp
+        Using oFtp As New Atp.Net.Ftp
             Try
 
-                sftFTP.Encoding = System.Text.Encoding.Default
+                oFtp.Encoding = System.Text.Encoding.Default
 
 
                 ' An empty or non-numeric port makes Convert.ToInt32 throw, which the Catch below
                 ' reports as a failed connection.
-                sftFTP.Connect(txtFtpAddress.Text, Convert.ToInt32(txtFtpPortNo.Text))
-                sftFTP.Authenticate(txtFtpUserName.Text, txtFtpPassword.Text)
+                oFtp.Connect(txtFtpAddress.Text, Convert.ToInt32(txtFtpPortNo.Text))
+                oFtp.Authenticate(txtFtpUserName.Text, txtFtpPassword.Text)
                 MessageBox.Show("Connected to Ftp server successfully.", "Test Ftp Connection", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
             Catch ex As Exception
                 MessageBox.Show("Unable to connect Ftp server." & vbCrLf & ex.Message, "Test Ftp Connection", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Finally
-                sftFTP.Disconnect()
+                oFtp.Disconnect()
             End Try
         End Using
     End Sub

@@ -46,20 +46,20 @@ Public Class ucMalltheStarlingFormat
     End Sub
 
     Private Sub btnTestPOSConnection_Click(sender As System.Object, e As System.EventArgs) Handles btnTestPOSConnection.Click
-        Using reg As New Atp.Net.Ftp
+        Using oFtp As New Atp.Net.Ftp
             Try
                 ' Encoding.Default is the system's ANSI code page.
-                reg.Encoding = System.Text.Encoding.Default
+                oFtp.Encoding = System.Text.Encoding.Default
                 ' An empty or non-numeric port makes Convert.ToInt32 throw. This lands in the
                 ' catch and is reported as a failed connection.
-                reg.Connect(txtFtpAddress.Text, Convert.ToInt32(txtFtpPortNo.Text))
-                reg.Authenticate(txtFtpUserName.Text, txtFtpPassword.Text)
+                oFtp.Connect(txtFtpAddress.Text, Convert.ToInt32(txtFtpPortNo.Text))
+                oFtp.Authenticate(txtFtpUserName.Text, txtFtpPassword.Text)
                 MessageBox.Show("Connected to Ftp server successfully.", "Test Ftp Connection", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Catch ex As Exception
                 MessageBox.Show("Unable to connect Ftp server." & vbCrLf & ex.Message, "Test Ftp Connection", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Finally
                 ' This runs whether or not Connect or Authenticate succeeded.
-                reg.Disconnect()
+                oFtp.Disconnect()
             End Try
         End Using
     End Sub
