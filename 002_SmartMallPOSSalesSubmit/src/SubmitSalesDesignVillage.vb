@@ -20,10 +20,10 @@ Public Class SubmitSalesDesignVillage
         Dim iDocumentCount As Integer
         ' The back-office result is the base table. Terminal rows are only added into hours it
         ' already has, so an hour returned only by a terminal adds nothing to the file.
-        Dim dsSales As SmartSQLClientCommand = New SmartSQLClientCommand("Exec dbo.pfMallPOSSalesIntegration @EID#s, @DocumentDate#d")
-        dsSales.SetParameter("EID", SmartClientEmbeddedDB.Instance.MyMallDesignVillage.TenantID)
-        dsSales.SetParameter("DocumentDate", dtDocumentDate)
-        Dim dtSales As DataTable = dsSales.ExecuteDataTable()
+        Dim cmdSales As SmartSQLClientCommand = New SmartSQLClientCommand("Exec dbo.pfMallPOSSalesIntegration @EID#s, @DocumentDate#d")
+        cmdSales.SetParameter("EID", SmartClientEmbeddedDB.Instance.MyMallDesignVillage.TenantID)
+        cmdSales.SetParameter("DocumentDate", dtDocumentDate)
+        Dim dtSales As DataTable = cmdSales.ExecuteDataTable()
         Dim sbData As StringBuilder = New StringBuilder()
         Dim sDelimiter As String = "|"
         Dim ExportFileName As String
@@ -37,10 +37,10 @@ Public Class SubmitSalesDesignVillage
             SmartMallSQLClient.ReInitInstance(drPOS("POSDatabaseConnectionString").ToString)
             Dim bConnect As Boolean = SmartLib.GetPOSTerminalConnectionStatus(drPOS("POSDatabaseConnectionString"))
             If bConnect = True Then
-                Dim dsSalesPOSReg As SmartMallSQLClientCommand = New SmartMallSQLClientCommand("Exec dbo.pfMallPOSSalesIntegration @EID#s, @DocumentDate#d")
-                dsSalesPOSReg.SetParameter("EID", SmartClientEmbeddedDB.Instance.MyMallDesignVillage.TenantID)
-                dsSalesPOSReg.SetParameter("DocumentDate", dtDocumentDate)
-                Dim dtSalesPOSReg As DataTable = dsSalesPOSReg.ExecuteDataTable()
+                Dim cmdSalesPOSReg As SmartMallSQLClientCommand = New SmartMallSQLClientCommand("Exec dbo.pfMallPOSSalesIntegration @EID#s, @DocumentDate#d")
+                cmdSalesPOSReg.SetParameter("EID", SmartClientEmbeddedDB.Instance.MyMallDesignVillage.TenantID)
+                cmdSalesPOSReg.SetParameter("DocumentDate", dtDocumentDate)
+                Dim dtSalesPOSReg As DataTable = cmdSalesPOSReg.ExecuteDataTable()
                 For Each drPOSReg As DataRow In dtSalesPOSReg.Rows
                     Dim foundRows() As DataRow
                     ' Matching is on the Hour text. Duplicate back-office rows for one hour would

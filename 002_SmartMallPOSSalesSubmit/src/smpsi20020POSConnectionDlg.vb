@@ -219,7 +219,7 @@ Public Class smpsi20020POSConnectionDlg
     End Sub
 
     Private Sub cboDatabaseInstanceName_ButtonClick(ByVal sender As Object, ByVal e As ButtonPressedEventArgs) Handles cboDatabaseInstanceName.ButtonClick
-        Dim server As List(Of String)
+        Dim serverList As List(Of String)
         ' The network search runs only while the cached table has no rows; once servers are found,
         ' later clicks reuse the list. A search that finds nothing leaves the table empty, so the
         ' next click searches again.
@@ -230,19 +230,19 @@ Public Class smpsi20020POSConnectionDlg
                 cboDatabaseInstanceName.EditValue = "Retrieving...please wait."
                 tableServers = servers.GetDataSources()
 
-                server = New List(Of String)
+                serverList = New List(Of String)
                 For Each row As DataRow In tableServers.Rows
                     If String.IsNullOrEmpty(row("InstanceName").ToString()) Then
-                        server.Add(row("ServerName").ToString())
+                        serverList.Add(row("ServerName").ToString())
                     Else
                         ' A named instance is shown as server and instance joined by a backslash,
                         ' for example "PC1" and "SQLEXPRESS" give "PC1\SQLEXPRESS". A default
                         ' instance is shown as the server name alone.
-                        server.Add(CStr(row("ServerName") & "\" & row("InstanceName")))
+                        serverList.Add(CStr(row("ServerName") & "\" & row("InstanceName")))
                     End If
                 Next row
 
-                cboDatabaseInstanceName.Properties.Items.AddRange(server)
+                cboDatabaseInstanceName.Properties.Items.AddRange(serverList)
             Finally
                 cboDatabaseInstanceName.EditValue = SmartClientEmbeddedDB.Instance().POSDatabaseInstance
             End Try

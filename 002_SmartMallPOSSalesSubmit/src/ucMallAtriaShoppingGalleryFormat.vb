@@ -23,17 +23,17 @@ Public Class ucMallAtriaShoppingGalleryFormat
         ' Skipped in the designer, so the designer never reads from the embedded database.
         If DesignMode = False Then
             If MallName.Equals(SmartUserSystemSetting.GetSystemMallName(SmartUserSystemSetting.SystemMallName.AtriaShoppingGallery)) Then
-                Dim _MallGHL As MallAtriaShoppingGallery = SmartClientEmbeddedDB.Instance.MyMallAtriaShoppingGallery
-                Me.txtTenantID.EditValue = _MallGHL.TenantID
-                Me.txtFileExportDirectory.EditValue = _MallGHL.FileExportDirectory
+                Dim _atriaShoppingGallery As MallAtriaShoppingGallery = SmartClientEmbeddedDB.Instance.MyMallAtriaShoppingGallery
+                Me.txtTenantID.EditValue = _atriaShoppingGallery.TenantID
+                Me.txtFileExportDirectory.EditValue = _atriaShoppingGallery.FileExportDirectory
                 ' The stored flag is "Y" or "N"; any other value shows as unchecked.
-                Me.chkIsUploadToFtp.Checked = _MallGHL.IsUploadToFtp.Equals("Y")
-                Me.txtFtpAddress.EditValue = _MallGHL.MallFtpAddress
-                Me.txtFtpPortNo.EditValue = _MallGHL.MallFtpPortNo
-                Me.txtFtpUserName.EditValue = _MallGHL.MallFtpUserName
-                Me.txtFtpPassword.EditValue = _MallGHL.MallFtpPassword
+                Me.chkIsUploadToFtp.Checked = _atriaShoppingGallery.IsUploadToFtp.Equals("Y")
+                Me.txtFtpAddress.EditValue = _atriaShoppingGallery.MallFtpAddress
+                Me.txtFtpPortNo.EditValue = _atriaShoppingGallery.MallFtpPortNo
+                Me.txtFtpUserName.EditValue = _atriaShoppingGallery.MallFtpUserName
+                Me.txtFtpPassword.EditValue = _atriaShoppingGallery.MallFtpPassword
 
-                _MallGHL = Nothing
+                _atriaShoppingGallery = Nothing
             Else
                 MessageBox.Show(String.Format("Format not support for {0}", MallName))
             End If
@@ -63,8 +63,8 @@ Public Class ucMallAtriaShoppingGalleryFormat
             End If
 
             If MallName.Equals(SmartUserSystemSetting.GetSystemMallName(SmartUserSystemSetting.SystemMallName.AtriaShoppingGallery)) Then
-                Dim _MallGHL As New MallAtriaShoppingGallery
-                With _MallGHL
+                Dim _atriaShoppingGallery As New MallAtriaShoppingGallery
+                With _atriaShoppingGallery
                     .TenantID = Me.txtTenantID.EditValue
                     .FileExportDirectory = Me.txtFileExportDirectory.EditValue
                     ' EditValue is "Y" or "N" here because the check box maps checked and
@@ -76,7 +76,7 @@ Public Class ucMallAtriaShoppingGalleryFormat
                     .MallFtpPassword = Me.txtFtpPassword.EditValue
                 End With
 
-                SmartClientEmbeddedDB.Instance.WriteProperty_MallAtriaShoppingGallery(_MallGHL)
+                SmartClientEmbeddedDB.Instance.WriteProperty_MallAtriaShoppingGallery(_atriaShoppingGallery)
 
             Else
                 MessageBox.Show(String.Format("Format not support for {0}", MallName))

@@ -238,8 +238,8 @@ Public Class ucMallPellaNoFormat
 
                     cnn.Open()
 
-                    Dim collectionName As String = "select name from sys.databases;"
-                    Dim SQLCommand As New System.Data.SqlClient.SqlCommand(collectionName, cnn)
+                    Dim strSQL As String = "select name from sys.databases;"
+                    Dim SQLCommand As New System.Data.SqlClient.SqlCommand(strSQL, cnn)
 
                     Dim SQLdr As SqlDataReader = SQLCommand.ExecuteReader
 
