@@ -56,12 +56,7 @@ namespace DevExpress.XtraRichEdit
                     string t = WebUtility.HtmlDecode(m.Groups[5].Value.Replace("\r", "").Replace("\n", " "));
                     if (t.Length == 0) continue;
                     body.Append("{\\f").Append(fontIndex(st.Font)).Append("\\fs").Append(st.HalfPoints).Append(st.Bold ? "\\b " : " ");
-                    foreach (char c in t)
-                    {
-                        if (c == '\\' || c == '{' || c == '}') body.Append('\\').Append(c);
-                        else if (c < 128) body.Append(c);
-                        else body.Append("\\u").Append((short)c).Append('?');
-                    }
+                    foreach (char c in t) XtraReports.UI.XRRichText.AppendRtfChar(body, c);
                     body.Append('}');
                     text.Append(t);
                     paraHasText = true;

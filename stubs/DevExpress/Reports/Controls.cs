@@ -104,12 +104,18 @@ namespace DevExpress.XtraReports.UI
                 foreach (char c in (value ?? "").Replace("\r\n", "\n"))
                 {
                     if (c == '\n') rtf.Append(@"\par ");
-                    else if (c == '\\' || c == '{' || c == '}') rtf.Append('\\').Append(c);
-                    else if (c > 127) rtf.Append(@"\u").Append((short)c).Append('?');
-                    else rtf.Append(c);
+                    else AppendRtfChar(rtf, c);
                 }
                 Rtf = rtf.Append('}').ToString();
             }
+        }
+
+        // One character of text in RTF: \, { and } escaped, anything past ASCII as \uN with N signed 16-bit.
+        internal static void AppendRtfChar(StringBuilder rtf, char c)
+        {
+            if (c == '\\' || c == '{' || c == '}') rtf.Append('\\').Append(c);
+            else if (c > 127) rtf.Append(@"\u").Append((short)c).Append('?');
+            else rtf.Append(c);
         }
 
         // The RTF that the rich-edit stand-in, the Text setter and the report's resources write, reduced to
