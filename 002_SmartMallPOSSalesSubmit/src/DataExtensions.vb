@@ -12,10 +12,11 @@ Module DataExtensions
 
         ' Get Header Texts 
         If withHeader Then
-            ' Each header name is followed by a comma, including the last one.
+            ' Each header name is followed by a comma; the last one is then dropped.
             For Each tmpColumn In tmpTable.Columns
                 tmpHeaderTexts.Append(String.Format("{0},", tmpColumn.ColumnName))
             Next
+            If tmpHeaderTexts.Length > 0 Then tmpHeaderTexts.Length -= 1
             tmpHeaderTexts.AppendLine()
         End If
 
@@ -25,8 +26,8 @@ Module DataExtensions
 
             For Each tmpColumn In tmpTable.Columns
                 If Not IsDBNull(tmpRow(tmpColumn.ColumnName)) Then
-                    ' Values use their default ToString and are written without quoting.
-                    tmpRowTexts.Append(String.Format("{0},", tmpRow(tmpColumn.ColumnName)))
+                    ' Values use their default ToString and are quoted when they hold a comma, quote or line break.
+                    tmpRowTexts.Append(String.Format("{0},", EscapeCsv(tmpRow(tmpColumn.ColumnName).ToString())))
                 Else
 
                     If showNull Then
@@ -44,6 +45,13 @@ Module DataExtensions
 
         Return tmpHeaderTexts.ToString
 
+    End Function
+
+    Private Function EscapeCsv(value As String) As String
+        If value.IndexOfAny(New Char() {","c, """"c, ControlChars.Cr, ControlChars.Lf}) >= 0 Then
+            Return """" & value.Replace("""", """""") & """"
+        End If
+        Return value
     End Function
 
     ' Export DataSet into an array of CSV 
