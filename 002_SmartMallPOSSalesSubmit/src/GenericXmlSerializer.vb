@@ -28,9 +28,9 @@ Public Class GenericXmlSerializer
             Dim memoryStream As MemoryStream = New MemoryStream()
 
             Dim xs As XmlSerializer = New XmlSerializer(GetType(T))
-            ' Encoding.UTF8 writes a byte-order mark, and GetString keeps it, so the returned text
-            ' starts with U+FEFF.
-            Dim xmlTextWriter As XmlTextWriter = New XmlTextWriter(memoryStream, Encoding.UTF8)
+            ' The encoding writes no byte-order mark, so the returned text
+            ' does not start with U+FEFF.
+            Dim xmlTextWriter As XmlTextWriter = New XmlTextWriter(memoryStream, New UTF8Encoding(False))
             xs.Serialize(xmlTextWriter, obj)
             memoryStream = xmlTextWriter.BaseStream
             xmlString = UTF8ByteArrayToString(memoryStream.ToArray())
