@@ -45,7 +45,7 @@ Public Class JPO_CMD1
                 tmpResult.Append(Receipt_No)
             End If
             tmpResult.Append(Seperator)
-            tmpResult.Append(Cmd_Code)
+            tmpResult.Append(Tran_File_No)
             tmpResult.Append(Seperator)
             tmpResult.Append(CreateDate)
             tmpResult.Append(Seperator)
@@ -150,7 +150,7 @@ Public Class JPO_CMD1
         tmpResult.Append(Tenant_No)
         tmpResult.Append(Seperator)
         tmpResult.Append(POS_No)
-        Return Result
+        Return tmpResult.ToString
     End Function
 
 End Class

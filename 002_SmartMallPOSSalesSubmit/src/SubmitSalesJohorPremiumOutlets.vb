@@ -96,6 +96,7 @@ Public Class SubmitSalesJohorPremiumOutlets : Inherits SubmitSalesBased
             With objCMD1
                 '  ======, Tenant_No, POS_No, Receipt_No, CreateDate, CreateTime, User_ID, Sale_Date, , , , , , , , 
                 .File_Stat = "OPENED"
+                .Tran_File_No = 1
                 .Tenant_No = SmartClientEmbeddedDB.Instance.MyMallJPO.TenantID
                 .POS_No = strLastTerminalID
                 .Receipt_No = strLastDocumentNo
@@ -451,6 +452,7 @@ Public Class SubmitSalesJohorPremiumOutlets : Inherits SubmitSalesBased
             With objCMD1
                 '  ======, Tenant_No, POS_No, Receipt_No, CreateDate, CreateTime, User_ID, Sale_Date, , , , , , , , 
                 .File_Stat = "OPENED"
+                .Tran_File_No = 1
                 .Tenant_No = SmartClientEmbeddedDB.Instance.MyMallJPO.TenantID
                 .POS_No = strLastTerminalID
                 .Receipt_No = strLastDocumentNo
