@@ -35,7 +35,7 @@ Public Class SmartFileLogger
         ' never overwritten.
         Using writeStream As New System.IO.FileStream(LOG_DIRECTORY & LogFilename, IO.FileMode.Append, IO.FileAccess.Write)
             Using writeText As New System.IO.StreamWriter(writeStream)
-                writeText.Write(String.Concat(Date.Now.ToString("yyyy-MM-dd hh:mm:ss"), " - ", title, " - ", msg, ControlChars.CrLf))
+                writeText.Write(String.Concat(Date.Now.ToString("yyyy-MM-dd HH:mm:ss"), " - ", title, " - ", msg, ControlChars.CrLf))
                 writeText.Close()
             End Using
             writeStream.Close()
