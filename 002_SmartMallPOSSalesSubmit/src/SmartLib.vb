@@ -160,7 +160,7 @@ Public Class SmartLib
     End Sub
 
     ''' <summary>
-    ''' Returns True at the first added row or changed field. Nothing, no tables or no rows
+    ''' Returns True at the first added or deleted row or changed field. Nothing, no tables or no rows
     ''' gives False. The Added check sits inside the column loop, so a row is tested only when
     ''' its table has columns.
     ''' </summary>
@@ -177,7 +177,7 @@ Public Class SmartLib
                 ' Loop through the columns
                 For k As Integer = 0 To dataSet.Tables(i).Columns.Count - 1
                     ' New rows will obviously have changed
-                    If dataSet.Tables(i).Rows(j).RowState = DataRowState.Added Then
+                    If dataSet.Tables(i).Rows(j).RowState = DataRowState.Added OrElse dataSet.Tables(i).Rows(j).RowState = DataRowState.Deleted Then
                         Return True
                     End If
                     ' Is the original different than the current
@@ -208,8 +208,14 @@ Public Class SmartLib
             Using deflateStream As New System.IO.Compression.GZipStream(compressedStream, System.IO.Compression.CompressionMode.Decompress)
                 ' The upper bound is inclusive, so the buffer holds 4,096,001 bytes.
                 Dim buffer As Byte() = New Byte(4096000) {}
-                deflateStream.Read(buffer, 0, buffer.Length)
-                Return System.Text.Encoding.UTF8.GetString(buffer)
+                Using output As New System.IO.MemoryStream()
+                    Dim count As Integer = deflateStream.Read(buffer, 0, buffer.Length)
+                    Do While count > 0
+                        output.Write(buffer, 0, count)
+                        count = deflateStream.Read(buffer, 0, buffer.Length)
+                    Loop
+                    Return System.Text.Encoding.UTF8.GetString(output.ToArray())
+                End Using
             End Using
         End Using
     End Function
