@@ -53,9 +53,10 @@ Public Class SmartMallSQLClient
     End Function
 
     ''' <summary>
-    ''' Replaces the shared instance. References taken earlier keep the old connection.
+    ''' Replaces the shared instance and releases the old instance's connection.
     ''' </summary>
     Public Shared Sub ReInitInstance(ByVal strConnectionString As String)
+        If FInstance IsNot Nothing AndAlso FInstance.FSmartMallSQLClientConnection IsNot Nothing Then FInstance.FSmartMallSQLClientConnection.Dispose()
         FInstance = New SmartMallSQLClient(strConnectionString)
     End Sub
 
@@ -184,7 +185,7 @@ Public Class SmartMallSQLClient
 
         ' Clearing the builder keeps the drop text out of the create statement. A failed drop
         ' is ignored and the create still runs. If the old table survived, the create fails
-        ' and that error is ignored too.
+        ' and that error is passed to the caller.
         sbSQL.Length = 0
 
         Try
@@ -222,6 +223,7 @@ Public Class SmartMallSQLClient
             Dim CMD As New SmartMallSQLClientCommand(sbSQL.ToString)
             Call CMD.ExecuteNonQueryCommand()
         Catch ex As Exception
+            Throw
         End Try
     End Sub
 
