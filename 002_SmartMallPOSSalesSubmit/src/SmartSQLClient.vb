@@ -57,9 +57,11 @@ Public Class SmartSQLClient
     ''' failed open is not raised here.
     ''' </summary>
     Public Shared Sub ReInitInstance(ByVal strConnectionString As String)
+        If FInstance IsNot Nothing AndAlso FInstance.FSmartSQLClientConnection IsNot Nothing Then FInstance.FSmartSQLClientConnection.Dispose()
         FInstance = New SmartSQLClient(strConnectionString)
     End Sub
     Public Shared Sub ReInitInstance()
+        If FInstance IsNot Nothing AndAlso FInstance.FSmartSQLClientConnection IsNot Nothing Then FInstance.FSmartSQLClientConnection.Dispose()
         FInstance = New SmartSQLClient(SmartClientEmbeddedDB.Instance.POSDatabaseConnectionString)
     End Sub
     ''' <summary>
@@ -175,8 +177,8 @@ Public Class SmartSQLClient
         End Try
         ' Clears the DROP text so the CREATE batch holds only CREATE.
         sb.Length = 0
-        ' Both steps swallow exceptions, so CREATE is still attempted after a failed DROP, and no
-        ' failure is reported to the caller.
+        ' The DROP step swallows exceptions, so CREATE is still attempted after a failed DROP; a
+        ' CREATE failure is raised to the caller.
         Try
             sb.AppendLine("CREATE TABLE [dbo].[iCenterAcStkAll](")
             sb.AppendLine("[AcStockID] [nvarchar](20) NOT NULL,")
@@ -212,6 +214,7 @@ Public Class SmartSQLClient
             Dim cmdChk2 As New SmartSQLClientCommand(sb.ToString)
             cmdChk2.ExecuteNonQueryCommand()
         Catch ex As Exception
+            Throw
 
         End Try
     End Sub
