@@ -354,6 +354,8 @@ Public Class SubmitBrandOutletSalesValmebex
                         SmartSQLClient.Instance().ExecuteNonQuery(strCommand)
                     Catch ex As Exception
                         bHasError = True
+                        rsc.Add(ex.ToString)
+                        MessageBox.Show(rsc.Text, "Failed to execute CreateProcedure", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         Exit For
                     End Try
                 Next
@@ -401,6 +403,8 @@ Public Class SubmitBrandOutletSalesValmebex
                         SmartMallSQLClient.Instance().ExecuteNonQuery(strCommand)
                     Catch ex As Exception
                         bHasError = True
+                        rsc.Add(ex.ToString)
+                        MessageBox.Show(rsc.Text, "Failed to execute CreateProcedureForPOSTerminal", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         Exit For
                     End Try
                 Next
