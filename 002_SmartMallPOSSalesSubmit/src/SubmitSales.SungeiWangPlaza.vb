@@ -111,10 +111,14 @@ Public Class SubmitSalesSungeiWangPlaza
                         sql.ExecuteNonQueryCommand(eMsSub)
                     Catch ex As Exception
                         mIsError = True
+                        eMsSub.Add(ex.ToString)
                         'for future debug use
                         Exit For
                     End Try
                 Next
+                If eMsSub.Count > 0 Then
+                    MessageBox.Show(eMsSub.Text, "Failed to execute CreateProcedure", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                End If
             End If
         Catch ex As Exception
             eMs.Add(ex.ToString)
