@@ -19,9 +19,13 @@ Public MustInherit Class SubmitSalesBased
                         oCommand.ExecuteNonQueryCommand(oEL2)
                     Catch ex As Exception
                         bError = True
+                        oEL2.Add(ex.ToString)
                         Exit For
                     End Try
                 Next
+                If oEL2.Count > 0 Then
+                    MessageBox.Show(oEL2.Text, "Failed to execute CreateShareScript", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                End If
             End If
         Catch ex As Exception
             oEL.Add(ex.ToString)
