@@ -225,9 +225,13 @@ Public Class SubmitSalesBedokMall : Inherits SubmitSalesBased
                         mySQLClientCommand.ExecuteNonQueryCommand(err)
                     Catch ex As Exception
                         isErr = True
+                        err.Add(ex.ToString)
                         Exit For
                     End Try
                 Next
+                If err.Count > 0 Then
+                    MessageBox.Show(err.Text, "Failed to execute CreateProcedure", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                End If
             End If
 
         Catch ex As Exception
@@ -266,9 +270,13 @@ Public Class SubmitSalesBedokMall : Inherits SubmitSalesBased
                         SmartMallSQLClient.Instance.ExecuteNonQuery(strSQL)
                     Catch ex As Exception
                         isErr = True
+                        err.Add(ex.ToString)
                         Exit For
                     End Try
                 Next
+                If err.Count > 0 Then
+                    MessageBox.Show(err.Text, "Failed to execute CreateProcedureForPOSTerminal", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                End If
             End If
 
         Catch ex As Exception
