@@ -18,8 +18,8 @@ Public Class SubmitSalesDesignVillage
     Public Overrides Sub StartProcess(ByVal dtDocumentDate As Date, ByRef eRsc As SmartAccErrMsgList)
         Dim eMsgList As SmartAccErrMsgList = New SmartAccErrMsgList
         Dim iDocumentCount As Integer
-        ' The back-office result is the base table. Terminal rows are only added into hours it
-        ' already has, so an hour returned only by a terminal adds nothing to the file.
+        ' The back-office result is the base table. Terminal rows are added into hours it
+        ' already has, and an hour returned only by a terminal is added as a new row.
         Dim cmdSales As SmartSQLClientCommand = New SmartSQLClientCommand("Exec dbo.pfMallPOSSalesIntegration @EID#s, @DocumentDate#d")
         cmdSales.SetParameter("EID", SmartClientEmbeddedDB.Instance.MyMallDesignVillage.TenantID)
         cmdSales.SetParameter("DocumentDate", dtDocumentDate)
@@ -46,6 +46,10 @@ Public Class SubmitSalesDesignVillage
                     ' Matching is on the Hour text. Duplicate back-office rows for one hour would
                     ' each receive the terminal's amounts.
                     foundRows = dtSales.Select(String.Format("Hour='{0}'", drPOSReg("Hour").ToString()))
+                    If foundRows.Length = 0 Then
+                        dtSales.ImportRow(drPOSReg)
+                        Continue For
+                    End If
                     For Each drHour As DataRow In foundRows
                         drHour.BeginEdit()
                         ' Every summed column must be non-null in both results, because Convert
@@ -182,6 +186,7 @@ Public Class SubmitSalesDesignVillage
                     End With
                 Catch ex As Exception
                     MessageBox.Show(ex.ToString, "Error Update Auto Running Number!", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    eRsc.Add(String.Format("Unable to update auto running number {0}. {1}", sAutoRunningNo, ex.Message))
                 Finally
                     dsTenantID.Dispose()
                 End Try
@@ -343,6 +348,8 @@ Public Class SubmitSalesDesignVillage
                         SmartSQLClient.Instance.ExecuteNonQuery(sql)
                     Catch ex As Exception
                         Dim iErrorDef As Boolean = True
+                        eRsc.Add(ex.ToString)
+                        MessageBox.Show(eRsc.Text, "Failed to execute CreateProcedure", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         ' Execution stops at the first failing batch, and the remaining batches
                         ' are not run.
                         Exit For
@@ -385,6 +392,8 @@ Public Class SubmitSalesDesignVillage
                         SmartMallSQLClient.Instance.ExecuteNonQuery(sql)
                     Catch ex As Exception
                         Dim iErrorDef As Boolean = True
+                        eRsc.Add(ex.ToString)
+                        MessageBox.Show(eRsc.Text, "Failed to execute CreateProcedureForPOSTerminal", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         Exit For
                     End Try
                 Next
