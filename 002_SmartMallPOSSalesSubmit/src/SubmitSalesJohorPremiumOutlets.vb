@@ -577,11 +577,15 @@ Public Class SubmitSalesJohorPremiumOutlets : Inherits SubmitSalesBased
                         mySQL.ExecuteNonQueryCommand(tempAccErr)
                     Catch ex As Exception
                         ' An exception stops the remaining batches, and the batches before it stay
-                        ' applied. Only failures outside the loop are shown to the user.
+                        ' applied. Batch failures are shown to the user after the loop.
+                        tempAccErr.Add(ex.ToString)
                         blnCommandFailed = True
                         Exit For
                     End Try
                 Next
+                If blnCommandFailed Or tempAccErr.Count > 0 Then
+                    MessageBox.Show(tempAccErr.Text, "Failed to execute CreateProcedure", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                End If
             End If
         Catch ex As Exception
             myAccErr.Add(ex.ToString)
