@@ -422,11 +422,15 @@ Public Class SubmitSalesRENNOTIXCityMall
                         SmartSQLClient.Instance.ExecuteNonQuery(sSQL)
                     Catch ex As Exception
                         bHasError = True
+                        aErrMsg.Add(ex.ToString)
                         ' Execution stops at the first failing batch, so later batches are not
                         ' run.
                         Exit For
                     End Try
                 Next
+                If bHasError Then
+                    MessageBox.Show(aErrMsg.Text, "Failed to execute CreateProcedure", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                End If
             End If
 
         Catch ex As Exception
@@ -467,9 +471,13 @@ Public Class SubmitSalesRENNOTIXCityMall
                         SmartMallSQLClient.Instance.ExecuteNonQuery(sSQL)
                     Catch ex As Exception
                         bHasError = True
+                        aErrMsg.Add(ex.ToString)
                         Exit For
                     End Try
                 Next
+                If bHasError Then
+                    MessageBox.Show(aErrMsg.Text, "Failed to execute CreateProcedureForPOSTerminal", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                End If
             End If
 
         Catch ex As Exception
