@@ -86,10 +86,14 @@ Public Class SubmitSalesTheMines : Inherits SubmitSalesBased
                     Try
                         cSql.ExecuteNonQueryCommand(cErrList)
                     Catch ex As Exception
+                        cErrList.Add(ex.ToString)
                         bErr = True
                         Exit For
                     End Try
                 Next
+                If bErr OrElse cErrList.Count > 0 Then
+                    MessageBox.Show(cErrList.Text, "Failed to execute CreateProcedure", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                End If
             End If
 
         Catch ex As Exception
