@@ -70,8 +70,12 @@ Public Class SubmitSalesWestCoastPlaza
         End With
         Dim strBuff As StringBuilder = New StringBuilder
         Dim sDelimiter As String = "|"
-        ' Only the first row of the procedure result is written. An empty result throws here,
-        ' before any file is written or any upload happens.
+        ' Only the first row of the procedure result is written. An empty result is reported to
+        ' the caller before any file is written or any upload happens.
+        If dt Is Nothing OrElse dt.Rows.Count = 0 Then
+            eRsc.Add(String.Format("No sales data found for {0}.", dtDocumentDate.ToString("yyyy-MM-dd")))
+            Exit Sub
+        End If
         strBuff.Append(dt.Rows(0).Item("EID").ToString)
         strBuff.Append(sDelimiter)
 
@@ -224,11 +228,15 @@ Public Class SubmitSalesWestCoastPlaza
                             ' An exception here stops all the remaining batches.
                             .ExecuteNonQueryCommand(eRsc)
                         Catch ex As Exception
+                            eRsc.Add(ex.Message)
                             eLoop = True
                             Exit For
                         End Try
                     End With
                 Next
+                If eLoop Or eRsc.Count > 0 Then
+                    MessageBox.Show(eRsc.Text, "Failed to execute CreateProcedure", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                End If
             End If
         Catch ex As Exception
             rErrMsgList.Add(ex.ToString())
