@@ -258,13 +258,14 @@ Public Class smpsi20020POSConnectionDlg
             MessageBox.Show("You must select a server.", "Retrieve Database", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return
         Else
+            If cboDatabaseInstanceName.Text <> server Then cboDatabaseName.Properties.Items.Clear()
             server = cboDatabaseInstanceName.Text
         End If
-        ' Databases are listed from master with the Windows account, whatever the Integrated
-        ' Security box says.
+        ' Databases are listed from master with the login the Integrated Security box chooses.
         Dim connstring As String = "Data Source=" & server & " ;Integrated Security=True;Initial Catalog=master"
-        ' The list is filled only while it is empty; items already loaded are kept for the life of
-        ' the dialog.
+        If Not IsIntegratedSecurity Then connstring = "Data Source=" & server & " ;Initial Catalog=master;User ID=" & UserName & ";Password=" & Password
+        ' The list is filled only while it is empty; items already loaded are kept until another
+        ' server is chosen.
         If cboDatabaseName.Properties.Items.Count = 0 Then
             Try
                 cboDatabaseName.EditValue = "Retrieving...please wait."
@@ -283,9 +284,11 @@ Public Class smpsi20020POSConnectionDlg
                     cboDatabaseName.Properties.Items.AddRange(databaseCollection)
                 End Using
 
+            Catch ex As Exception
+                MessageBox.Show(ex.Message, "Retrieve Database", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Finally
                 ' This runs even when the connection or query fails, so the placeholder is
-                ' replaced by the saved database name while the exception still propagates.
+                ' replaced by the saved database name.
                 cboDatabaseName.EditValue = SmartClientEmbeddedDB.Instance().POSDatabaseName
             End Try
         End If

@@ -283,6 +283,7 @@ Public Class smpsi20120POSRegConnectionDlg
             MessageBox.Show("You must select a server.", "Retrieve Database", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
+        If Me.cboDatabaseInstanceName.Text <> server Then Me.cboDatabaseName.Properties.Items.Clear()
         server = Me.cboDatabaseInstanceName.Text
         Dim connectionString As String
         If IsIntegratedSecurity Then
@@ -292,7 +293,7 @@ Public Class smpsi20120POSRegConnectionDlg
         Else
             connectionString = "Data Source=" & server & " ;Initial Catalog=master;Persist Security Info=True;User ID=" & UserName & ";Password=" & Password
         End If
-        ' The list is filled only once. Choosing another instance later does not reload it.
+        ' The list is filled once for each instance chosen.
         If Me.cboDatabaseName.Properties.Items.Count = 0 Then
             Try
                 Me.cboDatabaseName.EditValue = "Retrieving...please wait."
@@ -306,6 +307,8 @@ Public Class smpsi20120POSRegConnectionDlg
                     End While
                     Me.cboDatabaseName.Properties.Items.AddRange(dbList)
                 End Using
+            Catch ex As Exception
+                MessageBox.Show(ex.Message, "Retrieve Database", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Finally
                 ' This replaces the placeholder with the local POS database name, even when the
                 ' query fails.
