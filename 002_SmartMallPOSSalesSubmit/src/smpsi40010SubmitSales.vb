@@ -114,11 +114,11 @@ Public Class smpsi40010SubmitSales
         FProcessLog.Clear()
 
         SmartSQLClient.ReInitInstance(SmartClientEmbeddedDB.Instance.POSDatabaseConnectionString)
-        ' Each submission also recalculates Maximum below as the day count between the two dates,
-        ' for example 0 for a single day and 2 for three days. The FirstDayOfWeek argument has no
+        ' Each submission also recalculates Maximum below as the number of days in the range,
+        ' both dates included, for example 1 for a single day and 3 for three days. The FirstDayOfWeek argument has no
         ' effect when the interval is DateInterval.Day.
         pbarMaster.Position = 0
-        pbarMaster.Properties.Maximum = DateDiff(DateInterval.Day, dtStart.DateTime, dtEnd.DateTime, Microsoft.VisualBasic.FirstDayOfWeek.Sunday)
+        pbarMaster.Properties.Maximum = DateDiff(DateInterval.Day, dtStart.DateTime, dtEnd.DateTime, Microsoft.VisualBasic.FirstDayOfWeek.Sunday) + 1
 
         Dim proc As SubmitSalesBased = Nothing
 
