@@ -44,18 +44,20 @@ Public Class smpsi70010SubmissionDashboard
                 Dim ErrMsgList2 As New SmartAccErrMsgList
 
 
-                ' A statement that throws ends the loop, so the statements after it are not run
-                ' and no message is shown.
+                ' A statement that throws ends the loop, so the statements after it are not run.
+                ' The failures recorded are shown once the loop ends.
                 For Each Statement As String In Statements
                     sclm.SQL = Statement
                     Try
                         sclm.ExecuteNonQueryCommand(ErrMsgList2)
                     Catch ex As Exception
                         x = True
+                        ErrMsgList2.Add(ex.ToString)
                         Exit For
                     End Try
 
                 Next
+                If ErrMsgList2.Count > 0 Then MessageBox.Show(ErrMsgList2.Text, "Failed to execute " + "CreateShareScript", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
             End If
 
