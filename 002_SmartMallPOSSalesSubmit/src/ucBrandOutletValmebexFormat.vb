@@ -75,8 +75,13 @@ Public Class ucBrandOutletValmebexFormat
             ' Both folders are created before the brand check, so they exist even when the format
             ' is not supported and nothing is saved. An empty export path makes CreateDirectory
             ' throw.
-            If Not System.IO.Directory.Exists(sExportDir) Then System.IO.Directory.CreateDirectory(sExportDir)
-            If Not System.IO.Directory.Exists(sSentDir) Then System.IO.Directory.CreateDirectory(sSentDir)
+            Try
+                If Not System.IO.Directory.Exists(sExportDir) Then System.IO.Directory.CreateDirectory(sExportDir)
+                If Not System.IO.Directory.Exists(sSentDir) Then System.IO.Directory.CreateDirectory(sSentDir)
+            Catch ex As Exception
+                MessageBox.Show("Unable to create the file export directory." & ControlChars.CrLf & ex.Message, "Save Settings", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End Try
 
             If BrandOutletName.Equals(SmartUserSystemSetting.GetSystemBrandOutletName(SmartUserSystemSetting.SystemBrandOutletName.Valmebex)) Then
                 Dim oValmebex As New BrandOutletValmebex
@@ -100,6 +105,7 @@ Public Class ucBrandOutletValmebexFormat
 
             Else
                 MessageBox.Show(String.Format("Format not support for {0}", BrandOutletName))
+                Exit Sub
             End If
 
             SmartClientEmbeddedDB.Instance.RefreshProperty()
@@ -134,6 +140,7 @@ Public Class ucBrandOutletValmebexFormat
                 If Trim(txtSFtpRemotePath.Text) <> "" Then
                     If Not sftpClient.DirectoryExists(Trim(txtSFtpRemotePath.Text)) Then
                         MessageBox.Show("Invalid Remote Path!", "Remote Path Validation", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        Exit Try
                     End If
                 End If
 
