@@ -62,11 +62,11 @@ Public Class ucMallBangsarVillageFormat
                 FileExportSentDirectory = FileExportDirectory + "\sent"
             End If
 
-            If Not IO.Directory.Exists(FileExportDirectory) Then
+            If Not String.IsNullOrWhiteSpace(FileExportDirectory) AndAlso Not IO.Directory.Exists(FileExportDirectory) Then
                 IO.Directory.CreateDirectory(FileExportDirectory)
             End If
 
-            If Not IO.Directory.Exists(FileExportSentDirectory) Then
+            If Not String.IsNullOrWhiteSpace(FileExportDirectory) AndAlso Not IO.Directory.Exists(FileExportSentDirectory) Then
                 IO.Directory.CreateDirectory(FileExportSentDirectory)
             End If
 
@@ -90,6 +90,7 @@ Public Class ucMallBangsarVillageFormat
 
             Else
                 MessageBox.Show(String.Format("Format not support for {0}", MallName))
+                Return
             End If
 
 
