@@ -128,6 +128,7 @@ Public Class ucMallDesignVillageFormat
                     SmartClientEmbeddedDB.Instance().WriteProperty_MallDesignVillage(MallDesignVillage)
                 Else
                     MessageBox.Show(String.Format("Format not support for {0}", MallName))
+                    Exit Sub
                 End If
                 SmartClientEmbeddedDB.Instance().RefreshProperty()
                 MessageBox.Show("Mall information saved.", "Save Mall Information", MessageBoxButtons.OK, MessageBoxIcon.Information)
