@@ -49,14 +49,16 @@ Public Class ucMallEastCoastMallFormat
                 _exportTranDirectory = _exportDirectory & "\sent"
             End If
 
-            ' Both folders are created before the mall name is checked, so they exist even when
-            ' the format is not supported.
-            If Not Directory.Exists(_exportDirectory) Then
-                Directory.CreateDirectory(_exportDirectory)
-            End If
+            ' When a folder is given, both folders are created before the mall name is checked,
+            ' so they exist even when the format is not supported.
+            If Not String.IsNullOrEmpty(_exportDirectory) Then
+                If Not Directory.Exists(_exportDirectory) Then
+                    Directory.CreateDirectory(_exportDirectory)
+                End If
 
-            If Not Directory.Exists(_exportTranDirectory) Then
-                Directory.CreateDirectory(_exportTranDirectory)
+                If Not Directory.Exists(_exportTranDirectory) Then
+                    Directory.CreateDirectory(_exportTranDirectory)
+                End If
             End If
 
             If MallName.Equals(SmartUserSystemSetting.GetSystemMallName(SmartUserSystemSetting.SystemMallName.EastCoastMall)) Then
@@ -75,6 +77,7 @@ Public Class ucMallEastCoastMallFormat
                 SmartClientEmbeddedDB.Instance.WriteProperty_MallEastCoastMall(_myMallEastCoastMall)
             Else
                 MessageBox.Show(String.Format("Format not support for {0}", MallName))
+                Return
             End If
             SmartClientEmbeddedDB.Instance.RefreshProperty()
             MessageBox.Show("Mall information saved.", "Save Mall Information", MessageBoxButtons.OK, MessageBoxIcon.Information)
