@@ -197,6 +197,7 @@ Public Class ucMallEmpireShoppingGalleryFormat
         ' Servers are enumerated only while the cached table is empty. An empty result means the
         ' next click enumerates again.
         If tableServers.Rows.Count = 0 Then
+            Dim previousInstance As Object = cboDatabaseInstanceName.EditValue
             Try
                 cboDatabaseInstanceName.EditValue = "Retrieving...please wait."
                 tableServers = servers.GetDataSources
@@ -215,7 +216,7 @@ Public Class ucMallEmpireShoppingGalleryFormat
             Finally
                 ' This runs even if enumeration throws, so the placeholder text is always replaced
                 ' before any exception propagates.
-                cboDatabaseInstanceName.EditValue = SmartClientEmbeddedDB.Instance.POSDatabaseInstance
+                cboDatabaseInstanceName.EditValue = previousInstance
             End Try
         End If
     End Sub
@@ -229,13 +230,15 @@ Public Class ucMallEmpireShoppingGalleryFormat
         If cboDatabaseInstanceName.Text = "" Then
             MessageBox.Show("You must select a server.", "Retrieve Database", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Else
+            If cboDatabaseInstanceName.Text <> server Then cboDatabaseName.Properties.Items.Clear()
             server = cboDatabaseInstanceName.Text
-            ' The database list is always read from master with a Windows login, whatever login
-            ' mode is chosen in the checkbox.
+            ' The database list is read from master with the login mode chosen in the checkbox.
             Dim connString As String = "Data Source=" + server + " ;Integrated Security=True;Initial Catalog=master;"
+            If Not IsIntegratedSecurity Then connString = "Data Source=" + server + " ;User ID=" + UserName + ";Password=" + Password + ";Initial Catalog=master;"
 
-            ' Once the list holds items it is not reloaded, even after the server text changes.
+            ' Once the list holds items for this server it is not reloaded.
             If cboDatabaseName.Properties.Items.Count = 0 Then
+                Dim previousDatabase As Object = cboDatabaseName.EditValue
                 Try
                     cboDatabaseName.EditValue = "Retrieving...please wait."
                     Using connection As New SqlConnection(connString)
@@ -251,8 +254,10 @@ Public Class ucMallEmpireShoppingGalleryFormat
 
                         cboDatabaseName.Properties.Items.AddRange(list)
                     End Using
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message, "Retrieve Database", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Finally
-                    cboDatabaseName.EditValue = SmartClientEmbeddedDB.Instance.POSDatabaseName
+                    cboDatabaseName.EditValue = previousDatabase
                 End Try
             End If
         End If
