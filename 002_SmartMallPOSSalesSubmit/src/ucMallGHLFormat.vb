@@ -91,11 +91,16 @@ Public Class ucMallGHLFormat
         ' Button1 makes Yes the default, so Enter confirms the save.
         If MessageBox.Show("Are you sure you want to save the settings?", "Save Settings", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = DialogResult.Yes Then
             ' The folder is created before the mall is checked, so it is created even when the
-            ' mall is unsupported. An empty path makes CreateDirectory throw, and then nothing is
-            ' saved.
+            ' mall is unsupported. If the folder cannot be created (for example an empty path), the
+            ' error is shown and then nothing is saved.
             Dim DirectoryName As String = txtFileExportDirectory.Text
             If System.IO.Directory.Exists(DirectoryName) = False Then
-                System.IO.Directory.CreateDirectory(DirectoryName)
+                Try
+                    System.IO.Directory.CreateDirectory(DirectoryName)
+                Catch Ex As Exception
+                    MessageBox.Show("Unable to create the export folder." & vbCrLf & Ex.Message, "Save Settings", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Exit Sub
+                End Try
             End If
 
             If MallName.Equals(SmartUserSystemSetting.GetSystemMallName(SmartUserSystemSetting.SystemMallName.QueensBayMall)) = True Then
