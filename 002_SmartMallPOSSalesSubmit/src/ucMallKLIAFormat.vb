@@ -120,11 +120,11 @@ Public Class ucMallKLIAFormat
 
                     End With
                     SmartClientEmbeddedDB.Instance.WriteProperty_MallKLIA(Mall)
+                    SmartClientEmbeddedDB.Instance.RefreshProperty()
+                    MessageBox.Show("Mall information saved.", "Save Mall Information", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information)
                 Else
                     MessageBox.Show(String.Format("Format not support for {0}", MallName))
                 End If
-                SmartClientEmbeddedDB.Instance.RefreshProperty()
-                MessageBox.Show("Mall information saved.", "Save Mall Information", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information)
             Else
                 MessageBox.Show("Not Allowed to save mall information ! " + Environment.NewLine + "POS Terminal Setting exceeded maximum number of licensed users !", "Save Mall Information", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             End If
