@@ -118,13 +118,13 @@ Public Class ucMallNEXFormat
                             NewPath = FolderPath & "\sent"
                         End If
 
-                        ' Both the export folder and its "sent" subfolder are created when
-                        ' missing, before the settings are written.
-                        If (Not System.IO.Directory.Exists(FolderPath)) Then
+                        ' When a folder is given, both the export folder and its "sent" subfolder
+                        ' are created when missing, before the settings are written.
+                        If FolderPath <> "" AndAlso (Not System.IO.Directory.Exists(FolderPath)) Then
                             System.IO.Directory.CreateDirectory(FolderPath)
                         End If
 
-                        If (Not System.IO.Directory.Exists(NewPath)) Then
+                        If FolderPath <> "" AndAlso (Not System.IO.Directory.Exists(NewPath)) Then
                             System.IO.Directory.CreateDirectory(NewPath)
                         End If
 
@@ -132,6 +132,7 @@ Public Class ucMallNEXFormat
                     SmartClientEmbeddedDB.Instance().WriteProperty_MallNEX(objMallNex)
                 Else
                     MessageBox.Show(String.Format("Format not support for {0}", MallName))
+                    Exit Sub
                 End If
 
                 Call SmartClientEmbeddedDB.Instance().RefreshProperty()
