@@ -99,11 +99,11 @@ Public Class ucMallNUSentralFormat
                         End If
                     End With
                     SmartClientEmbeddedDB.Instance.WriteProperty_MallNUSentral(mall)
+                    SmartClientEmbeddedDB.Instance.RefreshProperty()
+                    MessageBox.Show("Mall information saved.", "Save Mall Information", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Else
                     MessageBox.Show(String.Format("Format not support for {0}", MallName))
                 End If
-                SmartClientEmbeddedDB.Instance.RefreshProperty()
-                MessageBox.Show("Mall information saved.", "Save Mall Information", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Else
                 MessageBox.Show("Not Allowed to save mall information ! " & Environment.NewLine &
                                 "POS Terminal Setting exceeded maximum number of licensed users !", "Save Mall Information", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
