@@ -61,6 +61,7 @@ Public Class ucMallParadigmFormat
             Else
 
                 MessageBox.Show(String.Format("Format not support for {0}", MallName))
+                Exit Sub
 
             End If
 
