@@ -207,7 +207,7 @@ Public Class ucMallPellaNoFormat
                 cboDatabaseInstanceName.Properties.Items.AddRange(sourcelist)
 
             Finally
-                cboDatabaseInstanceName.EditValue = SmartClientEmbeddedDB.Instance().POSDatabaseInstance
+                cboDatabaseInstanceName.EditValue = SmartClientEmbeddedDB.Instance().MyMallPellaNo.POSDatabaseInstance
             End Try
 
         End If
@@ -226,8 +226,13 @@ Public Class ucMallPellaNoFormat
         End If
 
         ' Set connection string
+        If Not cboDatabaseInstanceName.Text.Equals(server) Then cboDatabaseName.Properties.Items.Clear()
         server = cboDatabaseInstanceName.Text
-        connectionString = "Data Source=" & server & " ;Integrated Security=True;Initial Catalog=master;"
+        If IsIntegratedSecurity Then
+            connectionString = "Data Source=" & server & " ;Integrated Security=True;Initial Catalog=master;"
+        Else
+            connectionString = "Data Source=" & server & " ;User ID=" & UserName & ";Password=" & Password & ";Initial Catalog=master;"
+        End If
 
         If cboDatabaseName.Properties.Items.Count = 0 Then
 
@@ -250,8 +255,10 @@ Public Class ucMallPellaNoFormat
 
                 End Using
 
+            Catch ex As Exception
+                MessageBox.Show("Failed to retrieve databases: " & ex.Message, "Retrieve Database", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Finally
-                cboDatabaseName.EditValue = SmartClientEmbeddedDB.Instance().POSDatabaseName
+                cboDatabaseName.EditValue = SmartClientEmbeddedDB.Instance().MyMallPellaNo.POSDatabaseName
             End Try
         End If
     End Sub
@@ -282,6 +289,7 @@ Public Class ucMallPellaNoFormat
                 SmartClientEmbeddedDB.Instance.WriteProperty_MallPellaNo(mallOne)
             Else
                 MessageBox.Show(String.Format("Format not support for {0}", MallName))
+                Exit Sub
             End If
 
             SmartClientEmbeddedDB.Instance.RefreshProperty()
@@ -336,17 +344,21 @@ Public Class ucMallPellaNoFormat
                 request.AuthenticationLevel = Net.Security.AuthenticationLevel.MutualAuthRequested
                 request.Headers.Add("Authorization", key)
                 Dim response As HttpWebResponse = DirectCast(request.GetResponse(), HttpWebResponse)
-                Dim strReader As Stream = response.GetResponseStream()
-                Dim objReader As New StreamReader(strReader)
-                data = objReader.ReadToEnd()
-                response.Close()
-                objReader.Close()
+                Dim objReader As StreamReader = Nothing
+                Try
+                    Dim strReader As Stream = response.GetResponseStream()
+                    objReader = New StreamReader(strReader)
+                    data = objReader.ReadToEnd()
+                Finally
+                    response.Close()
+                    If objReader IsNot Nothing Then objReader.Close()
+                End Try
                 MessageBox.Show("Valid Authentication Key! ", "Key Validation", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Catch ex As Exception
                 If ex.ToString.ToLower.Contains("unauthorized") Then
                     MessageBox.Show("Invalid Authentication Key!", "Key Validation", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Else
-                    MessageBox.Show("Invalid Authentication Key!", "Key Validation", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    MessageBox.Show("Key validation failed: " & ex.Message, "Key Validation", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
             End Try
         Else
