@@ -80,11 +80,11 @@ Public Class ucMallQuillCityMallFormat
 
             ' Both folders are created before the mall check, so they exist even when the format
             ' is not supported.
-            If Not Directory.Exists(Dir) Then
+            If Not String.IsNullOrWhiteSpace(Dir) AndAlso Not Directory.Exists(Dir) Then
                 Directory.CreateDirectory(Dir)
             End If
 
-            If Not Directory.Exists(MoveToDir) Then
+            If Not String.IsNullOrWhiteSpace(Dir) AndAlso Not Directory.Exists(MoveToDir) Then
                 Directory.CreateDirectory(MoveToDir)
             End If
 
@@ -105,12 +105,12 @@ Public Class ucMallQuillCityMallFormat
                 End With
 
                 SmartClientEmbeddedDB.Instance.WriteProperty_MallQuillCityMall(TMall)
+                SmartClientEmbeddedDB.Instance.RefreshProperty()
+                MessageBox.Show("Mall information saved.", "Save Mall Information", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
             Else
                 MessageBox.Show(String.Format("Format not support for {0}", Me.MallName))
             End If
-            SmartClientEmbeddedDB.Instance.RefreshProperty()
-            MessageBox.Show("Mall information saved.", "Save Mall Information", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
         End If
     End Sub
