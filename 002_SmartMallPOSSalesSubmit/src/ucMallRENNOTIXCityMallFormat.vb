@@ -72,6 +72,7 @@ Public Class ucMallRENNOTIXCityMallFormat
                 If Trim(txtSFtpRemotePath.Text) <> "" Then
                     If Not sftp.DirectoryExists(Trim(txtSFtpRemotePath.Text)) Then
                         MessageBox.Show("Invalid Remote Path!", "Remote Path Validation", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        Exit Sub
                     End If
 
                 End If
@@ -132,12 +133,12 @@ Public Class ucMallRENNOTIXCityMallFormat
                     Else
                         pSentFileDirectory = pDirectory & "\sent"
                     End If
-                    ' The export folder and its "sent" subfolder are created on save if they do
-                    ' not exist yet.
-                    If Not Directory.Exists(pDirectory) Then
+                    ' When a folder is given, the export folder and its "sent" subfolder are
+                    ' created on save if they do not exist yet.
+                    If Trim(pDirectory) <> "" AndAlso Not Directory.Exists(pDirectory) Then
                         Directory.CreateDirectory(pDirectory)
                     End If
-                    If Not Directory.Exists(pSentFileDirectory) Then
+                    If Trim(pDirectory) <> "" AndAlso Not Directory.Exists(pSentFileDirectory) Then
                         Directory.CreateDirectory(pSentFileDirectory)
                     End If
 
@@ -146,6 +147,7 @@ Public Class ucMallRENNOTIXCityMallFormat
                 SmartClientEmbeddedDB.Instance.WriteProperty_MallRENNOTIXCityMall(pMallData)
             Else
                 MessageBox.Show(String.Format("Format not support for {0}", MallName))
+                Exit Sub
             End If
 
             SmartClientEmbeddedDB.Instance.RefreshProperty()
