@@ -52,11 +52,16 @@ Public Class ucMallWestCoastPlazaFormat
         If MessageBox.Show("Are you sure you want to save the settings?", "Save Settings", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
 
             Dim fileExportToDirectory As String = Me.txtFileExportDirectory.Text
-            ' An empty or invalid path makes this step throw, so the settings are not saved. The
+            ' An empty or invalid path is reported here, and the settings are not saved. The
             ' folder is created before the mall check, even for an unsupported mall.
-            If Not System.IO.Directory.Exists(fileExportToDirectory) Then
-                System.IO.Directory.CreateDirectory(fileExportToDirectory)
-            End If
+            Try
+                If Not System.IO.Directory.Exists(fileExportToDirectory) Then
+                    System.IO.Directory.CreateDirectory(fileExportToDirectory)
+                End If
+            Catch ex As Exception
+                MessageBox.Show("Unable to create the export directory." & vbCrLf & ex.Message, "Save Settings", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Return
+            End Try
 
             If Me.MallName.Equals(GetSystemMallName(SystemMallName.WestCoastPlaza)) Then
                 Dim data As New MallWestCoastPlaza
