@@ -103,19 +103,21 @@ Public Class ucMalltheStarlingFormat
                         Else
                             sentfolder = datafolder & "\sent"
                         End If
-                        If Not System.IO.Directory.Exists(datafolder) Then
-                            System.IO.Directory.CreateDirectory(datafolder)
-                        End If
-                        If Not System.IO.Directory.Exists(sentfolder) Then
-                            System.IO.Directory.CreateDirectory(sentfolder)
+                        If Not String.IsNullOrEmpty(datafolder) Then
+                            If Not System.IO.Directory.Exists(datafolder) Then
+                                System.IO.Directory.CreateDirectory(datafolder)
+                            End If
+                            If Not System.IO.Directory.Exists(sentfolder) Then
+                                System.IO.Directory.CreateDirectory(sentfolder)
+                            End If
                         End If
                     End With
                     SmartClientEmbeddedDB.Instance.WriteProperty_MalltheStarling(CommonAP)
+                    SmartClientEmbeddedDB.Instance.RefreshProperty()
+                    MessageBox.Show("Mall information saved.", "Save Mall Information", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Else
                     MessageBox.Show(String.Format("Format not support for {0}", MallName))
                 End If
-                SmartClientEmbeddedDB.Instance.RefreshProperty()
-                MessageBox.Show("Mall information saved.", "Save Mall Information", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Else
                 MessageBox.Show("Not Allowed to save mall information ! " & Environment.NewLine & "POS Terminal Setting exceeded maximum number of licensed users !", "Save Mall Information", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             End If
