@@ -52,13 +52,13 @@ Public Class ucMallAtriaShoppingGalleryFormat
                 _SentFileDirectory = _FileExportDirectory & "\sent"
             End If
 
-            ' An empty folder makes CreateDirectory throw, so nothing is saved. Both folders are
-            ' created even when the mall format is not supported.
-            If IO.Directory.Exists(_FileExportDirectory) = False Then
+            ' An empty folder is left alone. Both folders are created even when the mall format
+            ' is not supported.
+            If Not String.IsNullOrWhiteSpace(_FileExportDirectory) AndAlso IO.Directory.Exists(_FileExportDirectory) = False Then
                 IO.Directory.CreateDirectory(_FileExportDirectory)
             End If
 
-            If IO.Directory.Exists(_SentFileDirectory) = False Then
+            If Not String.IsNullOrWhiteSpace(_FileExportDirectory) AndAlso IO.Directory.Exists(_SentFileDirectory) = False Then
                 IO.Directory.CreateDirectory(_SentFileDirectory)
             End If
 
@@ -80,6 +80,7 @@ Public Class ucMallAtriaShoppingGalleryFormat
 
             Else
                 MessageBox.Show(String.Format("Format not support for {0}", MallName))
+                Exit Sub
             End If
 
             SmartClientEmbeddedDB.Instance.RefreshProperty()

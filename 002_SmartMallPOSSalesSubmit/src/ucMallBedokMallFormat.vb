@@ -115,16 +115,16 @@ Public Class ucMallBedokMallFormat
 
                         ' Folders are created before the settings are written. If creation throws,
                         ' nothing is saved.
-                        If Not IO.Directory.Exists(ExportDir) Then IO.Directory.CreateDirectory(ExportDir)
-                        If Not IO.Directory.Exists(ArchiveExportDir) Then IO.Directory.CreateDirectory(ArchiveExportDir)
+                        If Not String.IsNullOrWhiteSpace(ExportDir) AndAlso Not IO.Directory.Exists(ExportDir) Then IO.Directory.CreateDirectory(ExportDir)
+                        If Not String.IsNullOrWhiteSpace(ExportDir) AndAlso Not IO.Directory.Exists(ArchiveExportDir) Then IO.Directory.CreateDirectory(ArchiveExportDir)
 
                     End With
                     SmartClientEmbeddedDB.Instance().WriteProperty_MallBedokMall(cMyMallBedokMall)
                 Else
                     MessageBox.Show(String.Format("Format not support for {0}", MallName))
+                    Exit Sub
                 End If
 
-                ' Refresh runs whichever branch was taken above.
                 SmartClientEmbeddedDB.Instance().RefreshProperty()
 
 

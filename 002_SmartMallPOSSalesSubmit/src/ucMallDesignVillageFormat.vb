@@ -61,6 +61,7 @@ Public Class ucMallDesignVillageFormat
                 If Trim(txtSFtpRemotePath.Text) <> "" Then
                     If s.DirectoryExists(Trim(txtSFtpRemotePath.Text)) = False Then
                         MessageBox.Show("Invalid Remote Path!", "Remote Path Validation", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        Exit Try
                     End If
                 End If
                 MessageBox.Show("Connected to SFtp server successfully.", "Test SFtp Connection", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -114,13 +115,13 @@ Public Class ucMallDesignVillageFormat
                             backupDirectory = exportDirectory & "\sent"
                         End If
 
-                        ' An empty or invalid path makes CreateDirectory throw, which leaves the
-                        ' handler before the settings are written.
-                        If Not Directory.Exists(exportDirectory) Then
+                        ' An empty path is left alone. An invalid one makes CreateDirectory throw,
+                        ' which leaves the handler before the settings are written.
+                        If Not String.IsNullOrWhiteSpace(exportDirectory) AndAlso Not Directory.Exists(exportDirectory) Then
                             Directory.CreateDirectory(exportDirectory)
                         End If
 
-                        If Not Directory.Exists(backupDirectory) Then
+                        If Not String.IsNullOrWhiteSpace(exportDirectory) AndAlso Not Directory.Exists(backupDirectory) Then
                             Directory.CreateDirectory(backupDirectory)
                         End If
                     End With

@@ -280,10 +280,9 @@ Public Class ucMallEmpireShoppingGalleryFormat
                 SmartClientEmbeddedDB.Instance.WriteProperty_MallEmpireGallery(x)
             Else
                 MessageBox.Show(String.Format("Format not support for {0}", MallName))
+                Exit Sub
             End If
 
-            ' This refresh and the confirmation below run even when the mall name did not match
-            ' and nothing was written.
             SmartClientEmbeddedDB.Instance.RefreshProperty()
 
 

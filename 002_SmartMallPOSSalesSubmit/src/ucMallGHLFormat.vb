@@ -169,9 +169,8 @@ Public Class ucMallGHLFormat
                 SmartClientEmbeddedDB.Instance.WriteProperty_MallJPO(MySetting)
             Else
                 MessageBox.Show(String.Format("Format not support for {0}", MallName))
+                Exit Sub
             End If
-            ' Runs after whichever branch ran, including the unsupported-mall branch. The success
-            ' message below is shown in that case too.
             SmartClientEmbeddedDB.Instance.RefreshProperty()
             MessageBox.Show("Mall information saved.", "Save Mall Information", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If

@@ -43,9 +43,8 @@ Public Class ucMallJohorPremiumOutletsFormat
         If MessageBox.Show("Are you sure you want to save the settings?", "Save Settings", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
             'Directory Check
             Dim _fileExportDirectory As String = Me.txtFileExportDirectory.Text
-            ' CreateDirectory also creates missing parent folders. An empty path makes it throw
-            ' before any setting is written.
-            If Not IO.Directory.Exists(_fileExportDirectory) Then
+            ' CreateDirectory also creates missing parent folders. An empty path is left alone.
+            If Not String.IsNullOrWhiteSpace(_fileExportDirectory) AndAlso Not IO.Directory.Exists(_fileExportDirectory) Then
                 IO.Directory.CreateDirectory(_fileExportDirectory)
             End If
 
@@ -68,6 +67,7 @@ Public Class ucMallJohorPremiumOutletsFormat
                 SmartClientEmbeddedDB.Instance.WriteProperty_MallJPO(JohorPremiumOutletsMall)
             Else
                 MessageBox.Show(String.Format("Format not support for {0}", Me.MallName))
+                Exit Sub
             End If
 
 
@@ -99,10 +99,9 @@ Public Class ucMallJohorPremiumOutletsFormat
                 _sftp.Authenticate(txtFtpUserName.Text, txtFtpPassword.Text)
 
                 If Trim(txtFtpRemotePath.Text) <> "" Then
-                    ' A missing remote folder only warns. The success message still follows,
-                    ' because the connection and login already worked.
                     If Not (_sftp.DirectoryExists(Trim(txtFtpRemotePath.Text))) Then
                         MessageBox.Show("Invalid Remote Path!", "Remote Path Validation", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        Exit Try
                     End If
                 End If
 

@@ -110,11 +110,11 @@ Public Class ucMallKLIAFormat
                             filepath2 = filepath & "\sent"
                         End If
 
-                        If Not System.IO.Directory.Exists(filepath) Then
+                        If Not String.IsNullOrWhiteSpace(filepath) AndAlso Not System.IO.Directory.Exists(filepath) Then
                             System.IO.Directory.CreateDirectory(filepath)
                         End If
 
-                        If Not System.IO.Directory.Exists(filepath2) Then
+                        If Not String.IsNullOrWhiteSpace(filepath) AndAlso Not System.IO.Directory.Exists(filepath2) Then
                             System.IO.Directory.CreateDirectory(filepath2)
                         End If
 

@@ -90,11 +90,11 @@ Public Class ucMallNUSentralFormat
                         Else
                             sentdirectory = filedirectory & "\sent"
                         End If
-                        ' Both folders are created on save when they are missing.
-                        If System.IO.Directory.Exists(filedirectory) = False Then
+                        ' When a folder is given, both folders are created on save when they are missing.
+                        If Not String.IsNullOrWhiteSpace(filedirectory) AndAlso System.IO.Directory.Exists(filedirectory) = False Then
                             System.IO.Directory.CreateDirectory(filedirectory)
                         End If
-                        If System.IO.Directory.Exists(sentdirectory) = False Then
+                        If Not String.IsNullOrWhiteSpace(filedirectory) AndAlso System.IO.Directory.Exists(sentdirectory) = False Then
                             System.IO.Directory.CreateDirectory(sentdirectory)
                         End If
                     End With

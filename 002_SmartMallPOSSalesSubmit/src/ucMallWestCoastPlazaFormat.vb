@@ -81,9 +81,9 @@ Public Class ucMallWestCoastPlazaFormat
                 SmartClientEmbeddedDB.Instance.WriteProperty_MallWestCoastPlaza(data)
             Else
                 MessageBox.Show(String.Format("Format not support for {0}", Me.MallName))
+                Exit Sub
             End If
 
-            ' This runs even when nothing was written for an unsupported mall.
             SmartClientEmbeddedDB.Instance.RefreshProperty()
             MessageBox.Show("Mall information saved.", "Save Mall Information", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
