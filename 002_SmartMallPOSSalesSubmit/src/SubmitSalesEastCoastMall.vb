@@ -151,6 +151,7 @@ Public Class SubmitSalesEastCoastMall
 
                     End Try
                 Next
+                If errListTrans.Count > 0 Then MessageBox.Show(errListTrans.Text, "Failed to execute CreateProcedure", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
 
 

@@ -96,6 +96,7 @@ Public Class SubmitSalesEmpireShoppingGallery
 
                     End Try
                 Next
+                If errListTrans.Count > 0 Then MessageBox.Show(errListTrans.Text, "Failed to execute CreateProcedure", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
 
 

@@ -95,6 +95,7 @@ Public Class SubmitSalesGurneyPlaza
 
                     End Try
                 Next
+                If errListTrans.Count > 0 Then MessageBox.Show(errListTrans.Text, "Failed to execute CreateProcedure", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
 
         Catch ex As Exception

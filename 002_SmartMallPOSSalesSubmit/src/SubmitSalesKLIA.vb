@@ -113,6 +113,7 @@ Public Class SubmitSalesKLIA
                     infCmd.SQL = sSql
                     infCmd.ExecuteNonQueryCommand(eSqlRsc)
                 Next
+                If eSqlRsc.Count > 0 Then MessageBox.Show(eSqlRsc.Text, "Failed to execute CreateProcedure", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         Catch ex As Exception
             eRsc.Add(ex.ToString)

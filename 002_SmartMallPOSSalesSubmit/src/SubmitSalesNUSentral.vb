@@ -46,9 +46,13 @@ Public Class SubmitSalesNUSentral
                 pdos_Table = pdosCmd.ExecuteDataTable
 
                 For Each row1 As DataRow In pdos_Table.Rows
-                    ' POS hours with no matching local row are dropped. Duplicate local rows for
-                    ' one hour each receive the full terminal amount.
+                    ' POS hours with no matching local row are added as new rows. Duplicate local
+                    ' rows for one hour each receive the full terminal amount.
                     rows = dtMallSales.Select(String.Format("Hour='{0}'", row1("Hour").ToString))
+                    If rows.Length = 0 Then
+                        dtMallSales.ImportRow(row1)
+                        Continue For
+                    End If
                     For Each row As DataRow In rows
                         row.BeginEdit()
                         row("DocumentCount") = Convert.ToInt32(row("DocumentCount")) + Convert.ToInt32(row1("DocumentCount"))
@@ -352,14 +356,16 @@ Public Class SubmitSalesNUSentral
                 For Each stmt As String In aStmt
                     cmd.SQL = stmt
                     Try
-                        ' The first batch that fails stops the rest. The failure is not shown to
-                        ' the user.
+                        ' The first batch that fails stops the rest. The failure is shown after
+                        ' the loop.
                         SmartSQLClient.Instance.ExecuteNonQuery(stmt)
                     Catch ex As Exception
+                        objEMsgList.Add(ex.ToString)
                         blnSqlError = True
                         Exit For
                     End Try
                 Next
+                If blnSqlError Then MessageBox.Show(objEMsgList.Text, "Failed to execute CreateProcedure", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
 
         Catch ex As Exception
@@ -397,13 +403,15 @@ Public Class SubmitSalesNUSentral
                 For Each stmt As String In aStmt
                     cmd.SQL = stmt
                     Try
-                        ' The first batch that fails stops the rest without any message.
+                        ' The first batch that fails stops the rest. The failure is shown after the loop.
                         SmartMallSQLClient.Instance.ExecuteNonQuery(stmt)
                     Catch ex As Exception
+                        objEMsgList.Add(ex.ToString)
                         blnSqlError = True
                         Exit For
                     End Try
                 Next
+                If blnSqlError Then MessageBox.Show(objEMsgList.Text, "Failed to execute CreateProcedureForPOSTerminal", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         Catch ex As Exception
             eMsgList.Add(ex.ToString)

@@ -157,6 +157,7 @@ Public Class SubmitSalesPellaNoM2RESTful
                         Exit For
                     End Try
                 Next
+                If errMsg.Count > 0 Then MessageBox.Show(errMsg.Text, "Failed to execute CreateProcedure", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         Catch ex As Exception
             erc.Add(ex.ToString)

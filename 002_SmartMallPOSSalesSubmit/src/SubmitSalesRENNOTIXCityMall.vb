@@ -37,9 +37,13 @@ Public Class SubmitSalesRENNOTIXCityMall
                 Dim dtTerminalSales As DataTable = sSQLTerminal.ExecuteDataTable
 
                 For Each drTerminal As DataRow In dtTerminalSales.Rows
-                    ' Only hours already returned by the main database are updated. An hour that
-                    ' appears only in a terminal's result adds nothing to the report.
+                    ' Hours already returned by the main database are updated. An hour that
+                    ' appears only in a terminal's result is added as a new row.
                     Dim drFound() As DataRow = dtSalesDoc.Select(String.Format("Hour='{0}'", drTerminal("Hour").ToString()))
+                    If drFound.Length = 0 Then
+                        dtSalesDoc.ImportRow(drTerminal)
+                        Continue For
+                    End If
 
                     For Each drSales As DataRow In drFound
                         drSales.BeginEdit()

@@ -45,8 +45,12 @@ Public Class SubmitSalestheStarling
                 dtSales = cmdMall.ExecuteDataTable()
 
                 For Each dr As DataRow In dtSales.Rows
-                    ' Terminal rows are added only to hours the main result already has. A
-                    ' terminal hour with no matching main row is not carried into the file.
+                    ' Terminal rows are added to hours the main result already has. A terminal
+                    ' hour with no matching main row is added as a new row.
+                    If dt.Select(String.Format("Hour='{0}'", dr("Hour").ToString)).Length = 0 Then
+                        dt.ImportRow(dr)
+                        Continue For
+                    End If
                     For Each drAppend As DataRow In dt.Select(String.Format("Hour='{0}'", dr("Hour").ToString))
                         With drAppend
                             .BeginEdit()
@@ -452,11 +456,11 @@ Public Class SubmitSalestheStarling
                         oError = ex
                         rc = True
                         ' Stops at the first failing batch, so later batches are not run. The
-                        ' exception does not reach the outer Catch, so no message box appears for
-                        ' it.
+                        ' exception does not reach the outer Catch; it is shown after the loop.
                         Exit For
                     End Try
                 Next
+                If rc Then MessageBox.Show(oError.ToString, "Failed to execute CreateProcedure", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         Catch ex As Exception
             err.Add(ex.ToString)
@@ -494,6 +498,7 @@ Public Class SubmitSalestheStarling
                         Exit For
                     End Try
                 Next
+                If rc Then MessageBox.Show(oError.ToString, "Failed to execute CreateProcedure(for Z-Report)", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         Catch ex As Exception
             err.Add(ex.ToString)
@@ -539,6 +544,7 @@ Public Class SubmitSalestheStarling
                     End Try
 
                 Next
+                If ocErr.Count > 0 Then MessageBox.Show(ocErr.Text, "Failed to execute POS Terminal CreateProcedure", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         Catch ex As Exception
             err.Add(ex.ToString)
@@ -577,6 +583,7 @@ Public Class SubmitSalestheStarling
                     End Try
 
                 Next
+                If ocErr.Count > 0 Then MessageBox.Show(ocErr.Text, "Failed to execute POS Terminal CreateProcedure(for Z-Report)", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         Catch ex As Exception
             err.Add(ex.ToString)

@@ -76,13 +76,14 @@ Public Class smpsi70020SubmissionHistory
                     c.SQL = str
                     Try
                         ' The first failing batch stops the rest, and its exception is caught
-                        ' here, so the outer handler shows no message for it.
+                        ' here and shown after the loop, not by the outer handler.
                         c.ExecuteNonQueryCommand(errList)
                     Catch ex As Exception
                         Err = True
                         Exit For
                     End Try
                 Next
+                If errList.Count > 0 Then MessageBox.Show(errList.Text, "Failed to execute CreateShareScript", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
             End If
         Catch ex As Exception
