@@ -61,8 +61,7 @@ Public Class SmartSQLClient
         FInstance = New SmartSQLClient(strConnectionString)
     End Sub
     Public Shared Sub ReInitInstance()
-        If FInstance IsNot Nothing AndAlso FInstance.FSmartSQLClientConnection IsNot Nothing Then FInstance.FSmartSQLClientConnection.Dispose()
-        FInstance = New SmartSQLClient(SmartClientEmbeddedDB.Instance.POSDatabaseConnectionString)
+        ReInitInstance(SmartClientEmbeddedDB.Instance.POSDatabaseConnectionString)
     End Sub
     ''' <summary>
     ''' Close before Open lets this reopen a connection in any state. Failure returns False instead

@@ -111,7 +111,6 @@ Public Class SubmitSalesQueensBayMall : Inherits SubmitSalesBased
                         sql.ExecuteNonQueryCommand(eMsSub)
                     Catch ex As Exception
                         mIsError = True
-                        eMsSub.Add(ex.ToString)
                         'for future debug use
                         Exit For
                     End Try

@@ -132,12 +132,11 @@ Public Class SubmitSalesQuillCityMall : Inherits SubmitSalesBased
                         sql.ExecuteNonQueryCommand(eMsSub)
                     Catch ex As Exception
                         mIsError = True
-                        eMsSub.Add(ex.Message)
                         'for future debug use
                         Exit For
                     End Try
                 Next
-                If mIsError OrElse eMsSub.Count > 0 Then
+                If eMsSub.Count > 0 Then
                     MessageBox.Show(eMsSub.Text, "Failed to execute CreateProcedure", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
             End If

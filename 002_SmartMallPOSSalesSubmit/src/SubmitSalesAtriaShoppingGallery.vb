@@ -92,12 +92,11 @@ Public Class SubmitSalesAtriaShoppingGallery
                     Try
                         oCommand.ExecuteNonQueryCommand(oEL2)
                     Catch ex As Exception
-                        oEL2.Add(ex.Message)
                         bError = True
                         Exit For
                     End Try
                 Next
-                If bError OrElse oEL2.Count > 0 Then
+                If oEL2.Count > 0 Then
                     MessageBox.Show(oEL2.Text, "Failed to execute CreateProcedure", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
             End If

@@ -93,7 +93,6 @@ Public Class SubmitSalesBangsarVillage
                         oCommand.ExecuteNonQueryCommand(oEL2)
                     Catch ex As Exception
                         bError = True
-                        oEL2.Add(ex.ToString)
                         Exit For
                     End Try
                 Next

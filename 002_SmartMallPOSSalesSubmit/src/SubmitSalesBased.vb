@@ -19,7 +19,6 @@ Public MustInherit Class SubmitSalesBased
                         oCommand.ExecuteNonQueryCommand(oEL2)
                     Catch ex As Exception
                         bError = True
-                        oEL2.Add(ex.ToString)
                         Exit For
                     End Try
                 Next

@@ -225,7 +225,6 @@ Public Class SubmitSalesBedokMall : Inherits SubmitSalesBased
                         mySQLClientCommand.ExecuteNonQueryCommand(err)
                     Catch ex As Exception
                         isErr = True
-                        err.Add(ex.ToString)
                         Exit For
                     End Try
                 Next

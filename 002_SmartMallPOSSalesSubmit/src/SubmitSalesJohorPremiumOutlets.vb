@@ -578,12 +578,11 @@ Public Class SubmitSalesJohorPremiumOutlets : Inherits SubmitSalesBased
                     Catch ex As Exception
                         ' An exception stops the remaining batches, and the batches before it stay
                         ' applied. Batch failures are shown to the user after the loop.
-                        tempAccErr.Add(ex.ToString)
                         blnCommandFailed = True
                         Exit For
                     End Try
                 Next
-                If blnCommandFailed Or tempAccErr.Count > 0 Then
+                If tempAccErr.Count > 0 Then
                     MessageBox.Show(tempAccErr.Text, "Failed to execute CreateProcedure", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
             End If

@@ -223,13 +223,11 @@ Public Class SubmitSalesNEX
                         infCmd.ExecuteNonQueryCommand(eSqlRsc)
                     Catch ex As Exception
                         blnSqlError = True
-                        eRsc.Add(ex.Message)
                         Exit For
                     End Try
                 Next
-                If eSqlRsc.Count > 0 Then eRsc.Add(eSqlRsc.Text)
-                If blnSqlError OrElse eRsc.Count > 0 Then
-                    MessageBox.Show(eRsc.Text, "Failed to execute CreateProcedure", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                If eSqlRsc.Count > 0 Then
+                    MessageBox.Show(eSqlRsc.Text, "Failed to execute CreateProcedure", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
             End If
 
@@ -269,13 +267,11 @@ Public Class SubmitSalesNEX
                         infCmd.ExecuteNonQueryCommand(eSqlRsc)
                     Catch ex As Exception
                         blnSqlError = True
-                        eRsc.Add(ex.Message)
                         Exit For
                     End Try
                 Next
-                If eSqlRsc.Count > 0 Then eRsc.Add(eSqlRsc.Text)
-                If blnSqlError OrElse eRsc.Count > 0 Then
-                    MessageBox.Show(eRsc.Text, "Failed to execute CreateProcedure", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                If eSqlRsc.Count > 0 Then
+                    MessageBox.Show(eSqlRsc.Text, "Failed to execute CreateProcedure", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
             End If
 

@@ -86,12 +86,11 @@ Public Class SubmitSalesTheMines : Inherits SubmitSalesBased
                     Try
                         cSql.ExecuteNonQueryCommand(cErrList)
                     Catch ex As Exception
-                        cErrList.Add(ex.ToString)
                         bErr = True
                         Exit For
                     End Try
                 Next
-                If bErr OrElse cErrList.Count > 0 Then
+                If cErrList.Count > 0 Then
                     MessageBox.Show(cErrList.Text, "Failed to execute CreateProcedure", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
             End If

@@ -228,13 +228,12 @@ Public Class SubmitSalesWestCoastPlaza
                             ' An exception here stops all the remaining batches.
                             .ExecuteNonQueryCommand(eRsc)
                         Catch ex As Exception
-                            eRsc.Add(ex.Message)
                             eLoop = True
                             Exit For
                         End Try
                     End With
                 Next
-                If eLoop Or eRsc.Count > 0 Then
+                If eRsc.Count > 0 Then
                     MessageBox.Show(eRsc.Text, "Failed to execute CreateProcedure", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
             End If

@@ -47,11 +47,12 @@ Public Class SubmitSalestheStarling
                 For Each dr As DataRow In dtSales.Rows
                     ' Terminal rows are added to hours the main result already has. A terminal
                     ' hour with no matching main row is added as a new row.
-                    If dt.Select(String.Format("Hour='{0}'", dr("Hour").ToString)).Length = 0 Then
+                    Dim drHours() As DataRow = dt.Select(String.Format("Hour='{0}'", dr("Hour").ToString))
+                    If drHours.Length = 0 Then
                         dt.ImportRow(dr)
                         Continue For
                     End If
-                    For Each drAppend As DataRow In dt.Select(String.Format("Hour='{0}'", dr("Hour").ToString))
+                    For Each drAppend As DataRow In drHours
                         With drAppend
                             .BeginEdit()
                             ' Counts are summed as Int32 and amounts as Decimal. A DBNull in any

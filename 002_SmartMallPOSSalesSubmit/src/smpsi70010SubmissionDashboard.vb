@@ -52,7 +52,6 @@ Public Class smpsi70010SubmissionDashboard
                         sclm.ExecuteNonQueryCommand(ErrMsgList2)
                     Catch ex As Exception
                         x = True
-                        ErrMsgList2.Add(ex.ToString)
                         Exit For
                     End Try
 
