@@ -26,7 +26,7 @@ Public Class MallPellaNo
     ''' </summary>
     Public Shared ReadOnly Property ServiceUrl As String
         Get
-            Return If(System.Configuration.ConfigurationManager.AppSettings("PellaNoServiceUrl"), "http://tms.1utama.com.my/POS/POSService.svc/")
+            Return If(System.Configuration.ConfigurationManager.AppSettings("PellaNoServiceUrl"), "https://tms.1utama.com.my/POS/POSService.svc/")
         End Get
     End Property
     ''' <summary>
@@ -45,7 +45,7 @@ Public Class MallPellaNo
             Return ServiceUrl & "GetReceipts/"
         End Get
     End Property
-    Public Const DeleteTestDataUrl As String = "http://tms.1utama.com.my/POS/POSService.svc/ClearTestData/"
+    Public Const DeleteTestDataUrl As String = "https://tms.1utama.com.my/POS/POSService.svc/ClearTestData/"
     Public Const UserAgent As String = ".NET Framework Test Client"
 
     Public Property POSDatabaseInstance() As String

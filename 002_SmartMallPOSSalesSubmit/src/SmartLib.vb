@@ -106,10 +106,10 @@ Public Class SmartLib
         For Each rowSource As DataRow In dtSource.Rows
             With dtDestination
                 Dim rowDestination As DataRow = .NewRow()
-                ' Columns are taken from the source, so the destination needs a column of each
-                ' source name.
+                ' Columns are taken from the source; a source column the destination lacks is
+                ' skipped.
                 For Each col As DataColumn In dtSource.Columns
-                    If rowDestination.Item(col.ColumnName) IsNot Nothing Then
+                    If dtDestination.Columns.Contains(col.ColumnName) Then
                         rowDestination.Item(col.ColumnName) = rowSource.Item(col.ColumnName)
                     End If
                 Next

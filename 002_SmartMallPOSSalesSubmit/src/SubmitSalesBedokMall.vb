@@ -51,12 +51,15 @@ Public Class SubmitSalesBedokMall : Inherits SubmitSalesBased
                 mySQLClientCommandPOS.SetParameter("DocumentDate", dtDocumentDate)
                 dtProcessPOS = mySQLClientCommandPOS.ExecuteDataTable()
 
-                If dtProcessPOS.Rows.Count > 0 Then
+                If dtProcessPOS.Rows.Count > 0 And dtProcess.Rows.Count = 0 Then
+                    dtProcess.ImportRow(dtProcessPOS.Rows(0))
+                ElseIf dtProcessPOS.Rows.Count > 0 Then
                     With dtProcess
                         .Rows(0).BeginEdit()
                         ' Each reachable till's first-row total is added onto the back-office
-                        ' first row, so dtProcess must already hold a row. Tills that fail the
-                        ' connection check add nothing, and the run carries on without them.
+                        ' first row (the till's row is taken as it is when there is none). Tills
+                        ' that fail the connection check add nothing, and the run carries on
+                        ' without them.
                         .Rows(0)("TotalSales") = Convert.ToDecimal(.Rows(0)("TotalSales")) + Convert.ToDecimal(dtProcessPOS.Rows(0)("TotalSales"))
                         .Rows(0).EndEdit()
                         .AcceptChanges()

@@ -32,7 +32,9 @@ Public Class SubmitSalesNEX
                 sCmdPOS.SetParameter("EID", SmartClientEmbeddedDB.Instance.MyMallNEX.TenantID)
                 sCmdPOS.SetParameter("DocumentDate", dtDocumentDate)
                 Dim dtbMallPOSSales As DataTable = sCmdPOS.ExecuteDataTable
-                If dtbMallPOSSales.Rows.Count > 0 Then
+                If dtbMallPOSSales.Rows.Count > 0 And dtbSales.Rows.Count = 0 Then
+                    dtbSales.ImportRow(dtbMallPOSSales.Rows(0))
+                ElseIf dtbMallPOSSales.Rows.Count > 0 Then
                     With dtbSales
                         .Rows(0).BeginEdit()
                         .Rows(0).Item("DocumentCount") = Convert.ToDouble(.Rows(0).Item("DocumentCount")) + Convert.ToDouble(dtbMallPOSSales.Rows(0).Item("DocumentCount"))

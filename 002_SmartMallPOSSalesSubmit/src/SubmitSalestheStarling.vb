@@ -208,9 +208,11 @@ Public Class SubmitSalestheStarling
                     cmdZRptLoop.SetParameter("DocumentDate", dtDocumentDate)
 
                     Dim dtZReport As DataTable = cmdZRptLoop.ExecuteDataTable()
-                    ' Only the first row of each Z-report is summed, as Double. dtb must already
-                    ' hold a row, or .Rows(0) throws.
-                    If dtZReport.Rows.Count > 0 Then
+                    ' Only the first row of each Z-report is summed, as Double. When the main
+                    ' Z-report has no row, the terminal's row is taken as it is.
+                    If dtZReport.Rows.Count > 0 And dtb.Rows.Count = 0 Then
+                        dtb.ImportRow(dtZReport.Rows(0))
+                    ElseIf dtZReport.Rows.Count > 0 Then
 
                         With dtb
                             .Rows(0).BeginEdit()
